@@ -27,6 +27,8 @@ Partial Class ANA
         Me.A01_05 = New System.Windows.Forms.ToolStripSeparator()
         Me.SiteTanımlarıToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.A01_09 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ŞubeTanımlarıToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.A01_15 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A02 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A02_01 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A02_02 = New System.Windows.Forms.ToolStripSeparator()
@@ -36,9 +38,11 @@ Partial Class ANA
         Me.A02_07 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A02_08 = New System.Windows.Forms.ToolStripSeparator()
         Me.A02_11 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.A03 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A04 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A04_01 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A04_02 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SQLServerBağlantıAyarlarıToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.A05 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A05_01 = New System.Windows.Forms.ToolStripMenuItem()
         Me.A05_02 = New System.Windows.Forms.ToolStripMenuItem()
@@ -55,7 +59,7 @@ Partial Class ANA
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.A01, Me.A02, Me.A04, Me.A05})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.A01, Me.A02, Me.A03, Me.A04, Me.A05})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(893, 27)
@@ -64,7 +68,7 @@ Partial Class ANA
         '
         'A01
         '
-        Me.A01.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.A01_01, Me.A01_02, Me.A01_05, Me.SiteTanımlarıToolStripMenuItem, Me.A01_09})
+        Me.A01.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.A01_01, Me.A01_02, Me.A01_05, Me.SiteTanımlarıToolStripMenuItem, Me.A01_09, Me.ŞubeTanımlarıToolStripMenuItem, Me.A01_15})
         Me.A01.Font = New System.Drawing.Font("Segoe UI", 10.0!)
         Me.A01.Name = "A01"
         Me.A01.Size = New System.Drawing.Size(73, 23)
@@ -111,6 +115,19 @@ Partial Class ANA
         Me.A01_09.Size = New System.Drawing.Size(297, 54)
         Me.A01_09.Tag = "A01_09"
         Me.A01_09.Text = "Standart Adres Tanımları Yükle"
+        '
+        'ŞubeTanımlarıToolStripMenuItem
+        '
+        Me.ŞubeTanımlarıToolStripMenuItem.Name = "ŞubeTanımlarıToolStripMenuItem"
+        Me.ŞubeTanımlarıToolStripMenuItem.Size = New System.Drawing.Size(297, 54)
+        Me.ŞubeTanımlarıToolStripMenuItem.Text = "Şube Tanımları"
+        '
+        'A01_15
+        '
+        Me.A01_15.Name = "A01_15"
+        Me.A01_15.Size = New System.Drawing.Size(297, 54)
+        Me.A01_15.Tag = "A01_15"
+        Me.A01_15.Text = "Ürün İptal Nedenleri"
         '
         'A02
         '
@@ -183,9 +200,17 @@ Partial Class ANA
         Me.A02_11.Tag = "A02_11"
         Me.A02_11.Text = "Sipariş Takibi"
         '
+        'A03
+        '
+        Me.A03.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.A03.Name = "A03"
+        Me.A03.Size = New System.Drawing.Size(73, 23)
+        Me.A03.Tag = "A03"
+        Me.A03.Text = "Raporlar"
+        '
         'A04
         '
-        Me.A04.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.A04_01, Me.A04_02})
+        Me.A04.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.A04_01, Me.A04_02, Me.SQLServerBağlantıAyarlarıToolStripMenuItem})
         Me.A04.Font = New System.Drawing.Font("Segoe UI", 10.0!)
         Me.A04.Name = "A04"
         Me.A04.Size = New System.Drawing.Size(64, 23)
@@ -209,6 +234,12 @@ Partial Class ANA
         Me.A04_02.Size = New System.Drawing.Size(201, 38)
         Me.A04_02.Tag = "A04_02"
         Me.A04_02.Text = "Tabloları Güncelle"
+        '
+        'SQLServerBağlantıAyarlarıToolStripMenuItem
+        '
+        Me.SQLServerBağlantıAyarlarıToolStripMenuItem.Name = "SQLServerBağlantıAyarlarıToolStripMenuItem"
+        Me.SQLServerBağlantıAyarlarıToolStripMenuItem.Size = New System.Drawing.Size(201, 38)
+        Me.SQLServerBağlantıAyarlarıToolStripMenuItem.Text = "SQL Server Bağlantı Ayarları"
         '
         'A05
         '
@@ -406,5 +437,9 @@ Partial Class ANA
     Friend WithEvents SiteTanımlarıToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents İnternetSiparişTakibiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ŞubeTanımlarıToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents A01_15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents A03 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SQLServerBağlantıAyarlarıToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -323,6 +323,27 @@ Public Class ANA
         S_TANIM.Show()
     End Sub
 
+    Private Sub ŞubeTanımlarıToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ŞubeTanımlarıToolStripMenuItem.Click
+        Dim SUBE_T As New Sube
+        SUBE_T.ShowDialog()
+    End Sub
+
+    Private Sub A01_15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles A01_15.Click
+        Dim IPTAL_N As New Iptal_Neden
+        IPTAL_N.ShowDialog()
+    End Sub
+
+    Private Sub SQLServerBağlantıAyarlarıToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SQLServerBağlantıAyarlarıToolStripMenuItem.Click
+        Dim BAGLANTI As New A_BAGLANTI
+        BAGLANTI.ShowDialog()
+    End Sub
+
+    Private Sub A03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles A03.Click
+        Dim RAPOR As New Fr_Rapor
+        RAPOR.MdiParent = F_Ana
+        RAPOR.Show()
+    End Sub
+
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
         Dim S_TANIM As New Web_Siparis
         S_TANIM.MdiParent = F_Ana

@@ -267,8 +267,7 @@ Public Class A_BAGLANTI
         Catch ex As Exception
             ' If the old row no longer exists, for example after deleting the last one, fall back
             ' to the first row.
-            DGV1.CurrentCell = DGV1("a_kod", 0)
-            Parcala(0)
+            If DGV1.RowCount > 0 Then DGV1.CurrentCell = DGV1("a_kod", 0) : Parcala(0)
         End Try
         '
         MKUTU("Kayıt Tamamlandı.", "T", "Bilgi")

@@ -299,11 +299,11 @@ Public Class Fr_Tur2
 
     End Sub
 
-    Private Sub DGV1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DGV1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV1.XGrid_DoubleClick
         B_Duzelt.PerformClick()
     End Sub
 
-    Private Sub DGV1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DGV1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV1.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
@@ -320,7 +320,7 @@ Public Class Fr_Tur2
 
     End Sub
 
-    Private Sub DGV1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DGV1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DGV1.KeyPress
         If e.KeyChar = Chr(27) Then
             e.Handled = True
             TextBox1.Focus()

@@ -216,11 +216,11 @@ Public Class Fr_tur
         End If
     End Sub
 
-    Private Sub DGV1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DGV1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV1.XGrid_DoubleClick
         B_Duzelt.PerformClick()
     End Sub
 
-    Private Sub DGV1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DGV1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV1.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
             ' With CT_Mod 0, Enter opens the row for editing. With CT_Mod 1, Enter selects it.
@@ -229,7 +229,7 @@ Public Class Fr_tur
         End If
     End Sub
 
-    Private Sub DGV1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DGV1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DGV1.KeyPress
         If e.KeyChar = Chr(27) Then
             e.Handled = True
             TextBox1.Focus()

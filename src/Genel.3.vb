@@ -231,7 +231,7 @@ Partial Module Genel
         ' The job id joins the user code, unpadded date and time parts, and eight random
         ' characters from sifre_uret. Two jobs in the same second by the same user therefore
         ' usually differ. The date and time parts are not zero-padded, so month 3 appears as "3".
-        PKOM = KUL.KOD & "-" & Year(Now) & "-" & Month(Now) & "-" & Day(Now) & " " & Hour(Now) & ":" & Minute(Now) & ":" & Second(Now) & ":" & sifre_uret(8)
+        PKOM = KUL.KOD & "-" & Year(Now) & "-" & Month(Now) & "-" & DateAndTime.Day(Now) & " " & Hour(Now) & ":" & Minute(Now) & ":" & Second(Now) & ":" & sifre_uret(8)
         SQL = ""
         SQL = "INSERT INTO " & tfrm & "men_pserver (a_id, a_tur, a_pda, a_user, a_tarih, a_saat, a_komut, a_veri, a_durum, a_sube, a_masa)"
         SQL += " VALUES "

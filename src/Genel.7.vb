@@ -146,6 +146,19 @@ Partial Module Genel
     End Sub
 
     Public Class IZGARA2
+        ' Presets for a code and a name column (caption, field, width, max length, null text,
+        ' format, alignment), in the order X_Kolon_Ekle takes them.
+        Public T_Kod As String = "Kodu"
+        Public AD_Kod As String = "a_kod"
+        Public G_Kod As Integer = 150
+        Public WG_Kod As Integer = 10
+        Public T_Adi As String = "Adı"
+        Public AD_adi As String = "a_adi"
+        Public G_Adi As Integer = 400
+        Public WG_adi As Integer = 100
+        Public F_Kod As String = ""
+        Public CF_kod As String = ""
+        Public TR_Kod As Integer = 0
         Public Sub Kolon_Ekle(ByRef DGV As DataGridView, ByVal CT As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String, ByVal Boy As Integer, ByVal SahaBoy As Integer, ByVal Bos As String, ByVal _Format As String, ByVal Yon As Integer, ByVal TBoxSaltOku As Boolean, ByVal Goster As Boolean, ByVal FR As System.Drawing.Color, ByVal YR As System.Drawing.Color, ByVal Siralama As DataGridViewColumnSortMode, ByVal Fnt As Font)
 
             Dim style As DataGridViewCellStyle = New DataGridViewCellStyle()

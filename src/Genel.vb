@@ -344,4 +344,49 @@ SUBELI_SISTEM:
         S_SQL = S_SQL & " ) "
         SQL_KOS(S_SQL, False)
     End Sub
+
+    ''' <summary>
+    ''' The Sira-th SQL of report RaporId (0 = a_sql, 1 to 5 = a_sql1 to a_sql5) with its criteria
+    ''' (TBL_FR_RAPKR) put in: @n@ and @n-1@ take criterion n's a_deg1, @n-2@ its a_deg2, each
+    ''' written as an SQL value of the criterion's type: "Sayı" a number, "Tarih" a date, otherwise
+    ''' quoted text, which with the condition "Benzer" matches what starts with it (LIKE 'x%').
+    ''' </summary>
+    Public Function Kosul_Uret(ByVal RaporId As Long, ByVal Sira As Integer) As String
+        Dim SQL As String = ""
+        Dim T As New DataTable
+        Dim I As Integer = 0
+        Dim N As String = ""
+        Dim ALAN As String = "a_sql"
+        If Sira > 0 Then ALAN = "a_sql" & Sira
+        T = SQL_TABLO("SELECT " & ALAN & " AS a_sql FROM TBL_FR_RAPOR WHERE a_id = @p0", "T", New Object() {RaporId})
+        SQL = NULA(T, 0, "a_sql")
+        T = SQL_TABLO("SELECT a_sira, a_tur, a_kos, a_deg1, a_deg2 FROM TBL_FR_RAPKR WHERE a_id = @p0 ORDER BY a_sira", "T", New Object() {RaporId})
+        For I = 0 To T.Rows.Count - 1
+            N = NULN(T, I, "a_sira")
+            SQL = SQL.Replace("@" & N & "@", Kriter_Degeri(NULA(T, I, "a_tur"), NULA(T, I, "a_kos"), NULA(T, I, "a_deg1")))
+            SQL = SQL.Replace("@" & N & "-1@", Kriter_Degeri(NULA(T, I, "a_tur"), NULA(T, I, "a_kos"), NULA(T, I, "a_deg1")))
+            SQL = SQL.Replace("@" & N & "-2@", Kriter_Degeri(NULA(T, I, "a_tur"), NULA(T, I, "a_kos"), NULA(T, I, "a_deg2")))
+        Next
+        Return SQL
+    End Function
+
+    Private Function Kriter_Degeri(ByVal Tur As String, ByVal Kos As String, ByVal Deger As String) As String
+        If Tur = "Sayı" Then Return Trim(Str(Val(Deger)))
+        If Tur = "Tarih" Then Return "'" & Replace(TTAR.TR2UK(Deger), "'", "''") & "'"
+        If Kos = "Benzer" Then Deger = Deger & "%"
+        Return "'" & Replace(Deger, "'", "''") & "'"
+    End Function
+
+    ''' <summary>
+    ''' Puts the working company into a report's SQL: @tper@ and @tfrm@ become the period and company
+    ''' table prefixes (the reverse of Fr_Rapor's "SQL Dönüşüm"), @frmkod@ and @frmadi@ the company's
+    ''' code and name.
+    ''' </summary>
+    Public Function SQL_Donusum(ByVal SQL As String) As String
+        SQL = SQL.Replace("@tper@", KUL.tper)
+        SQL = SQL.Replace("@tfrm@", KUL.tfrm)
+        SQL = SQL.Replace("@frmkod@", Replace(KUL.FIRMA & "", "'", "''"))
+        SQL = SQL.Replace("@frmadi@", Replace(KUL.FIRAD & "", "'", "''"))
+        Return SQL
+    End Function
 End Module

@@ -194,8 +194,8 @@ Public Class Tutar_Kapat
 
         Next
 
-        D_KDVTUT = Kurus(D_KDVTUT, 2)
-        D_ISKT = Kurus(D_ISKT, 2)
+        T_KDVTUT = Kurus(T_KDVTUT, 2)
+        T_ISKT = Kurus(T_ISKT, 2)
         T_TUTAR = Kurus(T_TUTAR, 2)
 
         STR_ = ""

@@ -27,7 +27,7 @@ Partial Public Class satisH
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
 
-    Private Sub satis_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub satis_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim S As String = ""
         Dim KKK As Integer
         Dim SIRNO As String = ""

@@ -245,16 +245,20 @@ Partial Public Class satisH
         Dim ZZ As Integer = 0
         Dim SOZ As String = ""
         Dim TAB As New DataTable
+        ' Closing by items goes through tahsilat; FIS_NO is the printed bill number (0 before
+        ' Button5 prints one). The ticket is reloaded afterwards, as after Tutar_Kapat.
+        MASA_KAPA(Val(Me.SMASA.Tag), Val(Me.Button5.Tag))
+        Masa_Adisyon(Val(Me.SMASA.Tag), Val(Me.L_ANOSU.Text))
     End Sub
 
     ''' <summary>
-    ''' When the kitchen print button is visible and the bill has rows, the kitchen slip is printed
+    ''' When the kitchen print button is enabled and the bill has rows, the kitchen slip is printed
     ''' before the form closes.
     ''' </summary>
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim SOZ As String = ""
         If XGrid1.Rows.Count <> 0 Then
-            If Me.Button2.Visible = True Then
+            If Me.Button2.Enabled = True Then
                 ' The kitchen print runs before a_yildiz is cleared, so the rows still carry the
                 ' flag while printing.
                 Mutfak_Yazdir(Val(Me.SMASA.Tag), Me.SMASA.Text, Val(Me.Label2.Tag), Val(L_ANOSU.Text))

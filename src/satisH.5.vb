@@ -307,6 +307,7 @@ Partial Public Class satisH
         If ComboBox1.Text = "İkram" Then
             Label4.Text = "0"
         End If
+        If ComboBox1.Text = "Bedelsiz" Then Label4.Text = "0"
         If ComboBox1.Text = "Satış" Then
 
             Label4.Text = Label4.Tag

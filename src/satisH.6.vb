@@ -192,8 +192,8 @@ Partial Public Class satisH
                         SQL += " " & CStr(NULN(XGrid1, ORETIM_, "a_sira")) & ", "  'a_sira
                         SQL += " " & CStr(NULN(XGrid1, ORETIM_, "a_sid")) & ", "  'a_sid
                         SQL += " " & CStr(SILINECEK_MIK) & ", "  'a_mik
-                        SQL += " " & CStr(SILINECEK_MIK * BRF) & ", "  'a_brf
-                        SQL += " " & CStr(NULD(XGrid1, ORETIM_, "a_tut")) & ", "  'a_tut
+                        SQL += " " & CStr(BRF) & ", "  'a_brf
+                        SQL += " " & CStr(SILINECEK_MIK * BRF) & ", "  'a_tut
                         SQL += " '" & Replace(NULA(XGrid1, ORETIM_, "a_not"), "'", "''") & "', "  'a_not
                         SQL += " '" & TTAR.TR2UK(TTAR.TARIH()) & "', "  'a_tarih
                         SQL += " '" & TTAR.TR2UK(TTAR.TARIH()) & " " & Now.ToShortTimeString & "', "  'a_saat

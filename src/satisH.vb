@@ -280,8 +280,9 @@ Partial Public Class satisH
 
 
     Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
-        ' TX picks the box to step. Anything other than Tb_Adet steps the portion.
-        If TX.Name = "Tb_Adet" Then
+        ' TX picks the box to step. Only Tb_Porsiyon steps the portion; before either box has had
+        ' the focus, TX is Nothing and the count is stepped.
+        If TX IsNot Tb_Porsiyon Then
             Tb_Adet.Text = Val(Tb_Adet.Text) + 1
         Else
             ' Portions step by half a portion.
@@ -291,7 +292,7 @@ Partial Public Class satisH
 
 
     Private Sub PictureBox2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseDown
-        If TX.Name = "Tb_Adet" Then
+        If TX IsNot Tb_Porsiyon Then
             ' The count never drops below 1, and the portion never drops below 0.5.
             If Val(Tb_Adet.Text) > 1 Then Tb_Adet.Text = Val(Tb_Adet.Text) - 1
         Else

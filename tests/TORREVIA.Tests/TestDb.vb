@@ -1,0 +1,78 @@
+' The tests share eyaz's global state (B_SQL, KUL), so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Fresh stand-in database for a test, and the answers to the message boxes a job opens.
+''' </summary>
+Public Module TestDb
+
+    ''' <summary>
+    ''' Points eyaz at a new empty catalog in a new temporary folder (provider SQL_TUR from the
+    ''' tests' App.config), with company 001 / period 01 as the working prefixes and the program's
+    ''' culture (Turkish, "." decimal, "," group). Returns the folder.
+    ''' </summary>
+    Public Function Yeni(Optional ByVal Katalog As String = "TORREVIA") As String
+        Dim KLASOR As String = Path.Combine(Path.GetTempPath(), "torrevia-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(KLASOR)
+        eyaz.eyazdll4.SQL_TUR = System.Configuration.ConfigurationManager.AppSettings("SQL_TUR")
+        eyaz.eyazdll4.B_SQL = "Data Source=" & KLASOR & ";Initial Catalog=" & Katalog
+        eyaz.eyazdll4.KUL.tfrm = "tbl_001_"
+        eyaz.eyazdll4.KUL.tper = "tbl_001_01_"
+        Dim K As New Globalization.CultureInfo("tr-TR")
+        K.NumberFormat.NumberDecimalSeparator = "."
+        K.NumberFormat.NumberGroupSeparator = ","
+        Threading.Thread.CurrentThread.CurrentCulture = K
+        Return KLASOR
+    End Function
+
+    Private ReadOnly Cevaplar As New Queue(Of String)
+    <ThreadStatic> Private Saat As Timer
+    ''' <summary>The texts of the message boxes answered so far.</summary>
+    Public ReadOnly Mesajlar As New List(Of String)
+    ''' <summary>The texts of the message boxes that opened with no answer queued.</summary>
+    Public ReadOnly Beklenmeyen As New List(Of String)
+
+    ''' <summary>
+    ''' Queues answers: the next message boxes (eyaz.MesajKutusu) that open are answered, in
+    ''' order, by clicking the button with that caption ("Tamam", "Evet", "Hayır").
+    ''' </summary>
+    Public Sub Cevapla(ByVal ParamArray Dugmeler() As String)
+        For Each D As String In Dugmeler
+            Cevaplar.Enqueue(D)
+        Next
+        Izle()
+    End Sub
+
+    ''' <summary>Starts watching for message boxes (Cevapla does it too).</summary>
+    Public Sub Izle()
+        If Saat Is Nothing Then
+            Saat = New Timer With {.Interval = 50}
+            AddHandler Saat.Tick, AddressOf Tikla
+            Saat.Start()
+        End If
+    End Sub
+
+    Private Sub Tikla(ByVal sender As Object, ByVal e As EventArgs)
+        For Each F As Form In Application.OpenForms
+            If TypeOf F Is eyaz.MesajKutusu AndAlso F.Visible Then
+                Dim YAZI As String = "", DUGME As Button = Nothing
+                For Each C As Control In F.Controls
+                    If TypeOf C Is Label Then YAZI = C.Text
+                    If TypeOf C Is Button AndAlso Cevaplar.Count > 0 AndAlso C.Text = Cevaplar.Peek() Then DUGME = C
+                Next
+                If DUGME IsNot Nothing Then
+                    Cevaplar.Dequeue()
+                    Mesajlar.Add(YAZI)
+                    DUGME.PerformClick()
+                Else
+                    ' A box no answer was queued for is closed (answer XL_Hayir) so the test does
+                    ' not hang, and noted for the test to see.
+                    Beklenmeyen.Add(YAZI)
+                    F.Close()
+                End If
+                Return
+            End If
+        Next
+    End Sub
+
+End Module
