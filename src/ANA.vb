@@ -325,17 +325,20 @@ Public Class ANA
 
     Private Sub ŞubeTanımlarıToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ŞubeTanımlarıToolStripMenuItem.Click
         Dim SUBE_T As New Sube
-        SUBE_T.ShowDialog()
+        SUBE_T.MdiParent = F_Ana
+        SUBE_T.Show()
     End Sub
 
     Private Sub A01_15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles A01_15.Click
         Dim IPTAL_N As New Iptal_Neden
-        IPTAL_N.ShowDialog()
+        IPTAL_N.MdiParent = F_Ana
+        IPTAL_N.Show()
     End Sub
 
     Private Sub SQLServerBağlantıAyarlarıToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SQLServerBağlantıAyarlarıToolStripMenuItem.Click
         Dim BAGLANTI As New A_BAGLANTI
-        BAGLANTI.ShowDialog()
+        BAGLANTI.MdiParent = F_Ana
+        BAGLANTI.Show()
     End Sub
 
     Private Sub A03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles A03.Click

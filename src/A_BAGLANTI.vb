@@ -115,6 +115,8 @@ Public Class A_BAGLANTI
         Dim Satir As String = ""
         Dim Kayit As Long = 0
         '
+        ' A cell left in edit mode would outlive the rows removed here (Mono), so its edit is dropped first.
+        DGV1.CancelEdit()
         DGV1.RowCount = 0
 
         ' If dbcon.ini cannot be opened, DGV1 stays empty.

@@ -5,6 +5,6 @@ Public Class A_HAK
     End Sub
 
     Private Sub B_Tamam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Tamam.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

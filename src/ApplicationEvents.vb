@@ -12,6 +12,7 @@ Namespace My
             KULTUR.NumberFormat.CurrencyDecimalSeparator = "."
             KULTUR.NumberFormat.CurrencyGroupSeparator = ","
             Threading.Thread.CurrentThread.CurrentCulture = KULTUR
+            AddHandler Application.Idle, AddressOf Modal_Bitti
 
             ' With no usable profile in dbcon.ini the user makes one in A_BAGLANTI.
             If Baglanti_Kur() = False Then
@@ -30,6 +31,18 @@ Namespace My
             Db_ilkle()
             Db_Guncelle()
             Firma_Sec()
+        End Sub
+
+        ' Mono enables the forms that ShowDialog disabled only when the dialog raises FormClosed,
+        ' but the program's dialogs also end by hiding or disposing themselves. Once no modal
+        ' dialog is shown, the other forms are enabled again, as the .NET Framework does.
+        Friend Shared Sub Modal_Bitti(ByVal sender As Object, ByVal e As EventArgs)
+            For Each F As Form In Application.OpenForms
+                If F.Visible AndAlso F.Modal Then Exit Sub
+            Next
+            For Each F As Form In Application.OpenForms
+                If Not F.Enabled Then F.Enabled = True
+            Next
         End Sub
 
         ' The first profile of dbcon.ini (a name line and a connection line, each written with

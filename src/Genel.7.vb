@@ -160,6 +160,8 @@ Partial Module Genel
         Public CF_kod As String = ""
         Public TR_Kod As Integer = 0
         Public Sub Kolon_Ekle(ByRef DGV As DataGridView, ByVal CT As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String, ByVal Boy As Integer, ByVal SahaBoy As Integer, ByVal Bos As String, ByVal _Format As String, ByVal Yon As Integer, ByVal TBoxSaltOku As Boolean, ByVal Goster As Boolean, ByVal FR As System.Drawing.Color, ByVal YR As System.Drawing.Color, ByVal Siralama As DataGridViewColumnSortMode, ByVal Fnt As Font)
+            ' A width under the column's minimum (5) is raised to it, as .NET does; Mono would throw.
+            If Boy < 5 Then Boy = 5
 
             Dim style As DataGridViewCellStyle = New DataGridViewCellStyle()
             style.BackColor = FR
@@ -266,6 +268,8 @@ Partial Module Genel
 
         End Sub
         Public Sub Kolon_Ekle(ByRef DGV As DataGridView, ByVal CT As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String, ByVal Boy As Integer, ByVal Bos As String, ByVal _Format As String, ByVal Yon As Integer, ByVal TBoxSaltOku As Boolean, ByVal Goster As Boolean, ByVal FR As System.Drawing.Color, ByVal YR As System.Drawing.Color, ByVal Siralama As DataGridViewColumnSortMode, ByVal Fnt As Font)
+            ' A width under the column's minimum (5) is raised to it, as .NET does; Mono would throw.
+            If Boy < 5 Then Boy = 5
 
             Dim style As DataGridViewCellStyle = New DataGridViewCellStyle()
             style.BackColor = FR
@@ -353,6 +357,8 @@ Partial Module Genel
         ''' the grid defaults.
         ''' </summary>
         Public Sub Kolon_Ekle(ByRef DGV As DataGridView, ByVal CT As String, ByVal Sira As Integer, ByVal Baslik As String, ByVal Alan As String, ByVal Boy As Integer, ByVal Bos As String, ByVal _Format As String, ByVal Yon As Integer, ByVal TBoxSaltOku As Boolean, ByVal Goster As Boolean, ByVal FR As System.Drawing.Color, ByVal YR As System.Drawing.Color)
+            ' A width under the column's minimum (5) is raised to it, as .NET does; Mono would throw.
+            If Boy < 5 Then Boy = 5
             Dim style As DataGridViewCellStyle = New DataGridViewCellStyle()
             style.BackColor = FR
             style.ForeColor = YR

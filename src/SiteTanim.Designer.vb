@@ -236,6 +236,7 @@ Partial Class SiteTanim
         Me.Name = "SiteTanim"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Site Tanımları"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)
         Me.Panel2.ResumeLayout(False)

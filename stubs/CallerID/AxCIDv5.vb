@@ -4,8 +4,6 @@
 ' text is the caller's number. The program's listener (Dinleyici) sets the file from its settings
 ' (appSettings key CallerIdFile) and starts it, so a person or a test can ring the program by
 ' appending a line. Only the members Dinleyici uses are here.
-Imports System.ComponentModel
-Imports System.IO
 
 Namespace AxCIDV5CALLERIDLib
 
