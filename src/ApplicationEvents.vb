@@ -12,7 +12,7 @@ Namespace My
             KULTUR.NumberFormat.CurrencyDecimalSeparator = "."
             KULTUR.NumberFormat.CurrencyGroupSeparator = ","
             Threading.Thread.CurrentThread.CurrentCulture = KULTUR
-            AddHandler Application.Idle, AddressOf Modal_Bitti
+            AddHandler System.Windows.Forms.Application.Idle, AddressOf Modal_Bitti
 
             ' With no usable profile in dbcon.ini the user makes one in A_BAGLANTI.
             If Baglanti_Kur() = False Then
@@ -37,10 +37,10 @@ Namespace My
         ' but the program's dialogs also end by hiding or disposing themselves. Once no modal
         ' dialog is shown, the other forms are enabled again, as the .NET Framework does.
         Friend Shared Sub Modal_Bitti(ByVal sender As Object, ByVal e As EventArgs)
-            For Each F As Form In Application.OpenForms
+            For Each F As Form In System.Windows.Forms.Application.OpenForms
                 If F.Visible AndAlso F.Modal Then Exit Sub
             Next
-            For Each F As Form In Application.OpenForms
+            For Each F As Form In System.Windows.Forms.Application.OpenForms
                 If Not F.Enabled Then F.Enabled = True
             Next
         End Sub
