@@ -22,8 +22,41 @@ Public Module TestDb
         K.NumberFormat.NumberDecimalSeparator = "."
         K.NumberFormat.NumberGroupSeparator = ","
         Threading.Thread.CurrentThread.CurrentCulture = K
+        Cevaplar.Clear() : Mesajlar.Clear() : Beklenmeyen.Clear() : Bekleyenler.Clear()
         Return KLASOR
     End Function
+
+    ''' <summary>
+    ''' A new database with the program's tables, as ANA's "Tabloları Oluştur" then "Tabloları
+    ''' Güncelle" make them. Returns the folder.
+    ''' </summary>
+    Public Function Kur() As String
+        Dim KLASOR As String = Yeni()
+        TORREVIA.dbmodul.Db_olustur()
+        TORREVIA.dbmodul.Db_Guncelle()
+        Return KLASOR
+    End Function
+
+    Private ReadOnly Bekleyenler As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+
+    ''' <summary>
+    ''' Runs Islem once on the next form of type T that is shown (a dialog that a job opens with
+    ''' ShowDialog), as a person would fill it in and press its buttons.
+    ''' </summary>
+    Public Sub Acilinca(Of T As Form)(ByVal Islem As Action(Of T))
+        Bekleyenler.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(F) Islem(DirectCast(F, T))))
+        Izle()
+    End Sub
+
+    ''' <summary>Pumps the message loop for a while, so timers, dialogs and their answers run.</summary>
+    Public Sub Bekle(Optional ByVal Ms As Integer = 300)
+        Izle()
+        Dim SON As Date = Now.AddMilliseconds(Ms)
+        While Now < SON
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
 
     Private ReadOnly Cevaplar As New Queue(Of String)
     <ThreadStatic> Private Saat As Timer
@@ -53,6 +86,18 @@ Public Module TestDb
     End Sub
 
     Private Sub Tikla(ByVal sender As Object, ByVal e As EventArgs)
+        ' What Application.Idle does in the running program (ApplicationEvents.vb).
+        TORREVIA.My.MyApplication.Modal_Bitti(Nothing, Nothing)
+        For Each F As Form In Application.OpenForms
+            For I As Integer = 0 To Bekleyenler.Count - 1
+                If F.Visible AndAlso Bekleyenler(I).Key.IsInstanceOfType(F) Then
+                    Dim ISLEM As Action(Of Form) = Bekleyenler(I).Value
+                    Bekleyenler.RemoveAt(I)
+                    ISLEM(F)
+                    Return
+                End If
+            Next
+        Next
         For Each F As Form In Application.OpenForms
             If TypeOf F Is eyaz.MesajKutusu AndAlso F.Visible Then
                 Dim YAZI As String = "", DUGME As Button = Nothing
