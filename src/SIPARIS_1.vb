@@ -499,7 +499,7 @@ Public Class SIPARIS_1
         Button2.PerformClick()
     End Sub
 
-    Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
         Button1.PerformClick()
     End Sub
 

@@ -1,6 +1,8 @@
 Imports eyaz.eyazdll4
 
 Public Class SiparisWeb
+    ' The bill that Onayla opens for the order's lines; Mutfak_Yazdir queues its kitchen tickets.
+    Private ADISYON_NO As Long = 0
     
     Private Sub SimpleButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
         Me.Visible = False
@@ -255,8 +257,8 @@ Public Class SiparisWeb
 
         DTS = SQL_TABLO(SQLCOM, "T", False, False, False)
         If DTS.Rows.Count > 0 Then
-            ComboBox3.SelectedValue = NULD(DTS, 0, "a_sirketid")
-            ComboBox1.SelectedValue = NULD(DTS, 0, "a_subeid")
+            ComboBox3.SelectedValue = CInt(NULD(DTS, 0, "a_sirketid"))
+            ComboBox1.SelectedValue = CInt(NULD(DTS, 0, "a_subeid"))
         End If
 
         Label7.Text = NULA(DT, 0, "a_tesadres")
@@ -494,6 +496,11 @@ GIRISDEGIL:
         SQLCOM &= " WHERE(a_mid = " & Val(RS) & ")"
         DT = SQL_TABLO(SQLCOM, "V", False, False, False)
         EN = NULN(DT, 0, "EB") + 1
+        Dim FIS As New Genel.Adisyon_Fisleri
+        FIS.Kayit_Masa_Id = RS
+        FIS.Kayit_Sube_Id = Val(ComboBox1.SelectedValue)
+        FIS.Kayit_Cari_Id = CID
+        ADISYON_NO = FIS.Ekle()
         'SIPARİŞ DETAY BİLGİLERİ ALINIYOR
         SQLCOM = ""
         SQLCOM = "SELECT tbl_sipdet.a_id, "
@@ -509,10 +516,10 @@ GIRISDEGIL:
         SQLCOM &= " WHERE(tbl_sipdet.a_id = " & SIPID & ")"
         DT = SQL_TABLO_2005(ET_SQL, SQLCOM, "A", False, False, False, False)
         For i As Integer = 0 To DT.Rows.Count - 1
-            DBOYUT = Genel.MUTFAK_BUL(NULD(DT, i, "a_urunid"), ComboBox1.SelectedValue)
+            DBOYUT = Genel.MUTFAK_BUL(NULD(DT, i, "a_tsetid"), ComboBox1.SelectedValue)
             SQLCOM = ""
             SQLCOM = "INSERT INTO " & KUL.tfrm & "men_adisyon"
-            SQLCOM &= " (a_yildiz, a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid,  a_durum, a_yer, a_cid, a_subeid, a_mutfakid)"
+            SQLCOM &= " (a_yildiz, a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid,  a_durum, a_yer, a_cid, a_subeid, a_mutfakid, a_master_id)"
             SQLCOM &= " VALUES ("
             SQLCOM &= " '*', "                                                            'a_yildiz
             SQLCOM &= " " & RS & ", "                                             'a_mid
@@ -528,14 +535,14 @@ GIRISDEGIL:
             SQLCOM &= " 'İnternet Paket Adisyon',"                                                      'a_yer
             SQLCOM &= " " & CID & ", "                                                      'a_cid
             SQLCOM &= " " & ComboBox1.SelectedValue & ", "
-            SQLCOM &= " " & DBOYUT & " "
+            SQLCOM &= " " & DBOYUT & ", " & ADISYON_NO & " "
             SQLCOM &= " )"
 
             SQL_KOS(SQLCOM, False)
         Next
     End Sub
     Private Sub MutfagaYazdir(ByVal MasaTag As Long, ByVal MasaAdi As String, ByVal Cari As Long)
-        Genel.Mutfak_Yazdir(Val(MasaTag), MasaAdi, Val(Cari), 1)
+        Genel.Mutfak_Yazdir(Val(MasaTag), MasaAdi, Val(Cari), ADISYON_NO)
         Dim SQLCOM As String = ""
         SQLCOM = "UPDATE " & KUL.tfrm & "men_adisyon"
         SQLCOM &= " SET "

@@ -1,0 +1,249 @@
+Imports TORREVIA
+
+''' <summary>
+''' The report module as ANA's "Raporlar" runs it: report types and subtypes, report definitions
+''' with their SQL and criteria, showing them on the FastReport stand-in and saving their layout;
+''' then the rules that fill a report's SQL (Kosul_Uret, SQL_Donusum).
+''' </summary>
+Public Class RaporTests
+
+    ''' <summary>The open MDI child of ANA of type T (the report screens are ANA's children).</summary>
+    Private Shared Function Acik(Of T As Form)() As T
+        For Each F As Form In Genel.F_Ana.MdiChildren
+            If TypeOf F Is T AndAlso Not F.IsDisposed Then Return F
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>ANA shown and its "Raporlar" opened.</summary>
+    Private Shared Function Raporlar() As Fr_Rapor
+        Genel.F_Ana.Show()
+        Genel.F_Ana.A03.PerformClick()
+        Return Acik(Of Fr_Rapor)()
+    End Function
+
+    ''' <summary>
+    ''' A fresh database whose report folder is the test's own, with the report type "Satış" and its
+    ''' subtype "Günlük" added on their screens; Raporlar is opened again after, as its lists are
+    ''' filled on opening.
+    ''' </summary>
+    Private Shared Function Hazirla() As Fr_Rapor
+        eyaz.SQL_KOS("UPDATE men_raserver SET a_rapyol = @p0", False, New Object() {TestDb.Kur() & "\"})
+        Dim R As Fr_Rapor = Raporlar()
+        R.Button1.PerformClick()
+        Dim T As Fr_tur = Acik(Of Fr_tur)()
+        T.B_Ekle.PerformClick() : T.Tmetin2.Metin.Text = "Satış"
+        TestDb.Cevapla("Tamam") : T.B_Kaydet.PerformClick()
+        T.Dispose()
+        R.Button2.PerformClick()
+        Dim T2 As Fr_Tur2 = Acik(Of Fr_Tur2)()
+        T2.B_Ekle.PerformClick() : T2.Tmetin2.Metin.Text = "Günlük"
+        TestDb.Cevapla("Tamam") : T2.B_Kaydet.PerformClick()
+        T2.Dispose()
+        R.Dispose()
+        Return Raporlar()
+    End Function
+
+    ''' <summary>Adds a report with the given name and SQL on Raporlar's record tab; gives its id.</summary>
+    Private Shared Function Ekle(ByVal R As Fr_Rapor, ByVal Ad As String, ByVal Sql As String) As Long
+        R.B_Ekle.PerformClick()
+        R.Tmetin1.Metin.Text = Ad : R.Tmetin2.Metin.Text = Ad & ".frx" : R.TextBox2.Text = Sql
+        TestDb.Cevapla("Tamam") : R.B_Kaydet.PerformClick()
+        Assert.Equal("ESKİ KAYIT", R.L_KKON.Text)
+        Return CLng(R.L_KKON.Tag)
+    End Function
+
+    ''' <summary>Focuses the row of Raporlar's list that holds the report named Ad.</summary>
+    Private Shared Sub Sec(ByVal R As Fr_Rapor, ByVal Ad As String)
+        For Each S As DataGridViewRow In R.DGV1.Rows
+            If S.Cells("a_adi").Value.ToString() = Ad Then R.DGV1.CurrentCell = S.Cells("a_adi")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Defines the report's criteria on Fr_Kriter, opened by the record tab's "Filtre": each is
+    ''' {number, caption, type, condition, value 1, value 2}.
+    ''' </summary>
+    Private Shared Sub Kriterler(ByVal R As Fr_Rapor, ByVal ParamArray K()() As Object)
+        TestDb.Acilinca(Of Fr_Kriter)(
+            Sub(F)
+                Dim T As DataTable = F.DGV1.DataSource
+                For Each D() As Object In K
+                    Dim S As DataRow = T.NewRow()
+                    S("a_sira") = D(0) : S("a_adi") = D(1) : S("a_tur") = D(2) : S("a_kos") = D(3) : S("a_deg1") = D(4) : S("a_deg2") = D(5)
+                    T.Rows.Add(S)
+                Next
+                TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
+                F.B_Cik.PerformClick()
+            End Sub)
+        R.Button3.PerformClick()
+        TestDb.Bekle(100)
+    End Sub
+
+    Private Shared Function Satirlar(ByVal Sql As String, ByVal ParamArray P() As Object) As DataTable
+        Return eyaz.SQL_TABLO(Sql, "T", P)
+    End Function
+
+    Private Shared Function Onizleme(ByVal G As FR_Goster) As String
+        Return G.PreviewControl1.Controls(0).Text
+    End Function
+
+    Private Shared Sub Tikla(ByVal Olay As String, ByVal Kime As Object, ByVal E As EventArgs)
+        Kime.GetType().GetMethod(Olay, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {E.GetType()}, Nothing).Invoke(Kime, {E})
+    End Sub
+
+    <Fact>
+    Public Sub Report_types_and_subtypes_are_added_renamed_and_deleted()
+        Dim R As Fr_Rapor = Hazirla()
+        R.Button1.PerformClick()
+        Dim T As Fr_tur = Acik(Of Fr_tur)()
+        T.B_Bul.PerformClick()
+        ' A double click on a row opens it (the grid's handler joined).
+        Tikla("OnCellDoubleClick", T.DGV1.Izgara, New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal("Satış", T.Tmetin2.Metin.Text)
+        T.Tmetin2.Metin.Text = "Satışlar"
+        TestDb.Cevapla("Tamam") : T.B_Kaydet.PerformClick()
+        T.B_Ekle.PerformClick() : T.Tmetin2.Metin.Text = "Stok"
+        TestDb.Cevapla("Tamam") : T.B_Kaydet.PerformClick()
+        Assert.Equal(2, T.DGV1.RowCount)
+        T.DGV1.X_Secili_Satir = 1
+        TestDb.Cevapla("Evet", "Tamam") : T.B_Sil.PerformClick()
+        Assert.Equal(1, T.DGV1.RowCount)
+        T.Dispose()
+
+        ' Enter on a subtype's row opens it with its type; it is renamed.
+        R.Button2.PerformClick()
+        Dim T2 As Fr_Tur2 = Acik(Of Fr_Tur2)()
+        T2.B_Bul.PerformClick()
+        Tikla("OnKeyDown", T2.DGV1, New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Satışlar", T2.ComboBox3.Text)
+        T2.Tmetin2.Metin.Text = "Günlük Satış"
+        TestDb.Cevapla("Tamam") : T2.B_Kaydet.PerformClick()
+        T2.Dispose()
+        R.Dispose()
+
+        Dim G As DataTable = Satirlar("SELECT G1.a_id, G1.a_adi, G2.a_adi AS ALT FROM TBL_FR_GRUP1 AS G1 LEFT JOIN TBL_FR_GRUP2 AS G2 ON G2.a_a_id = G1.a_id")
+        Assert.Equal(1, G.Rows.Count)
+        Assert.Equal("Satışlar", eyaz.NULA(G, 0, "a_adi"))
+        Assert.Equal("Günlük Satış", eyaz.NULA(G, 0, "ALT"))
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
+    Public Sub Report_is_added_with_its_sql_and_changed()
+        Dim R As Fr_Rapor = Hazirla()
+        Dim ID As Long = Ekle(R, "Ürün Listesi", "SELECT a_kod, a_adi FROM @tfrm@stok")
+        Dim T As DataTable = Satirlar("SELECT a_adi, a_sinif, a_g1_id, a_g2_id, a_fadi, a_file, a_sql FROM TBL_FR_RAPOR WHERE a_id = @p0", ID)
+        Assert.Equal("Ürün Listesi|1|1|1|Ürün Listesi.frx|SELECT a_kod, a_adi FROM @tfrm@stok", String.Join("|", {eyaz.NULA(T, 0, "a_adi"), eyaz.NULA(T, 0, "a_sinif"), eyaz.NULA(T, 0, "a_g1_id"), eyaz.NULA(T, 0, "a_g2_id"), eyaz.NULA(T, 0, "a_fadi"), eyaz.NULA(T, 0, "a_sql")}))
+        Assert.StartsWith("1F8B08", eyaz.NULA(T, 0, "a_file"))
+
+        ' Back on the list, Düzelt opens it again; a new name and a second SQL are saved.
+        R.B_Cik2.PerformClick()
+        Sec(R, "Ürün Listesi") : R.B_Duzelt.PerformClick()
+        Assert.Equal("SELECT a_kod, a_adi FROM @tfrm@stok", R.TextBox2.Text)
+        R.Tmetin1.Metin.Text = "Ürünler" : R.TextBox3.Text = "SELECT COUNT(*) AS ADET FROM @tfrm@stok"
+        TestDb.Cevapla("Tamam") : R.B_Kaydet.PerformClick()
+        T = Satirlar("SELECT a_adi, a_sql, a_sql1 FROM TBL_FR_RAPOR")
+        Assert.Equal(1, T.Rows.Count)
+        Assert.Equal("Ürünler", eyaz.NULA(T, 0, "a_adi"))
+        Assert.Equal("SELECT COUNT(*) AS ADET FROM @tfrm@stok", eyaz.NULA(T, 0, "a_sql1"))
+        R.Dispose()
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
+    Public Sub Report_criteria_are_defined_and_removed()
+        Dim R As Fr_Rapor = Hazirla()
+        Dim ID As Long = Ekle(R, "Satışlar", "SELECT * FROM @tfrm@men_adisyon WHERE a_tarih BETWEEN @1-1@ AND @1-2@ AND a_sid = @2@")
+        Kriterler(R, {1, "Tarih", "Tarih", "Ayni", "01.01.2024", "31.01.2024"}, {2, "Ürün", "Sayı", "Ayni", "7", ""})
+        Dim T As DataTable = Satirlar("SELECT a_sira, a_adi, a_tur, a_kos, a_deg1, a_deg2 FROM TBL_FR_RAPKR WHERE a_id = @p0 ORDER BY a_sira", ID)
+        Assert.Equal(2, T.Rows.Count)
+        Assert.Equal("1 Tarih Tarih Ayni 01.01.2024 31.01.2024", String.Join(" ", T.Rows(0).ItemArray))
+        Assert.Equal("2 Ürün Sayı Ayni 7 ", String.Join(" ", T.Rows(1).ItemArray))
+
+        ' Opened again it lists them; the first is removed.
+        TestDb.Acilinca(Of Fr_Kriter)(
+            Sub(F)
+                Assert.Equal(2, F.DGV1.Rows.Count - 1)
+                F.DGV1.CurrentCell = F.DGV1(1, 0)
+                F.B_Sil.PerformClick()
+                TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
+                F.B_Cik.PerformClick()
+            End Sub)
+        R.Button3.PerformClick()
+        TestDb.Bekle(100)
+        T = Satirlar("SELECT a_sira, a_adi FROM TBL_FR_RAPKR")
+        Assert.Equal(1, T.Rows.Count)
+        Assert.Equal("Ürün", eyaz.NULA(T, 0, "a_adi"))
+        R.Dispose()
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
+    Public Sub Report_is_copied_with_its_criteria_and_the_copy_deleted()
+        Dim R As Fr_Rapor = Hazirla()
+        Dim ID As Long = Ekle(R, "Ürünler", "SELECT a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@")
+        Kriterler(R, {1, "Ürün Adı", "Metin", "Benzer", "", ""})
+        R.B_Cik2.PerformClick()
+        Sec(R, "Ürünler")
+        TestDb.Cevapla("Tamam") : R.Button5.PerformClick()
+        Assert.Equal(2, R.DGV1.Rows.Count)
+        Dim T As DataTable = Satirlar("SELECT R.a_id, R.a_sql, R.a_file, K.a_adi FROM TBL_FR_RAPOR AS R INNER JOIN TBL_FR_RAPKR AS K ON K.a_id = R.a_id WHERE R.a_adi = 'Kopya Ürünler'")
+        Assert.Equal(1, T.Rows.Count)
+        Assert.Equal("SELECT a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@", eyaz.NULA(T, 0, "a_sql"))
+        Assert.Equal("Ürün Adı", eyaz.NULA(T, 0, "a_adi"))
+        Assert.Equal(eyaz.NULA(Satirlar("SELECT a_file FROM TBL_FR_RAPOR WHERE a_id = @p0", ID), 0, "a_file"), eyaz.NULA(T, 0, "a_file"))
+
+        ' The copy is deleted with its criteria; the original stays.
+        Sec(R, "Kopya Ürünler")
+        TestDb.Cevapla("Evet", "Tamam") : R.B_Sil.PerformClick()
+        Assert.Equal(1, R.DGV1.Rows.Count)
+        Assert.Equal(0, Satirlar("SELECT a_id FROM TBL_FR_RAPKR WHERE a_id = @p0", eyaz.NULN(T, 0, "a_id")).Rows.Count)
+        Assert.Equal(ID, eyaz.NULN(Satirlar("SELECT R.a_id FROM TBL_FR_RAPOR AS R INNER JOIN TBL_FR_RAPKR AS K ON K.a_id = R.a_id"), 0, "a_id"))
+        R.Dispose()
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
+    Public Sub Report_shows_its_rows_and_filters_them_by_a_criterion()
+        Dim R As Fr_Rapor = Hazirla()
+        For Each U() As Object In {New Object() {1, "U1", "Çay"}, New Object() {2, "U2", "Su"}, New Object() {3, "U3", "Çorba"}}
+            eyaz.SQL_KOS("INSERT INTO tbl_001_stok (a_id, a_kod, a_adi) VALUES (@p0, @p1, @p2)", False, U)
+        Next
+        Ekle(R, "Ürünler", "SELECT a_kod, a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@ ORDER BY a_kod")
+        Kriterler(R, {1, "Ürün Adı", "Metin", "Benzer", "", ""})
+        R.Button4.PerformClick()
+        Dim G As FR_Goster = Acik(Of FR_Goster)()
+        Assert.Contains("VERI" & vbCrLf & "a_kod | a_adi" & vbCrLf & "U1 | Çay" & vbCrLf & "U2 | Su" & vbCrLf & "U3 | Çorba" & vbCrLf, Onizleme(G))
+
+        ' "Filitre": the value "Ç" keeps the rows whose name starts with it.
+        TestDb.Acilinca(Of Fr_Kriter)(
+            Sub(F)
+                F.DGV1("a_deg1", 0).Value = "Ç"
+                TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
+                F.B_Cik.PerformClick()
+            End Sub)
+        G.Button6.PerformClick()
+        Assert.Contains("VERI" & vbCrLf & "a_kod | a_adi" & vbCrLf & "U1 | Çay" & vbCrLf & "U3 | Çorba" & vbCrLf & vbCrLf, Onizleme(G))
+        G.Dispose()
+        R.Dispose()
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
+    Public Sub Sql_donusum_buttons_turn_the_real_prefixes_into_placeholders_and_back()
+        TestDb.Kur()
+        Dim R As Fr_Rapor = Raporlar()
+        R.B_Ekle.PerformClick()
+        Dim SQL As String = "SELECT S.a_adi, A.a_mik FROM tbl_001_01_satis AS A INNER JOIN tbl_001_stok AS S ON S.a_id = A.a_sid"
+        R.TextBox2.Text = SQL : R.TextBox7.Text = "SELECT * FROM tbl_001_cari"
+        R.Button7.PerformClick()
+        Assert.Equal("SELECT S.a_adi, A.a_mik FROM @tper@satis AS A INNER JOIN @tfrm@stok AS S ON S.a_id = A.a_sid", R.TextBox2.Text)
+        Assert.Equal("SELECT * FROM @tfrm@cari", R.TextBox7.Text)
+        R.Button8.PerformClick()
+        Assert.Equal(SQL, R.TextBox2.Text)
+        Assert.Equal("SELECT * FROM tbl_001_cari", R.TextBox7.Text)
+        R.Dispose()
+    End Sub
+
+End Class

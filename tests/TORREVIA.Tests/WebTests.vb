@@ -1,0 +1,280 @@
+Imports TORREVIA
+
+''' <summary>
+''' Order tracking (SIPARIS_1) and the two ways web orders come in: Web_Siparis (web_sipmas rows
+''' in the program's own database) and SiparisWeb (the web shop's database named by econ.ini).
+''' </summary>
+Public Class WebTests
+
+    ' Stock, their kitchens in branch 1, the user's branch, a neighbourhood served by branch 1 of
+    ' company 1, and a customer known by phone.
+    Private Shared Sub Tanimlar()
+        For Each S As String In {
+            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_sfiyat, a_xursur) VALUES (1, 'P01', 'Pizza', 80, 20)",
+            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_sfiyat, a_xursur) VALUES (2, 'K01', 'Kola', 7.5, 1)",
+            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_sfiyat, a_xursur) VALUES (3, 'T01', 'Tatlı', 30, 5)",
+            "INSERT INTO tbl_001_men_mutfak (a_id, a_kod, a_adi, a_yazyol, a_sube) VALUES (1, 'M1', 'Fırın', 'YAZICI1', 1)",
+            "INSERT INTO tbl_001_men_mutfak (a_id, a_kod, a_adi, a_yazyol, a_sube) VALUES (2, 'M2', 'Bar', 'YAZICI2', 1)",
+            "INSERT INTO tbl_001_men_urunmutfak (a_mid, a_sid) VALUES (1, 1)",
+            "INSERT INTO tbl_001_men_urunmutfak (a_mid, a_sid) VALUES (2, 2)",
+            "INSERT INTO tbl_user (a_id, a_kod, a_adi) VALUES (0, '0', 'Operatör')",
+            "INSERT INTO tbl_001_men_sube_user (a_sid, a_uid) VALUES (1, 0)",
+            "INSERT INTO tbl_ULKE (a_id, a_kod, a_adi) VALUES (90, 'TR', 'TÜRKİYE')",
+            "INSERT INTO tbl_il (a_id, a_adi, a_ulkeid) VALUES (34, 'İSTANBUL', 90)",
+            "INSERT INTO tbl_ilce (a_bid, a_id, a_adi) VALUES (34, 1, 'KADIKÖY')",
+            "INSERT INTO tbl_mahalle (a_id, a_adi, a_ulkeid, a_ilid, a_ilceid, a_subeid, a_sirketid) VALUES (7, 'MODA', 90, 34, 1, 1, 1)",
+            "INSERT INTO tbl_001_cari (a_id, a_kod, a_adi, a_ftel) VALUES (50, 'C50', 'Ayşe Kaya', '02163334455')"}
+            Assert.True(eyaz.SQL_KOS(S, True), S)
+        Next
+    End Sub
+
+    Private Shared Function Deger(ByVal Sql As String, Optional ByVal Baglanti As String = Nothing) As String
+        If Baglanti Is Nothing Then Return eyaz.NULA(eyaz.SQL_TABLO(Sql, "T", False, False, False), 0, "D")
+        Return eyaz.NULA(eyaz.SQL_TABLO_2005(Baglanti, Sql, "T", False, False, False, False), 0, "D")
+    End Function
+
+    ' The main window, shown as the start shows it, with the working company's prefixes in Genel
+    ' (ApplicationEvents.vb).
+    Private Shared Function Ana() As ANA
+        Genel.AFRM = eyaz.KUL.tfrm
+        Genel.APER = eyaz.KUL.tper
+        Genel.F_Ana.Show()
+        TestDb.Bekle(100)
+        Return Genel.F_Ana
+    End Function
+
+    ' Two waiting web orders (a_durum 1) as the web site writes them: Ali (new customer) with a
+    ' pizza and two colas, Ayşe (known by phone) with a pizza and a dessert no kitchen of branch 1
+    ' makes. The main window's "Web Sipariş" button opens Web_Siparis, whose timer takes them in.
+    Private Shared Function Web_Siparisleri_Al() As Web_Siparis
+        Dim BUGUN As String = eyaz.TTAR.TR2UK(eyaz.TTAR.TARIH())
+        For Each S As String In {
+            "INSERT INTO tbl_001_web_sipmas (a_tarihsaat, a_telefon, a_cari_adi, a_adres1, a_adres2, a_adres3, a_mahalle_id, a_durum) VALUES ('" & BUGUN & " 12:00:00', '05321112233', 'Ali Veli', 'Bahariye Cd. 5', 'Kat 2', '', 7, 1)",
+            "INSERT INTO tbl_001_web_sipmas (a_tarihsaat, a_telefon, a_cari_adi, a_adres1, a_adres2, a_adres3, a_mahalle_id, a_durum) VALUES ('" & BUGUN & " 12:00:00', '02163334455', 'Ayşe Kaya', 'Moda Cd. 1', '', '', 7, 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (1, 1, 1, 1, 80, 'Acısız', 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (1, 2, 2, 1, 7.5, '', 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (2, 1, 1, 0.5, 80, '', 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (2, 3, 1, 1, 30, '', 1)"}
+            Assert.True(eyaz.SQL_KOS(S, True), S)
+        Next
+        Ana().SimpleButton3.PerformClick()
+        Dim W As Web_Siparis = Application.OpenForms.OfType(Of Web_Siparis)().Last()
+        ' The importer looks every 10 s; the test need not wait that long.
+        W.Timer1.Interval = 100
+        Dim SON As Date = Now.AddSeconds(20)
+        While Deger("SELECT COUNT(*) AS D FROM tbl_001_web_sipmas WHERE a_durum = 1") <> "0" AndAlso Now < SON
+            TestDb.Bekle(100)
+        End While
+        TestDb.Bekle(300)
+        Return W
+    End Function
+
+    <Fact>
+    Public Sub Web_Siparis_takes_in_waiting_web_orders_as_bills_with_customers_and_kitchen_tickets()
+        TestDb.Kur()
+        Tanimlar()
+        Dim W As Web_Siparis = Web_Siparisleri_Al()
+        Try
+            Dim MAS As DataTable = eyaz.SQL_TABLO("SELECT a_id, a_durum, a_ads_id FROM tbl_001_web_sipmas ORDER BY a_id", "T", False, False, False)
+            Assert.Equal("2", eyaz.NULA(MAS, 0, "a_durum"))
+            Assert.Equal("2", eyaz.NULA(MAS, 1, "a_durum"))
+            Dim ADS1 As Long = eyaz.NULN(MAS, 0, "a_ads_id"), ADS2 As Long = eyaz.NULN(MAS, 1, "a_ads_id")
+            Assert.NotEqual(0L, ADS1)
+            Assert.NotEqual(ADS1, ADS2)
+            ' Ali is a new customer with a WEB: code; Ayşe is found by her phone.
+            Dim ALI As String = Deger("SELECT a_id AS D FROM tbl_001_cari WHERE a_adi = 'Ali Veli' AND a_ftel = '05321112233' AND a_kod LIKE 'WEB:%'")
+            Assert.NotEqual("", ALI)
+            Assert.Equal(ALI, Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & ADS1))
+            Assert.Equal("50", Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & ADS2))
+            Assert.Equal("2", Deger("SELECT COUNT(*) AS D FROM tbl_001_cari"))
+            ' The bills' lines, on one virtual table each; the dessert has no kitchen: marked 99, not sold.
+            Dim SAT As DataTable = eyaz.SQL_TABLO("SELECT a_master_id, a_sid, a_mik, a_tut, a_yer, a_mutfakid, a_yildiz, a_not FROM tbl_001_men_adisyon ORDER BY a_master_id, a_sira", "T", False, False, False)
+            Assert.Equal(3, SAT.Rows.Count)
+            Assert.Equal(ADS1, eyaz.NULN(SAT, 1, "a_master_id"))
+            Assert.Equal(2L, eyaz.NULN(SAT, 1, "a_sid"))
+            Assert.Equal(15.0, eyaz.NULD(SAT, 1, "a_tut"))
+            Assert.Equal(2L, eyaz.NULN(SAT, 1, "a_mutfakid"))
+            Assert.Equal("Acısız", eyaz.NULA(SAT, 0, "a_not"))
+            Assert.Equal(0.5, eyaz.NULD(SAT, 2, "a_mik"))
+            Assert.Equal("Paket Adisyon", eyaz.NULA(SAT, 2, "a_yer"))
+            Assert.Equal("", eyaz.NULA(SAT, 0, "a_yildiz"))
+            Assert.Equal("2,2,2,99", String.Join(",", eyaz.SQL_TABLO("SELECT a_durum FROM tbl_001_web_sipdet ORDER BY a_id", "T", False, False, False).Rows.Cast(Of DataRow)().Select(Function(R) R(0).ToString())))
+            ' One kitchen ticket per kitchen of each bill: Ali's to Fırın and Bar, Ayşe's to Fırın.
+            Dim FIS As DataTable = eyaz.SQL_TABLO("SELECT a_komut, a_veri, a_sube FROM tbl_001_men_pserver ORDER BY a_komut", "T", False, False, False)
+            Assert.Equal(3, FIS.Rows.Count)
+            Assert.Equal("YAZICI1,YAZICI1,YAZICI2", String.Join(",", FIS.Rows.Cast(Of DataRow)().Select(Function(R) R(0).ToString())))
+            Assert.Contains("Kola", eyaz.NULA(FIS, 2, "a_veri"))
+            Assert.Contains("Ali Veli", eyaz.NULA(FIS, 2, "a_veri"))
+            ' "Bul" lists today's web orders with their bills.
+            W.Button4.PerformClick()
+            Assert.Equal(2, W.XGrid1.Izgara.Rows.Count)
+            Assert.Empty(TestDb.Beklenmeyen)
+        Finally
+            W.Dispose()
+        End Try
+    End Sub
+
+    ' The web shop's database (stubs/WebShop/webshop.sql) as another catalog beside the program's,
+    ' with two new orders: member Ali (web products 10, 11 = local stock 1, 2) and member Can.
+    Private Shared Function Web_Magazasi(ByVal Klasor As String, <Runtime.CompilerServices.CallerFilePath> Optional ByVal Kaynak As String = "") As String
+        Dim WEB As String = "Data Source=" & Klasor & ";Initial Catalog=WebShop"
+        Assert.True(eyaz.SQL_KOS(WEB, File.ReadAllText(Path.Combine(Path.GetDirectoryName(Kaynak), "..", "..", "stubs", "WebShop", "webshop.sql"))))
+        For Each S As String In {
+            "INSERT INTO tbl_uye (a_id, a_adi, a_tsetid) VALUES (1, N'Ali Veli', 0)",
+            "INSERT INTO tbl_uye (a_id, a_adi, a_tsetid) VALUES (2, N'Can Er', 0)",
+            "INSERT INTO tbl_urun (a_id, a_kod, a_adi, a_sakdvor, a_tsetid) VALUES (10, N'W10', N'Pizza', 8, 1)",
+            "INSERT INTO tbl_urun (a_id, a_kod, a_adi, a_sakdvor, a_tsetid) VALUES (11, N'W11', N'Kola', 8, 2)",
+            "INSERT INTO tbl_urunsecenek (a_uid, a_sira, a_deger1) VALUES (10, 1, N'Büyük Boy')",
+            "INSERT INTO tbl_sipmas (a_id, a_uyeid, a_tarih, a_saat, a_tesadsoy, a_tesadres, a_tesulke, a_tesil, a_tesilce, a_testel, a_tesceptel, a_fattckno, a_aciklama, a_odenecektop, a_durum) " &
+                "VALUES (1001, 1, '20240105', '12:30:00', N'Ali Veli', N'Bahariye Cd. 5', N'TÜRKİYE', N'İSTANBUL', N'KADIKÖY', N'02161234567', N'05321234567', N'', N'Acısız', 95, N'Yeni Sipariş')",
+            "INSERT INTO tbl_sipmas (a_id, a_uyeid, a_tarih, a_saat, a_tesadsoy, a_tesadres, a_tesulke, a_tesil, a_tesilce, a_testel, a_tesceptel, a_fattckno, a_aciklama, a_odenecektop, a_durum) " &
+                "VALUES (1002, 2, '20240105', '12:40:00', N'Can Er', N'Moda Cd. 1', N'TÜRKİYE', N'İSTANBUL', N'KADIKÖY', N'', N'05330000000', N'', N'', 80, N'Yeni Sipariş')",
+            "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1001, 1, 10, 1, 80, 1)",
+            "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1001, 2, 11, 2, 7.5, NULL)",
+            "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1002, 1, 10, 1, 80, NULL)"}
+            Assert.True(eyaz.SQL_KOS(WEB, S), S)
+        Next
+        Return WEB
+    End Function
+
+    <Fact>
+    Public Sub SiparisWeb_opened_at_start_by_econ_ini_transfers_one_web_shop_order_and_cancels_the_other()
+        Dim KLASOR As String = TestDb.Kur(), ESKI As String = Environment.CurrentDirectory
+        Tanimlar()
+        Dim WEB As String = Web_Magazasi(KLASOR)
+        ' econ.ini in the working folder, each line written with the program's own Sifre_olustur.
+        File.WriteAllLines(Path.Combine(KLASOR, "econ.ini"), {KLASOR, "WebShop", "True", "sa", "gizli"}.Select(Function(L) Genel.Sifre_olustur(L)))
+        Environment.CurrentDirectory = KLASOR
+        Dim A As New ANA
+        Try
+            A.Show()
+            TestDb.Bekle(200)
+            Dim W As SiparisWeb = A.MdiChildren.OfType(Of SiparisWeb)().Single()
+            Assert.True(W.Visible)
+            Assert.Equal(2, W.DGV1.Izgara.Rows.Count)
+            ' Ali's order: its lines, with VAT, then transferred to branch Merkez and confirmed.
+            W.DGV1.X_Secili_Satir = 0
+            W.DGV1.Izgara.CurrentCell = W.DGV1.Izgara(0, 0)
+            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(W.DGV1.Izgara, {New DataGridViewCellEventArgs(0, 0)})
+            Assert.Equal(1001L, W.DGV1.X_NULN(W.DGV1.X_Secili_Satir, "a_id"))
+            Assert.Equal(2, W.DGV2.Izgara.Rows.Count)
+            Assert.Equal("Büyük Boy", W.DGV2.X_NULA(0, "a_deger1"))
+            Assert.Equal("95.00", W.Label31.Text)
+            Assert.Equal("7.04", W.Label30.Text)
+            Console.WriteLine("DEBUGT " & CType(W.ComboBox3.DataSource, DataTable).Columns("a_id").DataType.ToString() & eyaz.SQL_TABLO("SELECT a_subeid, a_sirketid FROM tbl_mahalle", "T", False, False, False).Columns(1).DataType.ToString())
+            Console.WriteLine("DEBUG1 " & W.ComboBox3.Items.Count & "/" & If(W.ComboBox3.SelectedValue, "null").ToString() & "/" & W.ComboBox3.Text & "/" & W.ComboBox1.Items.Count & "/" & W.TNsayi1.TextBox1.BorderStyle.ToString() & "/" & W.TNsayi1.TextBox1.TextAlign.ToString())
+            W.SimpleButton3.PerformClick()
+            Console.WriteLine("DEBUG2 " & W.ComboBox3.Items.Count & "/" & If(W.ComboBox3.SelectedValue, "null").ToString() & "/" & W.ComboBox3.Text & "/" & W.ComboBox1.Items.Count)
+            Assert.True(W.GroupBox1.Visible)
+            Assert.Equal("Merkez", W.ComboBox1.Text)
+            TestDb.Cevapla("Tamam")
+            W.SimpleButton5.PerformClick()
+            Assert.Equal({"Sipariş Alındı"}, TestDb.Mesajlar.ToArray())
+            Assert.Equal("Siparişler Hazırlanıyor", Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1001", WEB))
+            ' The member became a local customer, linked back in the web shop.
+            Dim CARI As String = Deger("SELECT a_id AS D FROM tbl_001_cari WHERE a_adi = 'Ali Veli' AND a_fgsm = '05321234567'")
+            Assert.NotEqual("", CARI)
+            Assert.Equal(CARI, Deger("SELECT a_tsetid AS D FROM tbl_uye WHERE a_id = 1", WEB))
+            Dim SAT As DataTable = eyaz.SQL_TABLO("SELECT a_sid, a_mik, a_tut, a_yer, a_cid, a_subeid, a_mutfakid, a_master_id FROM tbl_001_men_adisyon ORDER BY a_sira", "T", False, False, False)
+            Assert.Equal(2, SAT.Rows.Count)
+            Assert.Equal("1,2", eyaz.NULA(SAT, 0, "a_sid") & "," & eyaz.NULA(SAT, 1, "a_sid"))
+            Assert.Equal(15.0, eyaz.NULD(SAT, 1, "a_tut"))
+            Assert.Equal("İnternet Paket Adisyon", eyaz.NULA(SAT, 1, "a_yer"))
+            Assert.Equal(CARI, eyaz.NULA(SAT, 1, "a_cid"))
+            Assert.Equal("1,2", eyaz.NULA(SAT, 0, "a_mutfakid") & "," & eyaz.NULA(SAT, 1, "a_mutfakid"))
+            ' Its bill and a kitchen ticket for each kitchen.
+            Assert.Equal(CARI, Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & eyaz.NULN(SAT, 0, "a_master_id")))
+            Assert.Equal("2", Deger("SELECT COUNT(*) AS D FROM tbl_001_men_pserver"))
+            ' The list now holds Can's order alone; it is cancelled in the web shop.
+            Assert.Equal(1, W.DGV1.Izgara.Rows.Count)
+            W.DGV1.X_Secili_Satir = 0
+            TestDb.Cevapla("Evet", "Tamam")
+            W.SimpleButton4.PerformClick()
+            Assert.Equal("Sipariş İptal Edildi", TestDb.Mesajlar.Last())
+            Assert.Equal("Sipariş İptal Edildi", Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
+            Assert.Equal(0, W.DGV1.Izgara.Rows.Count)
+            Assert.Equal("2", Deger("SELECT COUNT(*) AS D FROM tbl_001_men_adisyon"))
+            Assert.Empty(TestDb.Beklenmeyen)
+        Finally
+            Environment.CurrentDirectory = ESKI
+            A.Dispose()
+            Genel.ET_SQL = ""
+        End Try
+    End Sub
+
+    ' The rows the grid of Sipariş Takibi shows, as "customer:stock" in order (bills come in the
+    ' order of their virtual table ids, which are random).
+    Private Shared Function Liste(ByVal F As SIPARIS_1) As String
+        Return String.Join(",", F.DGV1.Rows.Cast(Of DataGridViewRow)().Select(Function(R) R.Cells("a_cadi").Value & ":" & R.Cells("a_sadi").Value).OrderBy(Function(X) X))
+    End Function
+
+    <Fact>
+    Public Sub Siparis_takibi_lists_orders_by_its_filters_and_reopens_one_in_the_order_screen_to_add_an_item()
+        TestDb.Kur()
+        Tanimlar()
+        Web_Siparisleri_Al().Dispose()
+        Dim ADS1 As String = Deger("SELECT a_ads_id AS D FROM tbl_001_web_sipmas WHERE a_id = 1")
+        Dim MASA1 As String = Deger("SELECT a_mid AS D FROM tbl_001_men_adisyon WHERE a_master_id = " & ADS1)
+        Dim LISTELER As New List(Of String), EKLENEN As String = ""
+        ' Sipariş Takibi opens for the company and branch chosen first.
+        TestDb.Acilinca(Of Firma_Subesi)(Sub(F) F.B_Tamam.PerformClick())
+        TestDb.Acilinca(Of SIPARIS_1)(
+            Sub(F)
+                Try
+                    Assert.Equal("Merkez", F.S_Combo.Text)
+                    Assert.Equal("Tümü", F.M_Combo.Text)
+                    F.RB0.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    F.M_Combo.SelectedValue = 2
+                    F.Button1.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    F.M_Combo.SelectedValue = 0
+                    F.TextBox1.Text = "Ayş"
+                    F.RBA.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    F.TextBox1.Text = ""
+                    F.RadioButton1.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    F.RadioButton3.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    F.RB1.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    F.RBA.PerformClick()
+                    F.Tbtextbox1.TextBox1.Text = Now.AddDays(1).ToString("dd.MM.yyyy")
+                    F.Tbtextbox2.TextBox1.Text = Now.AddDays(2).ToString("dd.MM.yyyy")
+                    F.Button1.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    F.Tbtextbox1.TextBox1.Text = eyaz.TTAR.TARIH()
+                    F.Tbtextbox2.TextBox1.Text = eyaz.TTAR.TARIH()
+                    F.Button1.PerformClick()
+                    LISTELER.Add(Liste(F))
+                    ' Ali's order is reopened in the order screen, which shows its lines; a
+                    ' pizza is added to it.
+                    F.DGV1.CurrentCell = F.DGV1.Rows.Cast(Of DataGridViewRow)().First(Function(R) R.Cells("a_cadi").Value = "Ali Veli").Cells("a_sadi")
+                    F.Button2.PerformClick()
+                    Dim S As satisH = Application.OpenForms.OfType(Of satisH)().Single()
+                    TestDb.Bekle(200)
+                    Assert.Equal(2, S.XGrid1.Izgara.Rows.Count)
+                    S.Stok_Getir()
+                    GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.DGV2, {New DataGridViewCellEventArgs(1, 0)})
+                    S.Button1.PerformClick()
+                    EKLENEN = S.XGrid1.Izgara.Rows.Count & ":" & S.L_ANOSU.Text
+                    S.Dispose()
+                Finally
+                    F.Button9.PerformClick()
+                End Try
+            End Sub)
+        Ana().SimpleButton2.PerformClick()
+        Dim HEPSI As String = "Ali Veli:Kola,Ali Veli:Pizza,Ayşe Kaya:Pizza"
+        Assert.Equal({HEPSI, "Ali Veli:Kola", "Ayşe Kaya:Pizza", "", HEPSI, "", "", HEPSI}, LISTELER.ToArray())
+        Assert.Equal("3:" & ADS1, EKLENEN)
+        Dim YENI As DataTable = eyaz.SQL_TABLO("SELECT a_mid, a_sid, a_yer, a_master_id FROM tbl_001_men_adisyon WHERE a_sira = 3", "T", False, False, False)
+        Assert.Equal(1, YENI.Rows.Count)
+        Assert.Equal(MASA1, eyaz.NULA(YENI, 0, "a_mid"))
+        Assert.Equal("Paket Adisyon", eyaz.NULA(YENI, 0, "a_yer"))
+        Assert.Equal(ADS1, eyaz.NULA(YENI, 0, "a_master_id"))
+        Assert.Equal("tbl_001_", eyaz.KUL.tfrm)
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+End Class
