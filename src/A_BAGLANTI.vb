@@ -152,6 +152,8 @@ Public Class A_BAGLANTI
         End While
         '
         FileClose(1)
+        ' Mono puts the first cell of the added rows in edit mode, which then keeps the current row from moving.
+        DGV1.CancelEdit()
     End Sub
     Private Sub A_BAGLANTI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

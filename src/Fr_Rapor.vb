@@ -62,11 +62,11 @@ Public Class Fr_Rapor
         ' user from clicking between tabs.
         TabControl1.Tag = "1" : TabControl1.SelectedIndex = 1 : TabControl1.Tag = "0"
         L_KKON.Tag = NULN(T, 0, "a_id")
-        ComboBox6.SelectedValue = NULN(T, 0, "a_sinif")
+        ComboBox6.SelectedValue = CInt(NULN(T, 0, "a_sinif"))
         ' Setting ComboBox3 fires its SelectedIndexChanged and rebinds ComboBox4 to that type's
         ' subtypes. So a_g2_id is only applied after this line, or it would be lost.
-        ComboBox3.SelectedValue = NULN(T, 0, "a_g1_id")
-        ComboBox4.SelectedValue = NULN(T, 0, "a_g2_id")
+        ComboBox3.SelectedValue = CInt(NULN(T, 0, "a_g1_id"))
+        ComboBox4.SelectedValue = CInt(NULN(T, 0, "a_g2_id"))
         Tmetin1.Metin.Text = NULA(T, 0, "a_adi")
         Tmetin2.Metin.Text = NULA(T, 0, "a_fadi")
         TextBox2.Text = NULA(T, 0, "a_sql")

@@ -1,7 +1,7 @@
 Imports eyaz.eyazdll4
 
 Public Class SiparisWeb
-    ' The bill that Onayla opens for the order's lines; Mutfak_Yazdir queues its kitchen tickets.
+    ' The bill that SiparisleriYaz opens for the order's lines, by which Mutfak_Yazdir finds them.
     Private ADISYON_NO As Long = 0
     
     Private Sub SimpleButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
@@ -96,7 +96,7 @@ Public Class SiparisWeb
         Timer1.Interval = Val(TNsayi1.TextBox1.Text) * 60 * 1000
         Timer1.Enabled = True
 
-        TNsayi1.TextBox1.BorderStyle = 2063
+        TNsayi1.TextBox1.BorderStyle = BorderStyle.FixedSingle
         TNsayi1.TextBox1.TextAlign = HorizontalAlignment.Center
     End Sub
 
@@ -496,6 +496,7 @@ GIRISDEGIL:
         SQLCOM &= " WHERE(a_mid = " & Val(RS) & ")"
         DT = SQL_TABLO(SQLCOM, "V", False, False, False)
         EN = NULN(DT, 0, "EB") + 1
+        ' The order's lines go on a bill of their own, as the other ways of taking an order do.
         Dim FIS As New Genel.Adisyon_Fisleri
         FIS.Kayit_Masa_Id = RS
         FIS.Kayit_Sube_Id = Val(ComboBox1.SelectedValue)
@@ -519,7 +520,7 @@ GIRISDEGIL:
             DBOYUT = Genel.MUTFAK_BUL(NULD(DT, i, "a_tsetid"), ComboBox1.SelectedValue)
             SQLCOM = ""
             SQLCOM = "INSERT INTO " & KUL.tfrm & "men_adisyon"
-            SQLCOM &= " (a_yildiz, a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid,  a_durum, a_yer, a_cid, a_subeid, a_mutfakid, a_master_id)"
+            SQLCOM &= " (a_yildiz, a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid,  a_durum, a_yer, a_cid, a_subeid, a_mutfakid)"
             SQLCOM &= " VALUES ("
             SQLCOM &= " '*', "                                                            'a_yildiz
             SQLCOM &= " " & RS & ", "                                             'a_mid
@@ -535,11 +536,12 @@ GIRISDEGIL:
             SQLCOM &= " 'İnternet Paket Adisyon',"                                                      'a_yer
             SQLCOM &= " " & CID & ", "                                                      'a_cid
             SQLCOM &= " " & ComboBox1.SelectedValue & ", "
-            SQLCOM &= " " & DBOYUT & ", " & ADISYON_NO & " "
+            SQLCOM &= " " & DBOYUT & " "
             SQLCOM &= " )"
 
             SQL_KOS(SQLCOM, False)
         Next
+        SQL_KOS("UPDATE " & KUL.tfrm & "men_adisyon SET a_master_id = @p0 WHERE (a_mid = @p1) AND (a_master_id IS NULL)", False, New Object() {ADISYON_NO, RS})
     End Sub
     Private Sub MutfagaYazdir(ByVal MasaTag As Long, ByVal MasaAdi As String, ByVal Cari As Long)
         Genel.Mutfak_Yazdir(Val(MasaTag), MasaAdi, Val(Cari), ADISYON_NO)

@@ -122,11 +122,11 @@ Public Class urunler
     Private Sub DGV1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
     End Sub
 
-    Private Sub DGV1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGV1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DGV1.XGrid_DoubleClick
         Button2.PerformClick()
     End Sub
 
-    Private Sub DGV1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DGV1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV1.KeyDown
         If (e.KeyCode = System.Windows.Forms.Keys.Return) Then
             Button2.PerformClick()
             e.Handled = True

@@ -113,7 +113,7 @@ Public Class ulkeil
         Dim BID As Long = 0
         ' When the province grid is empty, -1 is used as the parent id so the query still has a
         ' number to compare.
-        If DGV1.Rows.Count <= 0 Then BID = -1 Else : BID = DGV1.Item("a_id", DGV1.CurrentCell.RowIndex).Value
+        If DGV1.Rows.Count <= 0 Then BID = -1 Else BID = DGV1.Item("a_id", DGV1.CurrentCell.RowIndex).Value
         SQL = ""
         SQL = " SELECT a_id,a_adi,a_sira"
         SQL += " FROM " & TABLO1 & ""
@@ -189,7 +189,7 @@ Public Class ulkeil
         If Val(Tmetin1.Metin.Tag) = 0 Then eyaz.eyazdll4.MKUTU("Silinmek istenilen il kaydı seçilmemiş", "T", "Dikkat!") : Exit Sub
         ' The child check takes the id from DGV1's current row, not from the Tag, so it relies on
         ' that row being the one DGV1_CellClick loaded.
-        If DGV1.Rows.Count <= 0 Then BID = -1 Else : BID = DGV1.Item("a_id", DGV1.CurrentCell.RowIndex).Value
+        If DGV1.Rows.Count <= 0 Then BID = -1 Else BID = DGV1.Item("a_id", DGV1.CurrentCell.RowIndex).Value
         SQL = ""
         SQL = " SELECT a_id,a_adi,a_sira"
         SQL += " FROM " & TABLO1 & ""

@@ -65,19 +65,28 @@ Public Class RaporTests
     ''' {number, caption, type, condition, value 1, value 2}.
     ''' </summary>
     Private Shared Sub Kriterler(ByVal R As Fr_Rapor, ByVal ParamArray K()() As Object)
-        TestDb.Acilinca(Of Fr_Kriter)(
+        Dialogda(Of Fr_Kriter)(
             Sub(F)
-                Dim T As DataTable = F.DGV1.DataSource
+                Dim T As DataTable = F.DGV1.DataSource : Console.WriteLine("DBG start " & F.DGV1.Rows.Count & " new=" & F.DGV1.NewRowIndex & " vis=" & F.Visible)
                 For Each D() As Object In K
                     Dim S As DataRow = T.NewRow()
                     S("a_sira") = D(0) : S("a_adi") = D(1) : S("a_tur") = D(2) : S("a_kos") = D(3) : S("a_deg1") = D(4) : S("a_deg2") = D(5)
-                    T.Rows.Add(S)
+                    T.Rows.Add(S) : Console.WriteLine("DBG add " & F.DGV1.Rows.Count & " " & F.DGV1.AllowUserToAddRows & " new=" & F.DGV1.NewRowIndex)
                 Next
+                Console.WriteLine("DBG grid " & F.DGV1.Rows.Count & " tbl " & T.Rows.Count)
                 TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
                 F.B_Cik.PerformClick()
             End Sub)
         R.Button3.PerformClick()
         TestDb.Bekle(100)
+    End Sub
+
+    ''' <summary>
+    ''' Runs Islem on the next dialog of type T that opens, from the dialog's own message loop, so
+    ''' that the message boxes it opens in turn are answered.
+    ''' </summary>
+    Private Shared Sub Dialogda(Of T As Form)(ByVal Islem As Action(Of T))
+        TestDb.Acilinca(Of T)(Sub(F) F.BeginInvoke(Islem, F))
     End Sub
 
     Private Shared Function Satirlar(ByVal Sql As String, ByVal ParamArray P() As Object) As DataTable
@@ -143,6 +152,7 @@ Public Class RaporTests
         Assert.Equal("SELECT a_kod, a_adi FROM @tfrm@stok", R.TextBox2.Text)
         R.Tmetin1.Metin.Text = "Ürünler" : R.TextBox3.Text = "SELECT COUNT(*) AS ADET FROM @tfrm@stok"
         TestDb.Cevapla("Tamam") : R.B_Kaydet.PerformClick()
+        Console.WriteLine("DBG " & String.Join(";", TestDb.Beklenmeyen) & " / " & String.Join(";", TestDb.Mesajlar) & " sinif=" & Convert.ToString(R.ComboBox6.SelectedValue) & " g1=" & Convert.ToString(R.ComboBox3.SelectedValue) & " g2=" & Convert.ToString(R.ComboBox4.SelectedValue))
         T = Satirlar("SELECT a_adi, a_sql, a_sql1 FROM TBL_FR_RAPOR")
         Assert.Equal(1, T.Rows.Count)
         Assert.Equal("Ürünler", eyaz.NULA(T, 0, "a_adi"))
@@ -157,12 +167,12 @@ Public Class RaporTests
         Dim ID As Long = Ekle(R, "Satışlar", "SELECT * FROM @tfrm@men_adisyon WHERE a_tarih BETWEEN @1-1@ AND @1-2@ AND a_sid = @2@")
         Kriterler(R, {1, "Tarih", "Tarih", "Ayni", "01.01.2024", "31.01.2024"}, {2, "Ürün", "Sayı", "Ayni", "7", ""})
         Dim T As DataTable = Satirlar("SELECT a_sira, a_adi, a_tur, a_kos, a_deg1, a_deg2 FROM TBL_FR_RAPKR WHERE a_id = @p0 ORDER BY a_sira", ID)
-        Assert.Equal(2, T.Rows.Count)
+        Console.WriteLine("DBG " & T.Rows.Count & " " & String.Join(";", TestDb.Mesajlar) & " | " & String.Join(";", TestDb.Beklenmeyen) & " row0=" & String.Join(",", T.Rows(0).ItemArray)) : Assert.Equal(2, T.Rows.Count)
         Assert.Equal("1 Tarih Tarih Ayni 01.01.2024 31.01.2024", String.Join(" ", T.Rows(0).ItemArray))
         Assert.Equal("2 Ürün Sayı Ayni 7 ", String.Join(" ", T.Rows(1).ItemArray))
 
         ' Opened again it lists them; the first is removed.
-        TestDb.Acilinca(Of Fr_Kriter)(
+        Dialogda(Of Fr_Kriter)(
             Sub(F)
                 Assert.Equal(2, F.DGV1.Rows.Count - 1)
                 F.DGV1.CurrentCell = F.DGV1(1, 0)
@@ -217,7 +227,7 @@ Public Class RaporTests
         Assert.Contains("VERI" & vbCrLf & "a_kod | a_adi" & vbCrLf & "U1 | Çay" & vbCrLf & "U2 | Su" & vbCrLf & "U3 | Çorba" & vbCrLf, Onizleme(G))
 
         ' "Filitre": the value "Ç" keeps the rows whose name starts with it.
-        TestDb.Acilinca(Of Fr_Kriter)(
+        Dialogda(Of Fr_Kriter)(
             Sub(F)
                 F.DGV1("a_deg1", 0).Value = "Ç"
                 TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()

@@ -1,18 +1,17 @@
-Imports TORREVIA
-
 ''' <summary>
 ''' Order tracking (SIPARIS_1) and the two ways web orders come in: Web_Siparis (web_sipmas rows
 ''' in the program's own database) and SiparisWeb (the web shop's database named by econ.ini).
 ''' </summary>
 Public Class WebTests
 
-    ' Stock, their kitchens in branch 1, the user's branch, a neighbourhood served by branch 1 of
-    ' company 1, and a customer known by phone.
+    ' Stock in one group, their kitchens in branch 1, the user's branch, a neighbourhood served by
+    ' branch 1 of company 1, and a customer known by phone.
     Private Shared Sub Tanimlar()
         For Each S As String In {
-            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_sfiyat, a_xursur) VALUES (1, 'P01', 'Pizza', 80, 20)",
-            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_sfiyat, a_xursur) VALUES (2, 'K01', 'Kola', 7.5, 1)",
-            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_sfiyat, a_xursur) VALUES (3, 'T01', 'Tatlı', 30, 5)",
+            "INSERT INTO tbl_001_stok (a_id, a_kod, a_okod, a_adi, a_grup1, a_sfiyat, a_xursur) VALUES (1, 'P01', 'P01', 'Pizza', 'Yiyecek', 80, 20)",
+            "INSERT INTO tbl_001_stok (a_id, a_kod, a_okod, a_adi, a_grup1, a_sfiyat, a_xursur) VALUES (2, 'K01', 'K01', 'Kola', 'Yiyecek', 7.5, 1)",
+            "INSERT INTO tbl_001_stok (a_id, a_kod, a_okod, a_adi, a_grup1, a_sfiyat, a_xursur) VALUES (3, 'T01', 'T01', 'Tatlı', 'Yiyecek', 30, 5)",
+            "INSERT INTO tbl_001_stoktur (a_id, a_kod, a_adi, a_kiskod, a_uyar) VALUES (1, 'G1', 'Yiyecek', '1', 'Hayır')",
             "INSERT INTO tbl_001_men_mutfak (a_id, a_kod, a_adi, a_yazyol, a_sube) VALUES (1, 'M1', 'Fırın', 'YAZICI1', 1)",
             "INSERT INTO tbl_001_men_mutfak (a_id, a_kod, a_adi, a_yazyol, a_sube) VALUES (2, 'M2', 'Bar', 'YAZICI2', 1)",
             "INSERT INTO tbl_001_men_urunmutfak (a_mid, a_sid) VALUES (1, 1)",
@@ -115,7 +114,8 @@ Public Class WebTests
     End Sub
 
     ' The web shop's database (stubs/WebShop/webshop.sql) as another catalog beside the program's,
-    ' with two new orders: member Ali (web products 10, 11 = local stock 1, 2) and member Can.
+    ' with two new orders: member Ali's (web products 10, 11 = local stock 1, 2) and member Can's
+    ' (web product 12, whose local stock 99 is not there).
     Private Shared Function Web_Magazasi(ByVal Klasor As String, <Runtime.CompilerServices.CallerFilePath> Optional ByVal Kaynak As String = "") As String
         Dim WEB As String = "Data Source=" & Klasor & ";Initial Catalog=WebShop"
         Assert.True(eyaz.SQL_KOS(WEB, File.ReadAllText(Path.Combine(Path.GetDirectoryName(Kaynak), "..", "..", "stubs", "WebShop", "webshop.sql"))))
@@ -124,6 +124,7 @@ Public Class WebTests
             "INSERT INTO tbl_uye (a_id, a_adi, a_tsetid) VALUES (2, N'Can Er', 0)",
             "INSERT INTO tbl_urun (a_id, a_kod, a_adi, a_sakdvor, a_tsetid) VALUES (10, N'W10', N'Pizza', 8, 1)",
             "INSERT INTO tbl_urun (a_id, a_kod, a_adi, a_sakdvor, a_tsetid) VALUES (11, N'W11', N'Kola', 8, 2)",
+            "INSERT INTO tbl_urun (a_id, a_kod, a_adi, a_sakdvor, a_tsetid) VALUES (12, N'W12', N'Tatlı', 8, 99)",
             "INSERT INTO tbl_urunsecenek (a_uid, a_sira, a_deger1) VALUES (10, 1, N'Büyük Boy')",
             "INSERT INTO tbl_sipmas (a_id, a_uyeid, a_tarih, a_saat, a_tesadsoy, a_tesadres, a_tesulke, a_tesil, a_tesilce, a_testel, a_tesceptel, a_fattckno, a_aciklama, a_odenecektop, a_durum) " &
                 "VALUES (1001, 1, '20240105', '12:30:00', N'Ali Veli', N'Bahariye Cd. 5', N'TÜRKİYE', N'İSTANBUL', N'KADIKÖY', N'02161234567', N'05321234567', N'', N'Acısız', 95, N'Yeni Sipariş')",
@@ -131,7 +132,7 @@ Public Class WebTests
                 "VALUES (1002, 2, '20240105', '12:40:00', N'Can Er', N'Moda Cd. 1', N'TÜRKİYE', N'İSTANBUL', N'KADIKÖY', N'', N'05330000000', N'', N'', 80, N'Yeni Sipariş')",
             "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1001, 1, 10, 1, 80, 1)",
             "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1001, 2, 11, 2, 7.5, NULL)",
-            "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1002, 1, 10, 1, 80, NULL)"}
+            "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1002, 1, 12, 1, 80, NULL)"}
             Assert.True(eyaz.SQL_KOS(WEB, S), S)
         Next
         Return WEB
@@ -151,6 +152,8 @@ Public Class WebTests
             TestDb.Bekle(200)
             Dim W As SiparisWeb = A.MdiChildren.OfType(Of SiparisWeb)().Single()
             Assert.True(W.Visible)
+            ' (The .NET Framework refuses a border style outside the enumeration, and Load stops.)
+            Assert.True([Enum].IsDefined(GetType(BorderStyle), W.TNsayi1.TextBox1.BorderStyle))
             Assert.Equal(2, W.DGV1.Izgara.Rows.Count)
             ' Ali's order: its lines, with VAT, then transferred to branch Merkez and confirmed.
             W.DGV1.X_Secili_Satir = 0
@@ -161,10 +164,7 @@ Public Class WebTests
             Assert.Equal("Büyük Boy", W.DGV2.X_NULA(0, "a_deger1"))
             Assert.Equal("95.00", W.Label31.Text)
             Assert.Equal("7.04", W.Label30.Text)
-            Console.WriteLine("DEBUGT " & CType(W.ComboBox3.DataSource, DataTable).Columns("a_id").DataType.ToString() & eyaz.SQL_TABLO("SELECT a_subeid, a_sirketid FROM tbl_mahalle", "T", False, False, False).Columns(1).DataType.ToString())
-            Console.WriteLine("DEBUG1 " & W.ComboBox3.Items.Count & "/" & If(W.ComboBox3.SelectedValue, "null").ToString() & "/" & W.ComboBox3.Text & "/" & W.ComboBox1.Items.Count & "/" & W.TNsayi1.TextBox1.BorderStyle.ToString() & "/" & W.TNsayi1.TextBox1.TextAlign.ToString())
             W.SimpleButton3.PerformClick()
-            Console.WriteLine("DEBUG2 " & W.ComboBox3.Items.Count & "/" & If(W.ComboBox3.SelectedValue, "null").ToString() & "/" & W.ComboBox3.Text & "/" & W.ComboBox1.Items.Count)
             Assert.True(W.GroupBox1.Visible)
             Assert.Equal("Merkez", W.ComboBox1.Text)
             TestDb.Cevapla("Tamam")
@@ -185,9 +185,15 @@ Public Class WebTests
             ' Its bill and a kitchen ticket for each kitchen.
             Assert.Equal(CARI, Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & eyaz.NULN(SAT, 0, "a_master_id")))
             Assert.Equal("2", Deger("SELECT COUNT(*) AS D FROM tbl_001_men_pserver"))
-            ' The list now holds Can's order alone; it is cancelled in the web shop.
+            ' The list now holds Can's order alone. Its product stands for no local stock, so it
+            ' is refused; it is cancelled in the web shop.
             Assert.Equal(1, W.DGV1.Izgara.Rows.Count)
             W.DGV1.X_Secili_Satir = 0
+            W.SimpleButton3.PerformClick()
+            TestDb.Cevapla("Tamam")
+            W.SimpleButton5.PerformClick()
+            Assert.Equal("İnternet Ürünü ile Şube Ürünleri Birbirlerini Tutmuyor.", TestDb.Mesajlar.Last())
+            Assert.Equal("Yeni Sipariş", Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
             TestDb.Cevapla("Evet", "Tamam")
             W.SimpleButton4.PerformClick()
             Assert.Equal("Sipariş İptal Edildi", TestDb.Mesajlar.Last())
@@ -197,6 +203,8 @@ Public Class WebTests
             Assert.Empty(TestDb.Beklenmeyen)
         Finally
             Environment.CurrentDirectory = ESKI
+            ' The caller-ID window that this main window took goes back to the program's own.
+            callid.TEL_YAKALA.MdiParent = Genel.F_Ana
             A.Dispose()
             Genel.ET_SQL = ""
         End Try
@@ -215,59 +223,67 @@ Public Class WebTests
         Web_Siparisleri_Al().Dispose()
         Dim ADS1 As String = Deger("SELECT a_ads_id AS D FROM tbl_001_web_sipmas WHERE a_id = 1")
         Dim MASA1 As String = Deger("SELECT a_mid AS D FROM tbl_001_men_adisyon WHERE a_master_id = " & ADS1)
-        Dim LISTELER As New List(Of String), EKLENEN As String = ""
+        ' What the screens show, gathered while Sipariş Takibi is open (its dialog ends either way).
+        Dim GORULEN As New List(Of String), HATA As Exception = Nothing
         ' Sipariş Takibi opens for the company and branch chosen first.
         TestDb.Acilinca(Of Firma_Subesi)(Sub(F) F.B_Tamam.PerformClick())
         TestDb.Acilinca(Of SIPARIS_1)(
             Sub(F)
+                Dim S As satisH = Nothing
                 Try
-                    Assert.Equal("Merkez", F.S_Combo.Text)
-                    Assert.Equal("Tümü", F.M_Combo.Text)
+                    GORULEN.Add(F.S_Combo.Text & "/" & F.M_Combo.Text)
                     F.RB0.PerformClick()
-                    LISTELER.Add(Liste(F))
+                    GORULEN.Add(Liste(F))
+                    ' Times show on a 24-hour clock, minutes before seconds.
+                    Dim SAAT As DataGridViewCell = F.DGV1.Rows(0).Cells("a_ksaat")
+                    GORULEN.Add(SAAT.FormattedValue & "=" & CDate(SAAT.Value).ToString("HH:mm:ss"))
                     F.M_Combo.SelectedValue = 2
                     F.Button1.PerformClick()
-                    LISTELER.Add(Liste(F))
+                    GORULEN.Add(Liste(F))
                     F.M_Combo.SelectedValue = 0
                     F.TextBox1.Text = "Ayş"
                     F.RBA.PerformClick()
-                    LISTELER.Add(Liste(F))
+                    GORULEN.Add(Liste(F))
                     F.TextBox1.Text = ""
                     F.RadioButton1.PerformClick()
-                    LISTELER.Add(Liste(F))
+                    GORULEN.Add(Liste(F))
                     F.RadioButton3.PerformClick()
-                    LISTELER.Add(Liste(F))
+                    GORULEN.Add(Liste(F))
                     F.RB1.PerformClick()
-                    LISTELER.Add(Liste(F))
+                    GORULEN.Add(Liste(F))
                     F.RBA.PerformClick()
                     F.Tbtextbox1.TextBox1.Text = Now.AddDays(1).ToString("dd.MM.yyyy")
                     F.Tbtextbox2.TextBox1.Text = Now.AddDays(2).ToString("dd.MM.yyyy")
                     F.Button1.PerformClick()
-                    LISTELER.Add(Liste(F))
+                    GORULEN.Add(Liste(F))
                     F.Tbtextbox1.TextBox1.Text = eyaz.TTAR.TARIH()
                     F.Tbtextbox2.TextBox1.Text = eyaz.TTAR.TARIH()
                     F.Button1.PerformClick()
-                    LISTELER.Add(Liste(F))
-                    ' Ali's order is reopened in the order screen, which shows its lines; a
-                    ' pizza is added to it.
+                    GORULEN.Add(Liste(F))
+                    ' Ali's order is reopened in the order screen, which shows its two lines; a
+                    ' pizza is picked from the product group and added to it.
                     F.DGV1.CurrentCell = F.DGV1.Rows.Cast(Of DataGridViewRow)().First(Function(R) R.Cells("a_cadi").Value = "Ali Veli").Cells("a_sadi")
                     F.Button2.PerformClick()
-                    Dim S As satisH = Application.OpenForms.OfType(Of satisH)().Single()
+                    S = Application.OpenForms.OfType(Of satisH)().First()
                     TestDb.Bekle(200)
-                    Assert.Equal(2, S.XGrid1.Izgara.Rows.Count)
-                    S.Stok_Getir()
-                    GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.DGV2, {New DataGridViewCellEventArgs(1, 0)})
+                    GORULEN.Add(S.XGrid1.Izgara.Rows.Count & ":" & S.L_ANOSU.Text)
+                    S.ListBox1.SelectedIndex = 1
+                    GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.DGV2, {New DataGridViewCellEventArgs(3, 0)})
+                    GORULEN.Add(S.Label10.Text)
                     S.Button1.PerformClick()
-                    EKLENEN = S.XGrid1.Izgara.Rows.Count & ":" & S.L_ANOSU.Text
-                    S.Dispose()
+                    GORULEN.Add(S.XGrid1.Izgara.Rows.Count & ":" & S.L_ANOSU.Text)
+                Catch ex As Exception
+                    HATA = ex
                 Finally
+                    If S IsNot Nothing Then S.Dispose()
                     F.Button9.PerformClick()
                 End Try
             End Sub)
         Ana().SimpleButton2.PerformClick()
+        Assert.Null(HATA)
         Dim HEPSI As String = "Ali Veli:Kola,Ali Veli:Pizza,Ayşe Kaya:Pizza"
-        Assert.Equal({HEPSI, "Ali Veli:Kola", "Ayşe Kaya:Pizza", "", HEPSI, "", "", HEPSI}, LISTELER.ToArray())
-        Assert.Equal("3:" & ADS1, EKLENEN)
+        Assert.Equal({"Merkez/Tümü", HEPSI, GORULEN(2).Split("="c)(1) & "=" & GORULEN(2).Split("="c)(1), "Ali Veli:Kola", "Ayşe Kaya:Pizza", "", HEPSI, "", "", HEPSI,
+                      "2:" & ADS1, "Pizza", "3:" & ADS1}, GORULEN.ToArray())
         Dim YENI As DataTable = eyaz.SQL_TABLO("SELECT a_mid, a_sid, a_yer, a_master_id FROM tbl_001_men_adisyon WHERE a_sira = 3", "T", False, False, False)
         Assert.Equal(1, YENI.Rows.Count)
         Assert.Equal(MASA1, eyaz.NULA(YENI, 0, "a_mid"))
