@@ -29,6 +29,7 @@ Partial Class Fr_Kriter
         Me.a_deg1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.a_deg2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.B_Ekle = New DevExpress.XtraEditors.SimpleButton()
         Me.B_Sil = New DevExpress.XtraEditors.SimpleButton()
         Me.B_Kaydet = New DevExpress.XtraEditors.SimpleButton()
         Me.B_Cik = New DevExpress.XtraEditors.SimpleButton()
@@ -58,6 +59,7 @@ Partial Class Fr_Kriter
         '
         'DGV1
         '
+        Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AutoGenerateColumns = False
         Me.DGV1.BackgroundColor = System.Drawing.Color.White
         Me.DGV1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.a_sira, Me.a_adi, Me.a_tur, Me.a_kos, Me.a_deg1, Me.a_deg2})
@@ -116,6 +118,7 @@ Partial Class Fr_Kriter
         '
         'Panel2
         '
+        Me.Panel2.Controls.Add(Me.B_Ekle)
         Me.Panel2.Controls.Add(Me.B_Sil)
         Me.Panel2.Controls.Add(Me.B_Kaydet)
         Me.Panel2.Controls.Add(Me.B_Cik)
@@ -125,9 +128,17 @@ Partial Class Fr_Kriter
         Me.Panel2.Size = New System.Drawing.Size(784, 42)
         Me.Panel2.TabIndex = 2
         '
+        'B_Ekle
+        '
+        Me.B_Ekle.Location = New System.Drawing.Point(6, 5)
+        Me.B_Ekle.Name = "B_Ekle"
+        Me.B_Ekle.Size = New System.Drawing.Size(90, 32)
+        Me.B_Ekle.TabIndex = 0
+        Me.B_Ekle.Text = "&Ekle"
+        '
         'B_Sil
         '
-        Me.B_Sil.Location = New System.Drawing.Point(6, 5)
+        Me.B_Sil.Location = New System.Drawing.Point(102, 5)
         Me.B_Sil.Name = "B_Sil"
         Me.B_Sil.Size = New System.Drawing.Size(90, 32)
         Me.B_Sil.TabIndex = 0
@@ -181,6 +192,7 @@ Partial Class Fr_Kriter
     Friend WithEvents a_deg1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents a_deg2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents B_Ekle As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_Sil As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_Kaydet As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents B_Cik As DevExpress.XtraEditors.SimpleButton

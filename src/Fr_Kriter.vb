@@ -15,11 +15,14 @@ Public Class Fr_Kriter
         Yukle()
     End Sub
 
-    Private Sub DGV1_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles DGV1.DefaultValuesNeeded
-        ' A new row takes the next criterion number and the plainest type and condition.
-        e.Row.Cells("a_sira").Value = DGV1.Rows.Count
-        e.Row.Cells("a_tur").Value = "Metin"
-        e.Row.Cells("a_kos").Value = "Ayni"
+    Private Sub B_Ekle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Ekle.Click
+        ' A new criterion takes the next number and the plainest type and condition.
+        Dim R As DataRow = CType(DGV1.DataSource, DataTable).NewRow()
+        R("a_sira") = DGV1.Rows.Count + 1
+        R("a_tur") = "Metin"
+        R("a_kos") = "Ayni"
+        R.Table.Rows.Add(R)
+        DGV1.CurrentCell = DGV1("a_adi", DGV1.Rows.Count - 1)
     End Sub
 
     Private Sub B_Sil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Sil.Click

@@ -42,7 +42,7 @@ Public Class AnaTests
     End Sub
 
     ' The grid row whose column Kolon shows Deger (-1 when none).
-    Friend Shared Function Satir(ByVal G As DataGridView, ByVal Kolon As String, ByVal Deger As String) As Integer
+    Private Shared Function Satir(ByVal G As DataGridView, ByVal Kolon As String, ByVal Deger As String) As Integer
         For I As Integer = 0 To G.Rows.Count - 1
             If CStr(G(Kolon, I).Value & "") = Deger Then Return I
         Next
@@ -415,7 +415,7 @@ Public Class AnaTests
                 For I As Integer = 1 To 240
                     Threading.Thread.Sleep(250)
                     KATALOG.Refresh()
-                    If KATALOG.Exists AndAlso KATALOG.Length & KATALOG.LastWriteTimeUtc.Ticks <> DURUM Then DURUM = KATALOG.Length & KATALOG.LastWriteTimeUtc.Ticks : SON = Now
+                    If KATALOG.Exists AndAlso KATALOG.Length > 0 AndAlso KATALOG.Length & KATALOG.LastWriteTimeUtc.Ticks <> DURUM Then DURUM = KATALOG.Length & KATALOG.LastWriteTimeUtc.Ticks : SON = Now
                     If DURUM <> "" AndAlso Now > SON.AddSeconds(3) Then Exit For
                 Next
                 Assert.False(C.HasExited)

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports eyaz.eyazdll4
-
 ''' <summary>
 ''' Closing a ticket from the order screen (satisH): Button3 pays an amount in Tutar_Kapat,
 ''' Button4 pays by items in tahsilat. Each test opens the order screen as ANA's "Paket Adisyon"
@@ -11,7 +8,7 @@ Public Class KapatTests
     ' The rows of a query, each as its values joined by "/", joined by "|".
     Private Shared Function Oku(ByVal Sql As String) As String
         Dim L As New List(Of String)
-        For Each R As DataRow In SQL_TABLO(Sql, "T", False, False, False).Rows
+        For Each R As DataRow In eyaz.SQL_TABLO(Sql, "T", False, False, False).Rows
             L.Add(String.Join("/", R.ItemArray.Select(Function(V) If(IsDBNull(V), "", CStr(V)))))
         Next
         Return String.Join("|", L)
@@ -22,12 +19,12 @@ Public Class KapatTests
     ' right), a cash box, two banks, the payment types, two customers and two products of the
     ' Merkez kitchen (VAT 10%).
     Private Shared Sub Kur()
-        IO.File.WriteAllText("/tmp/kt-last", TestDb.Kur())
-        Dim U As String = CStr(Val(KUL.KOD))
-        Dim F As String = KUL.tfrm
+        TestDb.Kur()
+        Dim U As String = CStr(Val(eyaz.KUL.KOD))
+        Dim F As String = eyaz.KUL.tfrm
         For Each S As String In {
             "INSERT INTO tbl_user (a_id, a_kod, a_adi, a_perid, a_depoid) VALUES (" & U & ", '" & U & "', 'Kasiyer', 0, 1)",
-            "INSERT INTO tbl_userfrm (a_userid, a_firma, a_depoid, a_kasaid, a_bankaid, a_perid) VALUES (" & U & ", " & Val(KUL.FIRMA) & ", 1, 1, 1, 0)",
+            "INSERT INTO tbl_userfrm (a_userid, a_firma, a_depoid, a_kasaid, a_bankaid, a_perid) VALUES (" & U & ", " & Val(eyaz.KUL.FIRMA) & ", 1, 1, 1, 0)",
             "INSERT INTO " & F & "men_yetki_user (a_userid, a_acikhesap) VALUES (" & U & ", 'Evet')",
             "INSERT INTO " & F & "kasa (a_id, a_kod, a_adi) VALUES (1, 'K1', 'Merkez Kasa')",
             "INSERT INTO " & F & "banka (a_id, a_kod, a_adi, a_tekor, a_takor, a_serkdv, a_hesgun) VALUES (1, 'B1', 'A Bankası', 2, 3, 0, 0)",
@@ -43,7 +40,7 @@ Public Class KapatTests
             "INSERT INTO " & F & "men_mutfak (a_id, a_kod, a_adi, a_sube) VALUES (1, 'M1', 'Mutfak', 1)",
             "INSERT INTO " & F & "men_urunmutfak (a_mid, a_sid) VALUES (1, 1)",
             "INSERT INTO " & F & "men_urunmutfak (a_mid, a_sid) VALUES (1, 2)"}
-            Assert.True(SQL_KOS(S, False), S)
+            Assert.True(eyaz.SQL_KOS(S, False), S)
         Next
     End Sub
 
@@ -69,7 +66,7 @@ Public Class KapatTests
     ' Clicks a cell as the mouse does (CurrentCell, then CellClick).
     Private Shared Sub Tikla(ByVal G As DataGridView, ByVal Kolon As String, ByVal Satir As Integer)
         G.CurrentCell = G(Kolon, Satir)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Kolon).Index, Satir)})
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Kolon).Index, Satir)})
     End Sub
 
     ' Presses Ac, a button that opens dialog T, and runs Islem on the dialog, which must leave it
@@ -102,8 +99,9 @@ Public Class KapatTests
                                                             T.TL_K1.PerformClick()
                                                             T.Button1.PerformClick()
                                                         End Sub)
-            ' The lines are closed under invoice 1, and the ticket and its table are free.
-            Assert.Equal(0, F.XGrid1.Rows.Count)
+            ' The order screen closes ("Ödeme Sonrası Pencereyi Kapat" is ticked), the lines are
+            ' closed under invoice 1, and the ticket and its table are free.
+            Assert.True(F.IsDisposed)
             Assert.Equal("1/1/1 - 1/4-Kapanan/1/110|1/2/1 - 1/4-Kapanan/1/44", Oku("SELECT a_adid, a_sira, a_adno, a_durum, a_fatid, a_tut FROM tbl_001_men_adskapat ORDER BY a_sira"))
             Assert.Equal("", Oku("SELECT a_sira FROM tbl_001_men_adisyon WHERE a_mid = " & MASA))
             Assert.Equal("1", Oku("SELECT a_durum FROM tbl_001_men_adisyonmas WHERE a_id = " & ANO))
@@ -141,10 +139,10 @@ Public Class KapatTests
                                                             T.Button3.PerformClick()
                                                             T.Button1.PerformClick()
                                                         End Sub)
-            Assert.Equal(0, F.XGrid1.Rows.Count)
+            Assert.True(F.IsDisposed)
             Assert.Equal("65/G/2/154", Oku("SELECT a_tur, a_gc, a_banka_id, a_mebla FROM tbl_001_01_nakitgc"))
             Assert.Equal("10/154|65/154", Oku("SELECT a_tur, a_mebla FROM tbl_001_01_carihar ORDER BY a_tur"))
-            Assert.Equal("1/|2/154/B", Oku("SELECT a_id, a_bakiye, a_bakiyetur FROM tbl_001_banka ORDER BY a_id").Replace("1//", "1/"))
+            Assert.Equal("1//|2/154/B", Oku("SELECT a_id, a_bakiye, a_bakiyetur FROM tbl_001_banka ORDER BY a_id"))
             Assert.Equal("0", Oku("SELECT a_bakiye FROM tbl_001_cari WHERE a_id = 1"))
             Assert.Equal("1/Banka Tahsil/2/154", Oku("SELECT a_fid, a_evrak, a_refid, a_tutar FROM tbl_001_01_faturakapat"))
             Assert.Empty(TestDb.Beklenmeyen)
@@ -164,7 +162,7 @@ Public Class KapatTests
                                                             Assert.Equal("154.00", T.LTOPLAM.Text)
                                                             T.Button1.PerformClick()
                                                         End Sub)
-            Assert.Equal(0, F.XGrid1.Rows.Count)
+            Assert.True(F.IsDisposed)
             ' The whole invoice stays on the customer: nothing is collected.
             Assert.Equal("2/154", Oku("SELECT a_cari_id, a_tuttop FROM tbl_001_01_stkcmas"))
             Assert.Equal("10/2/154", Oku("SELECT a_tur, a_cari_id, a_mebla FROM tbl_001_01_carihar"))
@@ -197,7 +195,7 @@ Public Class KapatTests
                                                             T.Button1.PerformClick()
                                                             Assert.Equal("ONAYLA_TUM", T.SON)
                                                         End Sub)
-            Assert.Equal(0, F.XGrid1.Rows.Count)
+            Assert.True(F.IsDisposed)
             Assert.Equal("154", Oku("SELECT a_tuttop FROM tbl_001_01_stkcmas"))
             Assert.Equal("29/1//54|65//1/100", Oku("SELECT a_tur, a_kasa_id, a_banka_id, a_mebla FROM tbl_001_01_nakitgc ORDER BY a_tur"))
             Assert.Equal("1/Kasa Tahsil/54|2/Banka Tahsil/100", Oku("SELECT a_sira, a_evrak, a_tutar FROM tbl_001_01_faturakapat ORDER BY a_sira"))

@@ -125,11 +125,15 @@ Public Class ParcaTests
         F.Show()
         Diyalog(Of A_STOK_BUL)(Sub() F.Button3.PerformClick(),
             Sub(A)
+                Console.Error.WriteLine("DBG in dialog")
                 TestDb.Cevapla("Tamam", "Tamam") : A.Button1.PerformClick()
+                Console.Error.WriteLine("DBG after b1")
                 Dim T As DataTable = A.DG2.DataSource
                 T.Rows(0)("a_sira") = 3 : T.Rows(2)("a_sira") = 1
                 A.Button3.PerformClick()
+                Console.Error.WriteLine("DBG after b3")
                 A.Button2.PerformClick()
+                Console.Error.WriteLine("DBG after b2")
             End Sub)
         F.Dispose()
         Dim T2 As DataTable = eyaz.SQL_TABLO("SELECT a_baslik FROM tbl_arasira WHERE a_modul = 'STOK' ORDER BY a_sira")

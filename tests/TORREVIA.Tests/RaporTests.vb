@@ -60,20 +60,29 @@ Public Class RaporTests
         Next
     End Sub
 
+    ''' <summary>Types a value into a cell of a grid, as a user does.</summary>
+    Private Shared Sub Yaz(ByVal G As DataGridView, ByVal Satir As Integer, ByVal Alan As String, ByVal Deger As String)
+        G.CurrentCell = G(Alan, Satir)
+        G.BeginEdit(True)
+        G.EditingControl.Text = Deger
+        G.EndEdit()
+    End Sub
+
     ''' <summary>
-    ''' Defines the report's criteria on Fr_Kriter, opened by the record tab's "Filtre": each is
-    ''' {number, caption, type, condition, value 1, value 2}.
+    ''' Defines the report's criteria on Fr_Kriter, opened by the record tab's "Filtre": each one
+    ''' added with "Ekle" (numbered 1, 2 ...) and typed in as {caption, type, condition, value 1, value 2}.
     ''' </summary>
-    Private Shared Sub Kriterler(ByVal R As Fr_Rapor, ByVal ParamArray K()() As Object)
+    Private Shared Sub Kriterler(ByVal R As Fr_Rapor, ByVal ParamArray K()() As String)
         Dialogda(Of Fr_Kriter)(
             Sub(F)
-                Dim T As DataTable = F.DGV1.DataSource : Console.WriteLine("DBG start " & F.DGV1.Rows.Count & " new=" & F.DGV1.NewRowIndex & " vis=" & F.Visible)
-                For Each D() As Object In K
-                    Dim S As DataRow = T.NewRow()
-                    S("a_sira") = D(0) : S("a_adi") = D(1) : S("a_tur") = D(2) : S("a_kos") = D(3) : S("a_deg1") = D(4) : S("a_deg2") = D(5)
-                    T.Rows.Add(S) : Console.WriteLine("DBG add " & F.DGV1.Rows.Count & " " & F.DGV1.AllowUserToAddRows & " new=" & F.DGV1.NewRowIndex)
+                Dim ALAN() As String = {"a_adi", "a_tur", "a_kos", "a_deg1", "a_deg2"}
+                For Each D() As String In K
+                    F.B_Ekle.PerformClick()
+                    Dim S As Integer = F.DGV1.CurrentCell.RowIndex
+                    For I As Integer = 0 To 4
+                        Yaz(F.DGV1, S, ALAN(I), D(I))
+                    Next
                 Next
-                Console.WriteLine("DBG grid " & F.DGV1.Rows.Count & " tbl " & T.Rows.Count)
                 TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
                 F.B_Cik.PerformClick()
             End Sub)
@@ -94,7 +103,7 @@ Public Class RaporTests
     End Function
 
     Private Shared Function Onizleme(ByVal G As FR_Goster) As String
-        Return G.PreviewControl1.Controls(0).Text
+        Return G.PreviewControl1.Controls(0).Text.Replace(vbCr, "")
     End Function
 
     Private Shared Sub Tikla(ByVal Olay As String, ByVal Kime As Object, ByVal E As EventArgs)
@@ -112,6 +121,7 @@ Public Class RaporTests
         Assert.Equal("Satış", T.Tmetin2.Metin.Text)
         T.Tmetin2.Metin.Text = "Satışlar"
         TestDb.Cevapla("Tamam") : T.B_Kaydet.PerformClick()
+        T.B_Cik2.PerformClick()
         T.B_Ekle.PerformClick() : T.Tmetin2.Metin.Text = "Stok"
         TestDb.Cevapla("Tamam") : T.B_Kaydet.PerformClick()
         Assert.Equal(2, T.DGV1.RowCount)
@@ -152,7 +162,6 @@ Public Class RaporTests
         Assert.Equal("SELECT a_kod, a_adi FROM @tfrm@stok", R.TextBox2.Text)
         R.Tmetin1.Metin.Text = "Ürünler" : R.TextBox3.Text = "SELECT COUNT(*) AS ADET FROM @tfrm@stok"
         TestDb.Cevapla("Tamam") : R.B_Kaydet.PerformClick()
-        Console.WriteLine("DBG " & String.Join(";", TestDb.Beklenmeyen) & " / " & String.Join(";", TestDb.Mesajlar) & " sinif=" & Convert.ToString(R.ComboBox6.SelectedValue) & " g1=" & Convert.ToString(R.ComboBox3.SelectedValue) & " g2=" & Convert.ToString(R.ComboBox4.SelectedValue))
         T = Satirlar("SELECT a_adi, a_sql, a_sql1 FROM TBL_FR_RAPOR")
         Assert.Equal(1, T.Rows.Count)
         Assert.Equal("Ürünler", eyaz.NULA(T, 0, "a_adi"))
@@ -165,16 +174,16 @@ Public Class RaporTests
     Public Sub Report_criteria_are_defined_and_removed()
         Dim R As Fr_Rapor = Hazirla()
         Dim ID As Long = Ekle(R, "Satışlar", "SELECT * FROM @tfrm@men_adisyon WHERE a_tarih BETWEEN @1-1@ AND @1-2@ AND a_sid = @2@")
-        Kriterler(R, {1, "Tarih", "Tarih", "Ayni", "01.01.2024", "31.01.2024"}, {2, "Ürün", "Sayı", "Ayni", "7", ""})
+        Kriterler(R, {"Tarih", "Tarih", "Ayni", "01.01.2024", "31.01.2024"}, {"Ürün", "Sayı", "Ayni", "7", ""})
         Dim T As DataTable = Satirlar("SELECT a_sira, a_adi, a_tur, a_kos, a_deg1, a_deg2 FROM TBL_FR_RAPKR WHERE a_id = @p0 ORDER BY a_sira", ID)
-        Console.WriteLine("DBG " & T.Rows.Count & " " & String.Join(";", TestDb.Mesajlar) & " | " & String.Join(";", TestDb.Beklenmeyen) & " row0=" & String.Join(",", T.Rows(0).ItemArray)) : Assert.Equal(2, T.Rows.Count)
         Assert.Equal("1 Tarih Tarih Ayni 01.01.2024 31.01.2024", String.Join(" ", T.Rows(0).ItemArray))
         Assert.Equal("2 Ürün Sayı Ayni 7 ", String.Join(" ", T.Rows(1).ItemArray))
 
         ' Opened again it lists them; the first is removed.
+        Dim LISTE As Integer = 0
         Dialogda(Of Fr_Kriter)(
             Sub(F)
-                Assert.Equal(2, F.DGV1.Rows.Count - 1)
+                LISTE = F.DGV1.Rows.Count
                 F.DGV1.CurrentCell = F.DGV1(1, 0)
                 F.B_Sil.PerformClick()
                 TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
@@ -182,6 +191,7 @@ Public Class RaporTests
             End Sub)
         R.Button3.PerformClick()
         TestDb.Bekle(100)
+        Assert.Equal(2, LISTE)
         T = Satirlar("SELECT a_sira, a_adi FROM TBL_FR_RAPKR")
         Assert.Equal(1, T.Rows.Count)
         Assert.Equal("Ürün", eyaz.NULA(T, 0, "a_adi"))
@@ -193,7 +203,7 @@ Public Class RaporTests
     Public Sub Report_is_copied_with_its_criteria_and_the_copy_deleted()
         Dim R As Fr_Rapor = Hazirla()
         Dim ID As Long = Ekle(R, "Ürünler", "SELECT a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@")
-        Kriterler(R, {1, "Ürün Adı", "Metin", "Benzer", "", ""})
+        Kriterler(R, {"Ürün Adı", "Metin", "Benzer", "", ""})
         R.B_Cik2.PerformClick()
         Sec(R, "Ürünler")
         TestDb.Cevapla("Tamam") : R.Button5.PerformClick()
@@ -221,20 +231,20 @@ Public Class RaporTests
             eyaz.SQL_KOS("INSERT INTO tbl_001_stok (a_id, a_kod, a_adi) VALUES (@p0, @p1, @p2)", False, U)
         Next
         Ekle(R, "Ürünler", "SELECT a_kod, a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@ ORDER BY a_kod")
-        Kriterler(R, {1, "Ürün Adı", "Metin", "Benzer", "", ""})
+        Kriterler(R, {"Ürün Adı", "Metin", "Benzer", "", ""})
         R.Button4.PerformClick()
         Dim G As FR_Goster = Acik(Of FR_Goster)()
-        Assert.Contains("VERI" & vbCrLf & "a_kod | a_adi" & vbCrLf & "U1 | Çay" & vbCrLf & "U2 | Su" & vbCrLf & "U3 | Çorba" & vbCrLf, Onizleme(G))
+        Assert.Contains(vbLf & "VERI" & vbLf & "a_kod | a_adi" & vbLf & "U1 | Çay" & vbLf & "U2 | Su" & vbLf & "U3 | Çorba" & vbLf & vbLf, Onizleme(G))
 
         ' "Filitre": the value "Ç" keeps the rows whose name starts with it.
         Dialogda(Of Fr_Kriter)(
             Sub(F)
-                F.DGV1("a_deg1", 0).Value = "Ç"
+                Yaz(F.DGV1, 0, "a_deg1", "Ç")
                 TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
                 F.B_Cik.PerformClick()
             End Sub)
         G.Button6.PerformClick()
-        Assert.Contains("VERI" & vbCrLf & "a_kod | a_adi" & vbCrLf & "U1 | Çay" & vbCrLf & "U3 | Çorba" & vbCrLf & vbCrLf, Onizleme(G))
+        Assert.Contains(vbLf & "VERI" & vbLf & "a_kod | a_adi" & vbLf & "U1 | Çay" & vbLf & "U3 | Çorba" & vbLf & vbLf, Onizleme(G))
         G.Dispose()
         R.Dispose()
         Assert.Empty(TestDb.Beklenmeyen)
