@@ -34,14 +34,16 @@ Namespace My
         End Sub
 
         ' Mono enables the forms that ShowDialog disabled only when the dialog raises FormClosed,
-        ' but the program's dialogs also end by hiding or disposing themselves. Once no modal
-        ' dialog is shown, the other forms are enabled again, as the .NET Framework does.
+        ' but the program's dialogs also end by hiding or disposing themselves. Once such a dialog
+        ' is gone, the dialog shown last (or, with none, every form) is enabled again, as the .NET
+        ' Framework does.
         Friend Shared Sub Modal_Bitti(ByVal sender As Object, ByVal e As EventArgs)
+            Dim UST As Form = Nothing
             For Each F As Form In System.Windows.Forms.Application.OpenForms
-                If F.Visible AndAlso F.Modal Then Exit Sub
+                If F.Visible AndAlso F.Modal Then UST = F
             Next
             For Each F As Form In System.Windows.Forms.Application.OpenForms
-                If Not F.Enabled Then F.Enabled = True
+                If (UST Is Nothing OrElse F Is UST) AndAlso Not F.Enabled Then F.Enabled = True
             Next
         End Sub
 

@@ -27,7 +27,7 @@ Public Class Fr_Kriter
 
     Private Sub B_Sil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Sil.Click
         If DGV1.CurrentRow Is Nothing OrElse DGV1.CurrentRow.IsNewRow Then Exit Sub
-        DGV1.Rows.Remove(DGV1.CurrentRow)
+        CType(DGV1.CurrentRow.DataBoundItem, DataRowView).Delete()
     End Sub
 
     ''' <summary>

@@ -1917,7 +1917,8 @@ Module dbmodul
         SQL += " [a_taksay]   [int] NULL ,"
         SQL += " [a_dkatur]   [int] NULL ,"
         SQL += " [a_dkayer]   [int] NULL ,"
-        SQL += " [a_dtaksay]  [int] NULL"
+        SQL += " [a_dtaksay]  [int] NULL ,"
+        SQL += " [a_komtut]   [float] NULL"
         SQL += " )  ON [PRIMARY]"
         eyaz.SQL_KOS(SQL, False)
         '******************************************************************

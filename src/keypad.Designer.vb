@@ -49,7 +49,6 @@ Partial Class keypad
         Me.Kapat_Link.TabIndex = 0
         Me.Kapat_Link.TabStop = True
         Me.Kapat_Link.Text = "Kapat"
-        Me.Kapat_Link.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Kapat_Link.Visible = False
         '
         'Button7

@@ -15,6 +15,15 @@ Namespace FastReport.Preview
 End Namespace
 
 Namespace FastReport.Design.StandardDesigner
+    ''' <summary>The window Report.Design opens: the designer on the report.</summary>
+    Public Class DesignerWindow
+        Inherits Form
+        Public ReadOnly Designer As New DesignerControl With {.Dock = DockStyle.Fill}
+        Public Sub New()
+            Controls.Add(Designer)
+        End Sub
+    End Class
+
     ''' <summary>Edits the report file's XML; Kaydet writes it back to the file.</summary>
     Public Class DesignerControl
         Inherits UserControl

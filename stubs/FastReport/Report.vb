@@ -82,8 +82,8 @@ Namespace FastReport
 
         ''' <summary>Opens the designer on this report and returns when it is closed.</summary>
         Public Sub Design()
-            Using F As New Form With {.Text = Name, .Size = New Size(800, 600)}
-                F.Controls.Add(New FastReport.Design.StandardDesigner.DesignerControl With {.Dock = DockStyle.Fill, .Report = Me})
+            Using F As New FastReport.Design.StandardDesigner.DesignerWindow With {.Text = Name, .Size = New Size(800, 600)}
+                F.Designer.Report = Me
                 F.ShowDialog()
             End Using
         End Sub

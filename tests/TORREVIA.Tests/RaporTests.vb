@@ -44,10 +44,14 @@ Public Class RaporTests
         Return Raporlar()
     End Function
 
-    ''' <summary>Adds a report with the given name and SQL on Raporlar's record tab; gives its id.</summary>
-    Private Shared Function Ekle(ByVal R As Fr_Rapor, ByVal Ad As String, ByVal Sql As String) As Long
+    ''' <summary>Adds a report with the given name and SQL texts on Raporlar's record tab; gives its id.</summary>
+    Private Shared Function Ekle(ByVal R As Fr_Rapor, ByVal Ad As String, ByVal ParamArray Sql() As String) As Long
         R.B_Ekle.PerformClick()
-        R.Tmetin1.Metin.Text = Ad : R.Tmetin2.Metin.Text = Ad & ".frx" : R.TextBox2.Text = Sql
+        R.Tmetin1.Metin.Text = Ad : R.Tmetin2.Metin.Text = Ad & ".frx"
+        Dim KUTU() As TextBox = {R.TextBox2, R.TextBox3, R.TextBox4, R.TextBox5, R.TextBox6, R.TextBox7}
+        For I As Integer = 0 To Sql.Length - 1
+            KUTU(I).Text = Sql(I)
+        Next
         TestDb.Cevapla("Tamam") : R.B_Kaydet.PerformClick()
         Assert.Equal("ESKİ KAYIT", R.L_KKON.Text)
         Return CLng(R.L_KKON.Tag)
@@ -264,6 +268,84 @@ Public Class RaporTests
         Assert.Equal(SQL, R.TextBox2.Text)
         Assert.Equal("SELECT * FROM tbl_001_cari", R.TextBox7.Text)
         R.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Report_layout_is_designed_saved_to_the_database_and_shown_again()
+        Dim R As Fr_Rapor = Hazirla()
+        Dim ID As Long = Ekle(R, "Ürünler", "SELECT a_kod FROM @tfrm@stok")
+        R.Button4.PerformClick()
+        Dim G As FR_Goster = Acik(Of FR_Goster)()
+        ' "Tasarla": the layout gets a name in the designer, which saves it to its file.
+        Dialogda(Of FastReport.Design.StandardDesigner.DesignerWindow)(
+            Sub(D)
+                For Each C As Control In D.Designer.Controls
+                    If TypeOf C Is TextBox Then C.Text = C.Text.Replace("<Report ", "<Report ReportInfo.Name=""Ürün Listesi"" ")
+                Next
+                For Each C As Control In D.Designer.Controls
+                    If TypeOf C Is Button Then CType(C, Button).PerformClick()
+                Next
+                D.Close()
+            End Sub)
+        G.Button3.PerformClick()
+        Assert.StartsWith("Ürün Listesi" & vbLf, Onizleme(G))
+        TestDb.Cevapla("Tamam") : G.Button5.PerformClick()
+        G.Dispose()
+
+        ' Shown again from the list, the layout comes from the database.
+        R.B_Cik2.PerformClick()
+        Sec(R, "Ürünler") : R.B_Sec.PerformClick()
+        G = Acik(Of FR_Goster)()
+        Assert.StartsWith("Ürün Listesi" & vbLf, Onizleme(G))
+        G.Dispose()
+        R.Dispose()
+        Assert.Equal("Rapor Veri Tabanına Kaydedildi.", TestDb.Mesajlar(TestDb.Mesajlar.Count - 1))
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
+    Public Sub Report_is_not_saved_without_its_fields_nor_shown_or_filtered_unsaved()
+        Dim R As Fr_Rapor = Hazirla()
+        Ekle(R, "Ürünler", "SELECT a_kod FROM @tfrm@stok")
+        TestDb.Mesajlar.Clear() : R.B_Cik2.PerformClick()
+        R.B_Ekle.PerformClick()
+        TestDb.Cevapla("Tamam", "Tamam", "Tamam", "Tamam", "Tamam")
+        R.B_Kaydet.PerformClick()
+        R.Tmetin1.Metin.Text = "Ürünler" : R.Tmetin2.Metin.Text = "U.frx"
+        R.B_Kaydet.PerformClick()
+        R.TextBox2.Text = "SELECT 1"
+        R.B_Kaydet.PerformClick()
+        R.Button3.PerformClick()
+        R.Button4.PerformClick()
+        Assert.Equal({"Rapor Adı boş bırakılamaz.", "Rapor SQL Cümlesi boş bırakılamaz.", "Ürünler kaydı zaten var. Lütfen değiştiriniz.", "Henüz kaydedilmemiş rapora filtre oluşturulamaz.", "Henüz kaydedilmemiş rapor gösterilemez."}, TestDb.Mesajlar.ToArray())
+        Assert.Equal(1, Satirlar("SELECT a_id FROM TBL_FR_RAPOR").Rows.Count)
+        Assert.Null(Acik(Of FR_Goster)())
+        R.Dispose()
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
+    Public Sub Kosul_Uret_writes_each_criterion_as_an_sql_value_of_its_type()
+        Dim R As Fr_Rapor = Hazirla()
+        Dim ID As Long = Ekle(R, "Kriterler", "a = @1@ AND b LIKE @2@ AND c = @3@ AND d BETWEEN @4-1@ AND @4-2@ AND e = @4@", "", "", "x = @3@")
+        Kriterler(R, {"Müşteri", "Metin", "Ayni", "Ali'nin", ""}, {"Ürün", "Metin", "Benzer", "Ça", ""}, {"Tutar", "Sayı", "Ayni", "12.50", ""}, {"Tarih", "Tarih", "Ayni", "01.02.2024", "29.02.2024"})
+        R.Dispose()
+        Assert.Equal("a = 'Ali''nin' AND b LIKE 'Ça%' AND c = 12.5 AND d BETWEEN '20240201' AND '20240229' AND e = '20240201'", Genel.Kosul_Uret(ID, 0))
+        Assert.Equal("x = 12.5", Genel.Kosul_Uret(ID, 3))
+        Assert.Equal("", Genel.Kosul_Uret(ID, 1))
+    End Sub
+
+    <Fact>
+    Public Sub Sql_Donusum_puts_the_working_company_into_a_reports_sql()
+        TestDb.Yeni()
+        Dim ESKI() As String = {eyaz.KUL.FIRMA, eyaz.KUL.FIRAD}
+        eyaz.KUL.FIRMA = "1" : eyaz.KUL.FIRAD = "Ali'nin Yeri"
+        Try
+            Assert.Equal("SELECT 1 AS KOD, 'Ali''nin Yeri' AS FIRMA, A.a_mik FROM tbl_001_01_satis AS A INNER JOIN tbl_001_stok AS S ON S.a_id = A.a_sid",
+                         Genel.SQL_Donusum("SELECT @frmkod@ AS KOD, '@frmadi@' AS FIRMA, A.a_mik FROM @tper@satis AS A INNER JOIN @tfrm@stok AS S ON S.a_id = A.a_sid"))
+        Finally
+            eyaz.KUL.FIRMA = ESKI(0) : eyaz.KUL.FIRAD = ESKI(1)
+        End Try
     End Sub
 
 End Class
