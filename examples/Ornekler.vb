@@ -147,11 +147,12 @@ Public Class Pencere
     End Sub
 
     ' The reports of class 1 for stock card 1; the preview opens in the program's main window.
+    ' (Not as a modal dialog: Mono disables that window meanwhile, and the preview would not load.)
     Private Sub Rapor_Secimi()
         Genel.F_Ana.Show()
         Dim F As New Fr_rapor_Sec
         F.X_SINIF = 1 : F.X_Id = 1
-        F.ShowDialog()
+        F.Show()
     End Sub
 
     ' The areas of branch 1; choosing one names it in the title.
@@ -185,9 +186,10 @@ Public Class Pencere
         Barindir(X, "Masa").Show()
     End Sub
 
-    ' The four stock group levels; the chosen groups are named in the title.
+    ' The four stock group levels, each listing the groups under the one chosen above it; the
+    ' chosen groups are named in the title.
     Private Sub Gruplar()
-        Dim G As New SGruplar
+        Dim G As New SGruplar With {.Birlikte = False}
         Dim F As Form = Barindir(G, "Stok grupları")
         For Each C As ComboBox In {G.G1, G.G2, G.G3, G.G4}
             AddHandler C.SelectedIndexChanged, Sub() F.Text = G.G1.Text & " / " & G.G2.Text & " / " & G.G3.Text & " / " & G.G4.Text

@@ -589,6 +589,9 @@ Public Class STOK_Y_0
         ComboBox6.Items.Add("Küçük")
         ' Setting Text on a DropDownList selects an item only if an entry with exactly that text
         ' exists. "Adı" therefore takes effect only if tbl_arasira has that heading.
+        ' Each list starts on its empty item: STOK_ARA reads GetItemText(SelectedItem), which Mono
+        ' cannot give for no selection.
+        ComboBox1.SelectedIndex = 0 : ComboBox2.SelectedIndex = 0 : ComboBox3.SelectedIndex = 0 : ComboBox5.SelectedIndex = 0 : ComboBox6.SelectedIndex = 0
         If ALAN = "" Then
             ComboBox1.Text = "Adı"
         Else

@@ -49,17 +49,22 @@ Public Class ParcaTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Runs Islem on the dialog of type T that Ac opens, and rethrows what failed in it.</summary>
+    ''' <summary>
+    ''' Runs Islem on the dialog of type T that Ac opens, and rethrows what failed in it. Islem runs
+    ''' from the dialog's message loop, not in TestDb's timer tick (Mono fires no tick while one
+    ''' runs), so the message boxes it opens get their answers.
+    ''' </summary>
     Private Shared Sub Diyalog(Of T As Form)(ByVal Ac As Action, ByVal Islem As Action(Of T))
         Dim HATA As Exception = Nothing
-        TestDb.Acilinca(Of T)(Sub(F)
-                                  Try
-                                      Islem(F)
-                                  Catch ex As Exception
-                                      HATA = ex
-                                      F.Dispose()
-                                  End Try
-                              End Sub)
+        TestDb.Acilinca(Of T)(Sub(F) F.BeginInvoke(New Action(
+                                  Sub()
+                                      Try
+                                          Islem(F)
+                                      Catch ex As Exception
+                                          HATA = ex
+                                          F.Dispose()
+                                      End Try
+                                  End Sub)))
         Ac()
         TestDb.Bekle()
         If HATA IsNot Nothing Then Throw New Exception("In " & GetType(T).Name, HATA)
@@ -119,21 +124,37 @@ Public Class ParcaTests
     End Sub
 
     <Fact>
+    Public Sub Stock_list_column_layout_is_saved_restored_on_opening_and_reset()
+        TestDb.Kur() : Urunler()
+        eyaz.KUL.KOD = "1"
+        Dim F As New STOK_Y_0
+        F.Show()
+        F.DGV1.Columns("a_adi").Width = 333
+        TestDb.Cevapla("Tamam") : F.Button2.PerformClick()
+        F.Dispose()
+        F = New STOK_Y_0 With {.ARA_TUR = "F3, CONTROL", .ARA_DEG = "U"}
+        F.Show()
+        Assert.Equal(333, F.DGV1.Columns("a_adi").Width)
+        Assert.Equal("U1,U2,U3", Kodlar(F.DGV1))
+        TestDb.Cevapla("Evet")
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Label1, {EventArgs.Empty})
+        Assert.Equal(0, eyaz.SQL_TABLO("SELECT a_colname FROM tbl_DGV_COL_SET").Rows.Count)
+        F.Dispose()
+        Assert.Empty(TestDb.Beklenmeyen)
+    End Sub
+
+    <Fact>
     Public Sub Search_headings_saved_in_their_edited_order()
         TestDb.Kur()
         Dim F As New STOK_Y_0
         F.Show()
         Diyalog(Of A_STOK_BUL)(Sub() F.Button3.PerformClick(),
             Sub(A)
-                Console.Error.WriteLine("DBG in dialog")
                 TestDb.Cevapla("Tamam", "Tamam") : A.Button1.PerformClick()
-                Console.Error.WriteLine("DBG after b1")
                 Dim T As DataTable = A.DG2.DataSource
                 T.Rows(0)("a_sira") = 3 : T.Rows(2)("a_sira") = 1
                 A.Button3.PerformClick()
-                Console.Error.WriteLine("DBG after b3")
                 A.Button2.PerformClick()
-                Console.Error.WriteLine("DBG after b2")
             End Sub)
         F.Dispose()
         Dim T2 As DataTable = eyaz.SQL_TABLO("SELECT a_baslik FROM tbl_arasira WHERE a_modul = 'STOK' ORDER BY a_sira")
@@ -224,7 +245,7 @@ Public Class ParcaTests
             Assert.Contains("ccon.ini: """ & eyaz.B_SQL & """", YAZI)
         Finally
             Directory.SetCurrentDirectory(ESKI)
-            File.Delete(Path.Combine(BIN, "ccon.ini"))
+            File.Delete(Path.Combine(BIN, "ccon.ini")) : File.Delete(KAYIT)
         End Try
     End Sub
 
@@ -263,15 +284,12 @@ Public Class ParcaTests
 
         ' Stock card 2 printed on it.
         Dim F As New Fr_rapor_Sec With {.X_SINIF = 1, .X_Id = 2}
-        Dim RAPORLAR As Integer = 0
-        Diyalog(Of Fr_rapor_Sec)(Sub() F.ShowDialog(),
-            Sub(S)
-                RAPORLAR = S.DGV1.Rows.Count
-                S.Button23.PerformClick()
-            End Sub)
-        Assert.Equal(1, RAPORLAR)
+        F.Show()
+        Assert.Equal(1, F.DGV1.Rows.Count)
+        F.Button23.PerformClick()
+        Assert.True(F.IsDisposed)
         Dim G As FR_Goster = Acik(Of FR_Goster)()
-        Assert.Contains("a_kod | a_adi" & vbCrLf & "U2 | Su" & vbCrLf & vbCrLf, G.PreviewControl1.Controls(0).Text)
+        Assert.Contains("a_kod | a_adi" & vbLf & "U2 | Su" & vbLf & vbLf, G.PreviewControl1.Controls(0).Text.Replace(vbCr, ""))
         G.Dispose()
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
