@@ -43,29 +43,28 @@ Namespace Global.klavye
         End Sub
 
         ''' <summary>
-        ''' SendKeys types as the keyboard would. It cannot send letters outside ASCII on every
-        ''' platform (Mono), so those go straight into the focused text box.
+        ''' Letters, digits, the space and SİL go straight into the focused text box (SendKeys can't
+        ''' send letters outside ASCII on Mono, and reaches no window without a window manager);
+        ''' ENTER and ESC are sent as keys, so the form's key handlers see them.
         ''' </summary>
         Private Sub Tus_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
             Dim Tus As String = sender.Text
-            Select Case Tus
-                Case "SİL"
-                    SendKeys.Send("{BACKSPACE}")
-                Case "BOŞLUK"
-                    SendKeys.Send(" ")
-                Case "ENTER", "ESC"
-                    SendKeys.Send("{" & Tus & "}")
-                Case Else
-                    If AscW(Tus) < 128 Then
-                        SendKeys.Send(Tus)
-                    Else
-                        Dim K As Control = FindForm()
-                        Do While TypeOf K Is ContainerControl AndAlso CType(K, ContainerControl).ActiveControl IsNot Nothing
-                            K = CType(K, ContainerControl).ActiveControl
-                        Loop
-                        If TypeOf K Is TextBoxBase Then CType(K, TextBoxBase).SelectedText = Tus
-                    End If
-            End Select
+            If Tus = "ENTER" Or Tus = "ESC" Then SendKeys.Send("{" & Tus & "}") : Exit Sub
+            Dim K As Control = FindForm()
+            Do While TypeOf K Is ContainerControl AndAlso CType(K, ContainerControl).ActiveControl IsNot Nothing
+                K = CType(K, ContainerControl).ActiveControl
+            Loop
+            If Not TypeOf K Is TextBoxBase Then Exit Sub
+            Dim T As TextBoxBase = K
+            If Tus = "BOŞLUK" Then Tus = " "
+            If Tus <> "SİL" Then
+                T.SelectedText = Tus
+            ElseIf T.SelectionLength = 0 And T.SelectionStart > 0 Then
+                T.Select(T.SelectionStart - 1, 1)
+                T.SelectedText = ""
+            Else
+                T.SelectedText = ""
+            End If
         End Sub
     End Class
 End Namespace

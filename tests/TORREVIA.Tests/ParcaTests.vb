@@ -12,11 +12,14 @@ Public Class ParcaTests
     Private Sub Hata(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
         Hatalar.Add(e.Exception)
     End Sub
+    ' The user and company some of these set are put back for the other tests.
+    Private ReadOnly KOD As String = eyaz.KUL.KOD, FIRMA As String = eyaz.KUL.FIRMA
     Public Sub New()
         AddHandler Application.ThreadException, AddressOf Hata
     End Sub
     Public Sub Dispose() Implements IDisposable.Dispose
         RemoveHandler Application.ThreadException, AddressOf Hata
+        eyaz.KUL.KOD = KOD : eyaz.KUL.FIRMA = FIRMA
         If Hatalar.Count > 0 Then Throw New Exception("Error in a form", Hatalar(0))
     End Sub
 
@@ -79,6 +82,23 @@ Public Class ParcaTests
         Return String.Join(",", S.ToArray())
     End Function
 
+    ''' <summary>The open MDI child of ANA of type T.</summary>
+    Private Shared Function Acik(Of T As Form)() As T
+        For Each F As Form In Genel.F_Ana.MdiChildren
+            If TypeOf F Is T AndAlso Not F.IsDisposed Then Return F
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>The texts of a combo's items.</summary>
+    Private Shared Function Ogeler(ByVal C As ComboBox) As String()
+        Dim S As New List(Of String)
+        For Each O As Object In C.Items
+            S.Add(C.GetItemText(O))
+        Next
+        Return S.ToArray()
+    End Function
+
     <Fact>
     Public Sub Stock_list_search_headings_are_loaded_then_it_finds_by_name_and_writes_the_pick_into_the_callers_box()
         TestDb.Kur() : Urunler()
@@ -126,7 +146,6 @@ Public Class ParcaTests
     <Fact>
     Public Sub Stock_list_column_layout_is_saved_restored_on_opening_and_reset()
         TestDb.Kur() : Urunler()
-        eyaz.KUL.KOD = "1"
         Dim F As New STOK_Y_0
         F.Show()
         F.DGV1.Columns("a_adi").Width = 333
@@ -294,14 +313,6 @@ Public Class ParcaTests
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
-    ''' <summary>The open MDI child of ANA of type T.</summary>
-    Private Shared Function Acik(Of T As Form)() As T
-        For Each F As Form In Genel.F_Ana.MdiChildren
-            If TypeOf F Is T AndAlso Not F.IsDisposed Then Return F
-        Next
-        Return Nothing
-    End Function
-
     <Fact>
     Public Sub Report_designer_window_opens_and_closes()
         Dim F As New FR_Tasarla
@@ -371,14 +382,6 @@ Public Class ParcaTests
         Assert.Equal({"Tümü", "Sular"}, Ogeler(G.G3))
         H.Dispose()
     End Sub
-
-    Private Shared Function Ogeler(ByVal C As ComboBox) As String()
-        Dim S As New List(Of String)
-        For Each O As Object In C.Items
-            S.Add(C.GetItemText(O))
-        Next
-        Return S.ToArray()
-    End Function
 
     <Fact>
     Public Sub Cash_box_pager_shows_twenty_a_page_and_raises_the_chosen_one()
