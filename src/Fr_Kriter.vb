@@ -16,13 +16,15 @@ Public Class Fr_Kriter
     End Sub
 
     Private Sub B_Ekle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Ekle.Click
-        ' A new criterion takes the next number and the plainest type and condition.
-        Dim R As DataRow = CType(DGV1.DataSource, DataTable).NewRow()
-        R("a_sira") = DGV1.Rows.Count + 1
+        ' A new criterion takes the next free number and the plainest type and condition.
+        Dim T As DataTable = DGV1.DataSource
+        Dim R As DataRow = T.NewRow()
+        R("a_sira") = Val(T.Compute("MAX(a_sira)", "").ToString()) + 1
         R("a_tur") = "Metin"
         R("a_kos") = "Ayni"
-        R.Table.Rows.Add(R)
+        T.Rows.Add(R)
         DGV1.CurrentCell = DGV1("a_adi", DGV1.Rows.Count - 1)
+        DGV1.Focus()
     End Sub
 
     Private Sub B_Sil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Sil.Click

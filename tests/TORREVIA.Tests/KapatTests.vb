@@ -286,7 +286,7 @@ Public Class KapatTests
             Assert.Equal("", Oku("SELECT a_sira FROM tbl_001_men_adisyon WHERE a_mid = " & MASA) & Oku("SELECT a_sira FROM tbl_001_men_adisyong"))
             ' One invoice per part, each with its lines closed under it.
             Assert.Equal("2/1/1|3/2/2", Oku("SELECT a_adsira, a_sid, a_fatid FROM tbl_001_men_adskapat ORDER BY a_fatid"))
-            Assert.Equal("1/110/K/1/1|2/44/K/2/1", Oku("SELECT a_id, a_tuttop, a_ka, a_katur, a_kayer FROM tbl_001_01_stkcmas ORDER BY a_id"))
+            Assert.Equal("1/110/K/1/1/|2/44/K/2/1/0.88", Oku("SELECT a_id, a_tuttop, a_ka, a_katur, a_kayer, a_komtut FROM tbl_001_01_stkcmas ORDER BY a_id"))
             Assert.Equal("1|2", Oku("SELECT a_cikan FROM tbl_001_stok ORDER BY a_id"))
             ' Cash to the cash box; the card to the bank, less its 2% commission.
             Assert.Equal("29/G/1//110|65/G//1/44|66/C//1/0.88", Oku("SELECT a_tur, a_gc, a_kasa_id, a_banka_id, a_mebla FROM tbl_001_01_nakitgc ORDER BY a_tur"))

@@ -294,7 +294,7 @@ Public Class ParcaTests
             Sub(K)
                 Dim T As DataTable = K.DGV1.DataSource
                 Dim S As DataRow = T.NewRow()
-                S("a_sira") = 1 : S("a_adi") = "Stok Id" : S("a_tur") = "Sayı" : S("a_kos") = "Eşit" : S("a_deg1") = "" : S("a_deg2") = ""
+                S("a_sira") = 1 : S("a_adi") = "Stok Id" : S("a_tur") = "Sayı" : S("a_kos") = "Ayni" : S("a_deg1") = "" : S("a_deg2") = ""
                 T.Rows.Add(S)
                 TestDb.Cevapla("Tamam") : K.B_Kaydet.PerformClick()
                 K.B_Cik.PerformClick()

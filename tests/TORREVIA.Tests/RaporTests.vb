@@ -15,9 +15,12 @@ Public Class RaporTests
         Return Nothing
     End Function
 
-    ''' <summary>ANA shown and its "Raporlar" opened.</summary>
+    ''' <summary>ANA shown and its "Raporlar" opened (report screens a failed test left open are closed first).</summary>
     Private Shared Function Raporlar() As Fr_Rapor
         Genel.F_Ana.Show()
+        For Each F As Form In Genel.F_Ana.MdiChildren
+            If TypeOf F Is Fr_Rapor OrElse TypeOf F Is Fr_tur OrElse TypeOf F Is Fr_Tur2 OrElse TypeOf F Is FR_Goster Then F.Dispose()
+        Next
         Genel.F_Ana.A03.PerformClick()
         Return Acik(Of Fr_Rapor)()
     End Function
@@ -183,22 +186,24 @@ Public Class RaporTests
         Assert.Equal("1 Tarih Tarih Ayni 01.01.2024 31.01.2024", String.Join(" ", T.Rows(0).ItemArray))
         Assert.Equal("2 Ürün Sayı Ayni 7 ", String.Join(" ", T.Rows(1).ItemArray))
 
-        ' Opened again it lists them; the first is removed.
+        ' Opened again it lists them; the first is removed and one more added, numbered after the last.
         Dim LISTE As Integer = 0
         Dialogda(Of Fr_Kriter)(
             Sub(F)
                 LISTE = F.DGV1.Rows.Count
                 F.DGV1.CurrentCell = F.DGV1(1, 0)
                 F.B_Sil.PerformClick()
+                F.B_Ekle.PerformClick()
+                Yaz(F.DGV1, F.DGV1.CurrentCell.RowIndex, "a_adi", "Tutar")
                 TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
                 F.B_Cik.PerformClick()
             End Sub)
         R.Button3.PerformClick()
         TestDb.Bekle(100)
         Assert.Equal(2, LISTE)
-        T = Satirlar("SELECT a_sira, a_adi FROM TBL_FR_RAPKR")
-        Assert.Equal(1, T.Rows.Count)
-        Assert.Equal("Ürün", eyaz.NULA(T, 0, "a_adi"))
+        T = Satirlar("SELECT a_sira, a_adi FROM TBL_FR_RAPKR ORDER BY a_sira")
+        Assert.Equal(2, T.Rows.Count)
+        Assert.Equal("2 Ürün|3 Tutar", String.Join(" ", T.Rows(0).ItemArray) & "|" & String.Join(" ", T.Rows(1).ItemArray))
         R.Dispose()
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
