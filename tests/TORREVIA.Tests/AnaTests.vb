@@ -35,12 +35,6 @@ Public Class AnaTests
         Return F
     End Function
 
-    ' Clicks a cell of a plain grid as the mouse does (CurrentCell, then CellClick).
-    Private Shared Sub Tikla(ByVal G As DataGridView, ByVal Kolon As String, ByVal Satir As Integer)
-        G.CurrentCell = G(Kolon, Satir)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Kolon).Index, Satir)})
-    End Sub
-
     ' The grid row whose column Kolon shows Deger (-1 when none).
     Private Shared Function Satir(ByVal G As DataGridView, ByVal Kolon As String, ByVal Deger As String) As Integer
         For I As Integer = 0 To G.Rows.Count - 1
@@ -53,24 +47,6 @@ Public Class AnaTests
         Return eyaz.NULA(eyaz.SQL_TABLO(Sql, "T", False, False, False), 0, "D")
     End Function
 
-    ' Runs Islem on the dialog of type T that Ac opens, and rethrows what failed in it. Islem runs
-    ' after TestDb's timer tick has ended, so the message boxes it opens are answered too.
-    Private Shared Sub Diyalog(Of T As Form)(ByVal Ac As Action, ByVal Islem As Action(Of T))
-        Dim HATA As Exception = Nothing
-        TestDb.Acilinca(Of T)(Sub(F) F.BeginInvoke(New MethodInvoker(
-            Sub()
-                Try
-                    Islem(F)
-                Catch ex As Exception
-                    HATA = ex
-                    F.Dispose()
-                End Try
-            End Sub)))
-        Ac()
-        TestDb.Bekle()
-        If HATA IsNot Nothing Then Throw New Exception("In " & GetType(T).Name, HATA)
-    End Sub
-
     ' "Standart Adres Tanımları Yükle": the address files beside the program into the tables.
     Private Shared Sub Adres_Yukle()
         TestDb.Cevapla("Tamam")
@@ -79,7 +55,7 @@ Public Class AnaTests
 
     ' A neighbourhood added through "Mahalle Tanımları" (Ankara / Çankaya, company 1, Merkez).
     Private Shared Sub Mahalle_Ekle(ByVal Ad As String)
-        Diyalog(Of TORREVIA.mahalle)(Sub() Ana().A01_02.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.mahalle)(Sub() Ana().A01_02.PerformClick(),
             Sub(F)
                 F.Tmetin1.Metin.Text = Ad
                 F.Tmetin2.Metin.Text = "1"
@@ -105,36 +81,35 @@ Public Class AnaTests
     <Fact>
     Public Sub Il_Ilce_Tanimlari_add_rename_and_delete_a_province_and_its_district()
         TestDb.Kur()
-        Adres_Yukle()
         Dim ARA As New List(Of String)
-        Diyalog(Of TORREVIA.ulkeil)(Sub() Ana().A01_01.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.ulkeil)(Sub() Ana().A01_01.PerformClick(),
             Sub(F)
                 F.Tmetin1.Metin.Text = "Kırşehir" : F.Tmetin2.Metin.Text = "40"
                 F.Button2.PerformClick()
-                Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Kırşehir"))
+                TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Kırşehir"))
                 F.Tmetin1.Metin.Text = "Nevşehir" : F.Tmetin2.Metin.Text = "50"
                 F.Button1.PerformClick()
-                Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Nevşehir"))
+                TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Nevşehir"))
                 F.Tmetin3.Metin.Text = "Avanos" : F.Tmetin4.Metin.Text = "1"
                 F.Button6.PerformClick()
-                Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Avanos"))
+                TestDb.Hucre_Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Avanos"))
                 F.Tmetin3.Metin.Text = "Ürgüp"
                 F.Button5.PerformClick()
-                ARA.Add(Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(10)) AS D FROM tbl_il WHERE a_id = 36"))
-                ARA.Add(Deger("SELECT a_adi AS D FROM tbl_ilce WHERE a_bid = 36 AND a_id = 1"))
+                ARA.Add(Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(10)) AS D FROM tbl_il"))
+                ARA.Add(Deger("SELECT a_adi AS D FROM tbl_ilce WHERE a_bid = 1 AND a_id = 1"))
                 ' A province with a district is not deleted.
                 TestDb.Cevapla("Tamam")
                 F.Button3.PerformClick()
                 ARA.Add(Deger("SELECT COUNT(*) AS D FROM tbl_il"))
-                Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Ürgüp"))
+                TestDb.Hucre_Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Ürgüp"))
                 F.Button4.PerformClick()
                 F.Button3.PerformClick()
                 F.CIKIS.PerformClick()
             End Sub)
-        Assert.Equal({"Nevşehir/50", "Ürgüp", "5"}, ARA.ToArray())
-        Assert.Equal("Branşın alt branşları vardır.Lütfen önce alt branşları siliniz.", TestDb.Mesajlar(1))
-        Assert.Equal("13", Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
-        Assert.Equal("4", Deger("SELECT COUNT(*) AS D FROM tbl_il"))
+        Assert.Equal({"Nevşehir/50", "Ürgüp", "1"}, ARA.ToArray())
+        Assert.Equal("Branşın alt branşları vardır.Lütfen önce alt branşları siliniz.", TestDb.Mesajlar(0))
+        Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
+        Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_il"))
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
@@ -143,17 +118,17 @@ Public Class AnaTests
         TestDb.Kur()
         Adres_Yukle()
         Dim ARA As New List(Of String)
-        Diyalog(Of TORREVIA.mahalle)(Sub() Ana().A01_02.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.mahalle)(Sub() Ana().A01_02.PerformClick(),
             Sub(F)
                 ARA.Add(F.ComboBox5.Text & "/" & F.ComboBox2.Text & "/" & F.ComboBox6.Text & "/" & F.ComboBox3.Text & "/" & F.ComboBox1.Text)
                 F.Tmetin1.Metin.Text = "Bahçelievler" : F.Tmetin2.Metin.Text = "3"
                 F.Button2.PerformClick()
                 ARA.Add(CStr(F.DGV1.Rows.Count))
-                Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Bahçelievler"))
+                TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Bahçelievler"))
                 F.Tmetin1.Metin.Text = "Emek"
                 F.Button1.PerformClick()
                 ARA.Add(Deger("SELECT a_adi + '/' + CAST(a_ulkeid AS nvarchar(9)) + '/' + CAST(a_ilid AS nvarchar(9)) + '/' + CAST(a_ilceid AS nvarchar(9)) + '/' + CAST(a_sirketid AS nvarchar(9)) + '/' + CAST(a_subeid AS nvarchar(9)) AS D FROM tbl_mahalle"))
-                Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Emek"))
+                TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Emek"))
                 F.Button3.PerformClick()
                 ARA.Add(CStr(F.DGV1.Rows.Count))
                 F.B_Cik2.PerformClick()
@@ -174,12 +149,12 @@ Public Class AnaTests
             Assert.Equal("Bahçelievler", F.ComboBox1.Text)
             F.Tmetin1.Metin.Text = "Papatya Sitesi" : F.Tmetin2.Metin.Text = "2"
             F.Button2.PerformClick()
-            Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Papatya Sitesi"))
+            TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Papatya Sitesi"))
             F.Tmetin1.Metin.Text = "Lale Sitesi"
             F.Button1.PerformClick()
             Assert.Equal("Lale Sitesi/2/1", Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(9)) + '/' + CAST(a_mahid AS nvarchar(9)) AS D FROM tbl_site"))
             Assert.Equal(0, Satir(F.DGV1, "a_adi", "Lale Sitesi"))
-            Tikla(F.DGV1, "a_adi", 0)
+            TestDb.Hucre_Tikla(F.DGV1, "a_adi", 0)
             F.Button3.PerformClick()
             Assert.Equal(0, F.DGV1.Rows.Count)
             Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_site"))
@@ -227,7 +202,12 @@ Public Class AnaTests
     Public Sub Telefon_Aramasi_Yakala_a_ring_opens_the_callers_customer_card()
         TestDb.Kur()
         eyaz.SQL_KOS("INSERT INTO tbl_001_cari (a_id, a_kod, a_adi, a_fgsm) VALUES (7, '7', N'Mehmet Kaya', '05329876543')")
+        ' Closing the listener only hides it; the menu item shows it again.
+        Ana()
+        TORREVIA.callid.TEL_YAKALA.Close()
+        Assert.False(TORREVIA.callid.TEL_YAKALA.Visible)
         Ana().A02_07.PerformClick()
+        Assert.True(TORREVIA.callid.TEL_YAKALA.Visible)
         Dim DOSYA As String = Path.GetFullPath(System.Configuration.ConfigurationManager.AppSettings("CallerIdFile"))
         Dim F As TORREVIA.Info_1 = Nothing
         Try
@@ -340,7 +320,7 @@ Public Class AnaTests
             Try
                 Assert.Equal(1, F.DGV1.Rows.Count)
                 Assert.Equal("Şube Sunucusu", F.DGV1("a_kod", 0).Value)
-                Tikla(F.DGV1, "a_kod", 0)
+                TestDb.Hucre_Tikla(F.DGV1, "a_kod", 0)
                 Assert.Equal(KLASOR, F.DGV2("a_deger", Satir(F.DGV2, "a_ozellik", "Data Source")).Value)
                 Assert.Equal("**********", F.DGV2("a_deger", Satir(F.DGV2, "a_ozellik", "Password")).Value)
             Finally
@@ -355,7 +335,7 @@ Public Class AnaTests
     Public Sub Yazilim_Hakkinda_shows_the_version()
         TestDb.Yeni()
         Dim YAZI As String = ""
-        Diyalog(Of TORREVIA.A_HAK)(Sub() Ana().A05_01.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.A_HAK)(Sub() Ana().A05_01.PerformClick(),
             Sub(F)
                 YAZI = F.Label2.Text
                 F.B_Tamam.PerformClick()
@@ -440,7 +420,7 @@ Public Class AnaTests
             Dim E As New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
             Dim PROFIL As Integer = -1
             TestDb.Cevapla("Tamam")
-            Diyalog(Of TORREVIA.A_BAGLANTI)(Sub() GetType(TORREVIA.My.MyApplication).GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(UYGULAMA, {UYGULAMA, E}),
+            TestDb.Diyalog(Of TORREVIA.A_BAGLANTI)(Sub() GetType(TORREVIA.My.MyApplication).GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(UYGULAMA, {UYGULAMA, E}),
                 Sub(F)
                     PROFIL = F.DGV1.Rows.Count
                     F.Button2.PerformClick()

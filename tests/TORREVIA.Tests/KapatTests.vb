@@ -54,38 +54,22 @@ Public Class KapatTests
         F.Show()
         TestDb.Bekle(100)
         F.ListBox1.SelectedIndex = 1
-        Tikla(F.DGV2, "a_adi1", 0)
+        TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
         F.Button1.PerformClick()
-        Tikla(F.DGV2, "a_adi2", 0)
+        TestDb.Hucre_Tikla(F.DGV2, "a_adi2", 0)
         F.Tb_Adet.Text = "2"
         F.Button1.PerformClick()
         Assert.Equal("154.00", F.Label15.Text)
         Return F
     End Function
 
-    ' Clicks a cell as the mouse does (CurrentCell, then CellClick).
-    Private Shared Sub Tikla(ByVal G As DataGridView, ByVal Kolon As String, ByVal Satir As Integer)
-        G.CurrentCell = G(Kolon, Satir)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Kolon).Index, Satir)})
-    End Sub
-
     ' Presses Ac, a button that opens dialog T, and runs Islem on the dialog, which must leave it
     ' closed; what fails in it is thrown here.
     Private Shared Sub Diyalog(Of T As Form)(ByVal Ac As Button, ByVal Islem As Action(Of T))
-        Dim HATA As Exception = Nothing
-        ' Runs after the watching timer's tick, so a dialog that Islem opens is watched too.
-        TestDb.Acilinca(Of T)(Sub(D) D.BeginInvoke(Sub()
-                                                       Try
-                                                           Islem(D)
-                                                           If D.Visible Then Throw New Exception("still open")
-                                                       Catch ex As Exception
-                                                           HATA = ex
-                                                           D.Hide()
-                                                       End Try
-                                                   End Sub))
-        Ac.PerformClick()
-        TestDb.Bekle()
-        If HATA IsNot Nothing Then Throw New Exception("In " & GetType(T).Name, HATA)
+        TestDb.Diyalog(Of T)(AddressOf Ac.PerformClick, Sub(D)
+                                                            Islem(D)
+                                                            If D.Visible Then Throw New Exception("still open")
+                                                        End Sub)
     End Sub
 
     <Fact>
@@ -268,7 +252,7 @@ Public Class KapatTests
                                                          ' Loading moves every line to be paid; the ayran goes back.
                                                          Assert.Equal("0/2", T.DGV1.Rows.Count & "/" & T.DGV2.Rows.Count)
                                                          T.Button9.PerformClick()
-                                                         Tikla(T.DGV2, "a_sec", 0)
+                                                         TestDb.Hucre_Tikla(T.DGV2, "a_sec", 0)
                                                          Assert.Equal("Ayran", T.DGV2("a_adi", 0).Value)
                                                          T.Button2.PerformClick()
                                                          Assert.Equal("110.00", T.Label8.Text)

@@ -52,27 +52,6 @@ Public Class ParcaTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>
-    ''' Runs Islem on the dialog of type T that Ac opens, and rethrows what failed in it. Islem runs
-    ''' from the dialog's message loop, not in TestDb's timer tick (Mono fires no tick while one
-    ''' runs), so the message boxes it opens get their answers.
-    ''' </summary>
-    Private Shared Sub Diyalog(Of T As Form)(ByVal Ac As Action, ByVal Islem As Action(Of T))
-        Dim HATA As Exception = Nothing
-        TestDb.Acilinca(Of T)(Sub(F) F.BeginInvoke(New Action(
-                                  Sub()
-                                      Try
-                                          Islem(F)
-                                      Catch ex As Exception
-                                          HATA = ex
-                                          F.Dispose()
-                                      End Try
-                                  End Sub)))
-        Ac()
-        TestDb.Bekle()
-        If HATA IsNot Nothing Then Throw New Exception("In " & GetType(T).Name, HATA)
-    End Sub
-
     ''' <summary>The codes in a grid's column, top to bottom.</summary>
     Private Shared Function Kodlar(ByVal G As DataGridView) As String
         Dim S As New List(Of String)
@@ -107,7 +86,7 @@ Public Class ParcaTests
         ' "Filtre (F)" → "Standart Ayarları Yükle": the 15 search headings.
         Dim F As New STOK_Y_0 With {.CAGIRAN = CAGIRAN, .METINKUTU = KUTU}
         F.Show()
-        Diyalog(Of A_STOK_BUL)(Sub() F.Button3.PerformClick(),
+        TestDb.Diyalog(Of A_STOK_BUL)(Sub() F.Button3.PerformClick(),
             Sub(A)
                 TestDb.Cevapla("Tamam") : A.Button1.PerformClick()
                 A.Button2.PerformClick()
@@ -167,7 +146,7 @@ Public Class ParcaTests
         TestDb.Kur()
         Dim F As New STOK_Y_0
         F.Show()
-        Diyalog(Of A_STOK_BUL)(Sub() F.Button3.PerformClick(),
+        TestDb.Diyalog(Of A_STOK_BUL)(Sub() F.Button3.PerformClick(),
             Sub(A)
                 TestDb.Cevapla("Tamam", "Tamam") : A.Button1.PerformClick()
                 Dim T As DataTable = A.DG2.DataSource
@@ -189,7 +168,7 @@ Public Class ParcaTests
         F.S_KODU.Text = "U1" : F.C_KODU.Text = "C1"
         AddHandler F.Load, Sub() F.DOLDUR()
         Dim SATIRLAR As New List(Of String)
-        Diyalog(Of STOKFIYAT)(Sub() F.ShowDialog(),
+        TestDb.Diyalog(Of STOKFIYAT)(Sub() F.ShowDialog(),
             Sub(S)
                 For Each O As Object In S.ListBox1.Items
                     SATIRLAR.Add(O)
@@ -209,7 +188,7 @@ Public Class ParcaTests
     Public Sub Product_picker_finds_by_name_in_a_group_and_gives_back_the_chosen_product()
         TestDb.Kur() : Urunler()
         Dim SATIR As Integer = -1
-        Diyalog(Of urunler)(Sub() Genel.F_URUNLER.ShowDialog(),
+        TestDb.Diyalog(Of urunler)(Sub() Genel.F_URUNLER.ShowDialog(),
             Sub(U)
                 U.ComboBox2.SelectedItem = "İçecekler"
                 U.TextBox1.Text = "S"
@@ -227,7 +206,7 @@ Public Class ParcaTests
         Ekle("INSERT INTO tbl_user (a_id, a_kod, a_adi) VALUES (@p0, @p1, @p2)", {1, "AK", "Ali Kaya"}, {2, "VD", "Veli Demir"})
         Ekle("INSERT INTO " & eyaz.KUL.tfrm & "men_masa (a_id, a_adi, a_cuser, a_cdate, a_ctime, a_muser, a_mdate, a_mtime) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)",
              {1, "Masa 1", 1, #3/1/2024#, #3/1/2024 9:15:00 AM#, 2, #3/2/2024#, #3/2/2024 6:40:00 PM#})
-        Diyalog(Of A_INFO)(Sub() Genel.INFO_GORSER(eyaz.KUL.tfrm & "men_masa", "K", 0, 1),
+        TestDb.Diyalog(Of A_INFO)(Sub() Genel.INFO_GORSER(eyaz.KUL.tfrm & "men_masa", "K", 0, 1),
             Sub(A)
                 Assert.Equal({"AK", "Ali Kaya", "01.03.2024", "09:15:00"}, {A.CKOD.Text, A.CAD.Text, A.CTAR.Text, Trim(A.CSAAT.Text)})
                 Assert.Equal({"VD", "Veli Demir", "02.03.2024", "18:40:00"}, {A.MKOD.Text, A.MAD.Text, A.MTAR.Text, Trim(A.MSAAT.Text)})
@@ -248,7 +227,7 @@ Public Class ParcaTests
         Try
             Dim F As New A_GRPYAZDIR With {.TUR = "10", .IDD = "7"}
             Dim TASARIMLAR As Integer = 0
-            Diyalog(Of A_GRPYAZDIR)(Sub() F.ShowDialog(),
+            TestDb.Diyalog(Of A_GRPYAZDIR)(Sub() F.ShowDialog(),
                 Sub(A)
                     TASARIMLAR = A.ListBox1.Items.Count
                     A.ListBox1.SelectedIndex = 0
@@ -290,7 +269,7 @@ Public Class ParcaTests
         R.B_Ekle.PerformClick()
         R.Tmetin1.Metin.Text = "Stok Kartı" : R.Tmetin2.Metin.Text = "stok.frx" : R.TextBox2.Text = "SELECT a_kod, a_adi FROM @tfrm@stok WHERE a_id = @1@"
         TestDb.Cevapla("Tamam") : R.B_Kaydet.PerformClick()
-        Diyalog(Of Fr_Kriter)(Sub() R.Button3.PerformClick(),
+        TestDb.Diyalog(Of Fr_Kriter)(Sub() R.Button3.PerformClick(),
             Sub(K)
                 Dim T As DataTable = K.DGV1.DataSource
                 Dim S As DataRow = T.NewRow()
@@ -316,7 +295,7 @@ Public Class ParcaTests
     <Fact>
     Public Sub Report_designer_window_opens_and_closes()
         Dim F As New FR_Tasarla
-        Diyalog(Of FR_Tasarla)(Sub() F.ShowDialog(), Sub(D) D.Button3.PerformClick())
+        TestDb.Diyalog(Of FR_Tasarla)(Sub() F.ShowDialog(), Sub(D) D.Button3.PerformClick())
         Assert.True(F.IsDisposed)
     End Sub
 

@@ -80,7 +80,7 @@ Public Class RaporTests
     ''' added with "Ekle" (numbered 1, 2 ...) and typed in as {caption, type, condition, value 1, value 2}.
     ''' </summary>
     Private Shared Sub Kriterler(ByVal R As Fr_Rapor, ByVal ParamArray K()() As String)
-        Dialogda(Of Fr_Kriter)(
+        TestDb.Acilinca(Of Fr_Kriter)(
             Sub(F)
                 Dim ALAN() As String = {"a_adi", "a_tur", "a_kos", "a_deg1", "a_deg2"}
                 For Each D() As String In K
@@ -95,14 +95,6 @@ Public Class RaporTests
             End Sub)
         R.Button3.PerformClick()
         TestDb.Bekle(100)
-    End Sub
-
-    ''' <summary>
-    ''' Runs Islem on the next dialog of type T that opens, from the dialog's own message loop, so
-    ''' that the message boxes it opens in turn are answered.
-    ''' </summary>
-    Private Shared Sub Dialogda(Of T As Form)(ByVal Islem As Action(Of T))
-        TestDb.Acilinca(Of T)(Sub(F) F.BeginInvoke(Islem, F))
     End Sub
 
     Private Shared Function Satirlar(ByVal Sql As String, ByVal ParamArray P() As Object) As DataTable
@@ -188,7 +180,7 @@ Public Class RaporTests
 
         ' Opened again it lists them; the first is removed and one more added, numbered after the last.
         Dim LISTE As Integer = 0
-        Dialogda(Of Fr_Kriter)(
+        TestDb.Acilinca(Of Fr_Kriter)(
             Sub(F)
                 LISTE = F.DGV1.Rows.Count
                 F.DGV1.CurrentCell = F.DGV1(1, 0)
@@ -246,7 +238,7 @@ Public Class RaporTests
         Assert.Contains(vbLf & "VERI" & vbLf & "a_kod | a_adi" & vbLf & "U1 | Çay" & vbLf & "U2 | Su" & vbLf & "U3 | Çorba" & vbLf & vbLf, Onizleme(G))
 
         ' "Filitre": the value "Ç" keeps the rows whose name starts with it.
-        Dialogda(Of Fr_Kriter)(
+        TestDb.Acilinca(Of Fr_Kriter)(
             Sub(F)
                 Yaz(F.DGV1, 0, "a_deg1", "Ç")
                 TestDb.Cevapla("Tamam") : F.B_Kaydet.PerformClick()
@@ -282,7 +274,7 @@ Public Class RaporTests
         R.Button4.PerformClick()
         Dim G As FR_Goster = Acik(Of FR_Goster)()
         ' "Tasarla": the layout gets a name in the designer, which saves it to its file.
-        Dialogda(Of FastReport.Design.StandardDesigner.DesignerWindow)(
+        TestDb.Acilinca(Of FastReport.Design.StandardDesigner.DesignerWindow)(
             Sub(D)
                 For Each C As Control In D.Designer.Controls
                     If TypeOf C Is TextBox Then C.Text = C.Text.Replace("<Report ", "<Report ReportInfo.Name=""Ürün Listesi"" ")

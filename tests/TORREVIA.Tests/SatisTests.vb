@@ -57,12 +57,6 @@ Public Class SatisTests
         C.GetType().GetMethod(Ad, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
     End Sub
 
-    ' Clicks cell (Kolon, Satir) of a plain grid.
-    Private Shared Sub Hucre(ByVal G As DataGridView, ByVal Kolon As String, ByVal Satir As Integer)
-        G.CurrentCell = G(Kolon, Satir)
-        Olay(G, "OnCellClick", New DataGridViewCellEventArgs(G.Columns(Kolon).Index, Satir))
-    End Sub
-
     ' Runs Islem on the dialog of type T that Ac opens, and rethrows what failed in it. Each
     ' dialog gets its own timer: Mono does not raise a timer's Tick again while its handler runs,
     ' so a dialog opened from inside another one's Islem needs a timer of its own.
@@ -143,7 +137,7 @@ Public Class SatisTests
                           F.ListBox1.SelectedIndex = 1
                           ARA.Add(F.ListBox2.Items.Count & "|" & F.DGV2("a_adi1", 0).Value & "|" & F.DGV2("a_adi2", 0).Value)
                           F.ListBox2.SelectedIndex = 1
-                          Hucre(F.DGV2, "a_adi1", 0)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
                           ARA.Add(F.Label10.Text & "|" & F.Label4.Text & "|" & String.Join(",", F.ListBox7.Items.Cast(Of String)))
                           ' Count 1 + 1 + 1 - 1; then the portion box has had the focus: 1 + 0.5.
                           For Each P As PictureBox In {F.PictureBox1, F.PictureBox1, F.PictureBox2}
@@ -172,7 +166,7 @@ Public Class SatisTests
                           ' Quick-add: Ayran goes on the ticket as it is picked.
                           F.CheckBox1.Checked = True
                           F.ListBox1.SelectedIndex = 2
-                          Hucre(F.DGV2, "a_adi1", 0)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
                           ARA.Add(F.XGrid1.Rows.Count & "|" & F.Label15.Text & "|" & F.XGrid1("a_yildiz", 0).Value)
                           F.Button2.PerformClick()
                           ARA.Add(F.XGrid1("a_yildiz", 0).Value & "|" & F.XGrid1("a_yildiz", 2).Value)
@@ -204,7 +198,7 @@ Public Class SatisTests
                           F.CheckBox1.Checked = True
                           ' The panel Favoriler keeps Ayran at row 1, second column.
                           Olay(F.ListBox4, "OnClick", EventArgs.Empty)
-                          Hucre(F.DGV2, "a_adi2", 1)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi2", 1)
                           ' The touch panel: group Pizza, then Sucuklu.
                           F.CheckBox2.Checked = True
                           Dokun(F, "Pizza")
@@ -214,10 +208,10 @@ Public Class SatisTests
                           F.TabControl1.SelectedIndex = 1
                           F.ListBox6.SelectedValue = 4
                           ARA.Add(F.PAN_KOD.Text & "|" & F.DGV2("a_adi1", 0).Value & "|" & F.DGV2("a_adi1", 1).Value & "|" & F.DGV2("a_adi1", 2).Value & "|" & F.DGV2("a_adi2", 3).Value)
-                          Hucre(F.DGV2, "a_adi1", 3)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 3)
                           TestDb.Cevapla("Tamam")
-                          Hucre(F.DGV2, "a_adi2", 3)
-                          Hucre(F.DGV2, "a_adi1", 1)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi2", 3)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 1)
                           ARA.Add(F.XGrid1.Rows.Count & "|" & F.Label15.Text)
                           ' The whole menu Aile Menüsü.
                           F.ListBox5.SelectedIndex = 0
@@ -260,8 +254,8 @@ Public Class SatisTests
                           Giris(F, "123")
                           F.CheckBox1.Checked = True
                           F.ListBox1.SelectedIndex = 2
-                          Hucre(F.DGV2, "a_adi1", 0)
-                          Hucre(F.DGV2, "a_adi1", 0)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
                           ' The ticket shows the newest line first.
                           Miktar_Gir(Sub() Satir_Islem(F, 0, "MİKTAR"), "3")
                           Diyalog(Of Ozellik)(Sub() Satir_Islem(F, 0, "ÖZELLİK"),
@@ -331,7 +325,7 @@ Public Class SatisTests
                           Kod(F, "C9")
                           F.CheckBox1.Checked = True
                           F.ListBox1.SelectedIndex = 2
-                          Hucre(F.DGV2, "a_adi1", 0)
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
                           ARA.Add(Satirlar("SELECT a_cid FROM tbl_001_men_adisyon"))
                           Diyalog(Of musteri)(Sub() Olay(F.PictureBox3, "OnClick", EventArgs.Empty),
                                               Sub(M)
@@ -355,7 +349,7 @@ Public Class SatisTests
         Dim ARA As New List(Of String)
         Dim Ekle As Action(Of satisH, String, String) = Sub(F, Tur, Kolon)
                                                             F.ComboBox1.SelectedItem = Tur
-                                                            Hucre(F.DGV2, Kolon, 0)
+                                                            TestDb.Hucre_Tikla(F.DGV2, Kolon, 0)
                                                             F.Button1.PerformClick()
                                                         End Sub
         Paket_Adisyon(Sub(F)

@@ -41,11 +41,38 @@ Public Module TestDb
 
     ''' <summary>
     ''' Runs Islem once on the next form of type T that is shown (a dialog that a job opens with
-    ''' ShowDialog), as a person would fill it in and press its buttons.
+    ''' ShowDialog), as a person would fill it in and press its buttons. Islem runs from the
+    ''' dialog's own message loop, not in the watching timer's tick (Mono fires no tick while one
+    ''' runs), so the message boxes and dialogs it opens in turn are answered too.
     ''' </summary>
     Public Sub Acilinca(Of T As Form)(ByVal Islem As Action(Of T))
-        Bekleyenler.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(F) Islem(DirectCast(F, T))))
+        Bekleyenler.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(F) F.BeginInvoke(Islem, F)))
         Izle()
+    End Sub
+
+    ''' <summary>
+    ''' Runs Ac, which opens the dialog of type T, and Islem on that dialog; what fails in Islem
+    ''' closes the dialog and is thrown here.
+    ''' </summary>
+    Public Sub Diyalog(Of T As Form)(ByVal Ac As Action, ByVal Islem As Action(Of T))
+        Dim HATA As Exception = Nothing
+        Acilinca(Of T)(Sub(F)
+                           Try
+                               Islem(F)
+                           Catch ex As Exception
+                               HATA = ex
+                               F.Dispose()
+                           End Try
+                       End Sub)
+        Ac()
+        Bekle()
+        If HATA IsNot Nothing Then Throw New Exception("In " & GetType(T).Name, HATA)
+    End Sub
+
+    ''' <summary>Clicks a cell of a plain grid as the mouse does (CurrentCell, then CellClick).</summary>
+    Public Sub Hucre_Tikla(ByVal G As DataGridView, ByVal Kolon As String, ByVal Satir As Integer)
+        G.CurrentCell = G(Kolon, Satir)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Kolon).Index, Satir)})
     End Sub
 
     ''' <summary>Pumps the message loop for a while, so timers, dialogs and their answers run.</summary>
