@@ -127,10 +127,10 @@ Public Class But_Keypad
                 Case "ButtonSIL"
                     System.Windows.Forms.SendKeys.Send("{BACKSPACE}")
                 Case Else
-                    ' The braces make SendKeys send the character literally, so letters, digits,
-                    ' "," and "." are not read as SendKeys codes. For example, with lower case on,
-                    ' ButtonNS sends "{ş}".
-                    System.Windows.Forms.SendKeys.Send("{" & sender.TEXT & "}")
+                    ' Letters, digits, "," and "." are no SendKeys codes, so they are sent as they
+                    ' are (Mono refuses them in braces). For example, with lower case on,
+                    ' ButtonNS sends "ş".
+                    System.Windows.Forms.SendKeys.Send(sender.TEXT)
             End Select
         Catch ex As Exception
 
