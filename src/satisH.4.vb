@@ -246,9 +246,11 @@ Partial Public Class satisH
         Dim SOZ As String = ""
         Dim TAB As New DataTable
         ' Closing by items goes through tahsilat; FIS_NO is the printed bill number (0 before
-        ' Button5 prints one). The ticket is reloaded afterwards, as after Tutar_Kapat.
-        MASA_KAPA(Val(Me.SMASA.Tag), Val(Me.Button5.Tag))
+        ' Button5 prints one). The ticket is reloaded afterwards, and a payment that leaves it
+        ' empty closes the form when CheckBox3 is checked, as after Tutar_Kapat.
+        Dim ODENDI As Boolean = MASA_KAPA(Val(Me.SMASA.Tag), Val(Me.Button5.Tag))
         Masa_Adisyon(Val(Me.SMASA.Tag), Val(Me.L_ANOSU.Text))
+        If ODENDI = True And Me.XGrid1.Rows.Count = 0 And Me.CheckBox3.Checked = True Then Me.Dispose()
     End Sub
 
     ''' <summary>

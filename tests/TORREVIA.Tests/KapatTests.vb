@@ -266,7 +266,8 @@ Public Class KapatTests
                                                          T.Button4.PerformClick()
                                                          Assert.True(T.SONUC)
                                                      End Sub)
-            Assert.Equal(0, F.XGrid1.Rows.Count)
+            ' Paid in full, the emptied ticket's screen closes ("Ödeme Sonrası Pencereyi Kapat").
+            Assert.True(F.IsDisposed)
             Assert.Equal("", Oku("SELECT a_sira FROM tbl_001_men_adisyon WHERE a_mid = " & MASA) & Oku("SELECT a_sira FROM tbl_001_men_adisyong"))
             ' One invoice per part, each with its lines closed under it.
             Assert.Equal("2/1/1|3/2/2", Oku("SELECT a_adsira, a_sid, a_fatid FROM tbl_001_men_adskapat ORDER BY a_fatid"))
