@@ -3,21 +3,7 @@
 ''' person would, each on a new database.
 ''' </summary>
 Public Class AnaTests
-    Implements IDisposable
-
-    ' An exception in a form's handler would open Mono's error dialog and stop the run; it is
-    ' caught here and fails the test instead.
-    Private ReadOnly Hatalar As New List(Of Exception)
-    Private Sub Hata(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
-        Hatalar.Add(e.Exception)
-    End Sub
-    Public Sub New()
-        AddHandler Application.ThreadException, AddressOf Hata
-    End Sub
-    Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.ThreadException, AddressOf Hata
-        If Hatalar.Count > 0 Then Throw New Exception("Error in a form", Hatalar(0))
-    End Sub
+    Inherits FormTestleri
 
     ' The main window, shown once (it opens the caller-ID listener as its MDI child).
     Friend Shared Function Ana() As TORREVIA.ANA

@@ -1,26 +1,15 @@
-Imports TORREVIA
-
 ''' <summary>
 ''' The parts that no screen of the program opens (examples/ shows them): each opened with the
 ''' inputs its callers give, as the example opens it, on a new database.
 ''' </summary>
 Public Class ParcaTests
-    Implements IDisposable
+    Inherits FormTestleri
 
-    ' An exception in a handler would open Mono's error dialog; it fails the test instead.
-    Private ReadOnly Hatalar As New List(Of Exception)
-    Private Sub Hata(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
-        Hatalar.Add(e.Exception)
-    End Sub
     ' The user and company some of these set are put back for the other tests.
     Private ReadOnly KOD As String = eyaz.KUL.KOD, FIRMA As String = eyaz.KUL.FIRMA
-    Public Sub New()
-        AddHandler Application.ThreadException, AddressOf Hata
-    End Sub
-    Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.ThreadException, AddressOf Hata
+    Public Overrides Sub Dispose()
         eyaz.KUL.KOD = KOD : eyaz.KUL.FIRMA = FIRMA
-        If Hatalar.Count > 0 Then Throw New Exception("Error in a form", Hatalar(0))
+        MyBase.Dispose()
     End Sub
 
     Private Shared Sub Ekle(ByVal Sql As String, ByVal ParamArray Satirlar()() As Object)

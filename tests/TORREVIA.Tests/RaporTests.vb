@@ -1,5 +1,3 @@
-Imports TORREVIA
-
 ''' <summary>
 ''' The report module as ANA's "Raporlar" runs it: report types and subtypes, report definitions
 ''' with their SQL and criteria, showing them on the FastReport stand-in and saving their layout;

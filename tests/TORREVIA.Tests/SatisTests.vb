@@ -1,5 +1,3 @@
-Imports TORREVIA
-
 ''' <summary>
 ''' The order screen satisH, opened as "Paket Adisyon" opens it (company 1, branch Merkez), and its
 ''' dialogs, driven as a person would on a new database.

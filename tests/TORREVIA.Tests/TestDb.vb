@@ -148,3 +148,23 @@ Public Module TestDb
     End Sub
 
 End Module
+
+''' <summary>
+''' A test class whose forms' handler exceptions fail the test: unhandled, they would open Mono's
+''' error dialog and stop the run.
+''' </summary>
+Public MustInherit Class FormTestleri
+    Implements IDisposable
+
+    Private ReadOnly Hatalar As New List(Of Exception)
+    Private Sub Hata(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        Hatalar.Add(e.Exception)
+    End Sub
+    Public Sub New()
+        AddHandler Application.ThreadException, AddressOf Hata
+    End Sub
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.ThreadException, AddressOf Hata
+        If Hatalar.Count > 0 Then Throw New Exception("Error in a form", Hatalar(0))
+    End Sub
+End Class
