@@ -5,13 +5,6 @@
 Public Class AnaTests
     Inherits FormTestleri
 
-    ' The main window, shown once (it opens the caller-ID listener as its MDI child).
-    Friend Shared Function Ana() As TORREVIA.ANA
-        If Not TORREVIA.Genel.F_Ana.Visible Then TORREVIA.Genel.F_Ana.Show()
-        TestDb.Bekle(100)
-        Return TORREVIA.Genel.F_Ana
-    End Function
-
     ' The last open form of type T (an MDI child that a menu item opened).
     Private Shared Function Son(Of T As Form)() As T
         Dim F As T = Nothing
@@ -29,19 +22,15 @@ Public Class AnaTests
         Return -1
     End Function
 
-    Friend Shared Function Deger(ByVal Sql As String) As String
-        Return eyaz.NULA(eyaz.SQL_TABLO(Sql, "T", False, False, False), 0, "D")
-    End Function
-
     ' "Standart Adres Tanımları Yükle": the address files beside the program into the tables.
     Private Shared Sub Adres_Yukle()
         TestDb.Cevapla("Tamam")
-        Ana().A01_09.PerformClick()
+        TestDb.Ana().A01_09.PerformClick()
     End Sub
 
     ' A neighbourhood added through "Mahalle Tanımları" (Ankara / Çankaya, company 1, Merkez).
     Private Shared Sub Mahalle_Ekle(ByVal Ad As String)
-        TestDb.Diyalog(Of TORREVIA.mahalle)(Sub() Ana().A01_02.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.mahalle)(Sub() TestDb.Ana().A01_02.PerformClick(),
             Sub(F)
                 F.Tmetin1.Metin.Text = Ad
                 F.Tmetin2.Metin.Text = "1"
@@ -55,12 +44,12 @@ Public Class AnaTests
         TestDb.Kur()
         Adres_Yukle()
         Assert.Equal("Aktarım Tamamlandı.", TestDb.Mesajlar(0))
-        Assert.Equal("1", Deger("SELECT COUNT(*) AS D FROM tbl_ULKE"))
-        Assert.Equal("4", Deger("SELECT COUNT(*) AS D FROM tbl_il"))
-        Assert.Equal("13", Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
-        Assert.Equal("Türkiye", Deger("SELECT a_adi AS D FROM tbl_ulke WHERE a_id = 90"))
-        Assert.Equal("90", Deger("SELECT a_ulkeid AS D FROM tbl_il WHERE a_adi = N'İstanbul'"))
-        Assert.Equal("34", Deger("SELECT a_bid AS D FROM tbl_ilce WHERE a_adi = N'Kadıköy'"))
+        Assert.Equal("1", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_ULKE"))
+        Assert.Equal("4", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_il"))
+        Assert.Equal("13", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
+        Assert.Equal("Türkiye", TestDb.Deger("SELECT a_adi AS D FROM tbl_ulke WHERE a_id = 90"))
+        Assert.Equal("90", TestDb.Deger("SELECT a_ulkeid AS D FROM tbl_il WHERE a_adi = N'İstanbul'"))
+        Assert.Equal("34", TestDb.Deger("SELECT a_bid AS D FROM tbl_ilce WHERE a_adi = N'Kadıköy'"))
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
@@ -68,7 +57,7 @@ Public Class AnaTests
     Public Sub Il_Ilce_Tanimlari_add_rename_and_delete_a_province_and_its_district()
         TestDb.Kur()
         Dim ARA As New List(Of String)
-        TestDb.Diyalog(Of TORREVIA.ulkeil)(Sub() Ana().A01_01.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.ulkeil)(Sub() TestDb.Ana().A01_01.PerformClick(),
             Sub(F)
                 F.Tmetin1.Metin.Text = "Kırşehir" : F.Tmetin2.Metin.Text = "40"
                 F.Button2.PerformClick()
@@ -81,12 +70,12 @@ Public Class AnaTests
                 TestDb.Hucre_Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Avanos"))
                 F.Tmetin3.Metin.Text = "Ürgüp"
                 F.Button5.PerformClick()
-                ARA.Add(Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(10)) AS D FROM tbl_il"))
-                ARA.Add(Deger("SELECT a_adi AS D FROM tbl_ilce WHERE a_bid = 1 AND a_id = 1"))
+                ARA.Add(TestDb.Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(10)) AS D FROM tbl_il"))
+                ARA.Add(TestDb.Deger("SELECT a_adi AS D FROM tbl_ilce WHERE a_bid = 1 AND a_id = 1"))
                 ' A province with a district is not deleted.
                 TestDb.Cevapla("Tamam")
                 F.Button3.PerformClick()
-                ARA.Add(Deger("SELECT COUNT(*) AS D FROM tbl_il"))
+                ARA.Add(TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_il"))
                 TestDb.Hucre_Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Ürgüp"))
                 F.Button4.PerformClick()
                 F.Button3.PerformClick()
@@ -94,8 +83,8 @@ Public Class AnaTests
             End Sub)
         Assert.Equal({"Nevşehir/50", "Ürgüp", "1"}, ARA.ToArray())
         Assert.Equal("Branşın alt branşları vardır.Lütfen önce alt branşları siliniz.", TestDb.Mesajlar(0))
-        Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
-        Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_il"))
+        Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
+        Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_il"))
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
@@ -104,7 +93,7 @@ Public Class AnaTests
         TestDb.Kur()
         Adres_Yukle()
         Dim ARA As New List(Of String)
-        TestDb.Diyalog(Of TORREVIA.mahalle)(Sub() Ana().A01_02.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.mahalle)(Sub() TestDb.Ana().A01_02.PerformClick(),
             Sub(F)
                 ARA.Add(F.ComboBox5.Text & "/" & F.ComboBox2.Text & "/" & F.ComboBox6.Text & "/" & F.ComboBox3.Text & "/" & F.ComboBox1.Text)
                 F.Tmetin1.Metin.Text = "Bahçelievler" : F.Tmetin2.Metin.Text = "3"
@@ -113,14 +102,14 @@ Public Class AnaTests
                 TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Bahçelievler"))
                 F.Tmetin1.Metin.Text = "Emek"
                 F.Button1.PerformClick()
-                ARA.Add(Deger("SELECT a_adi + '/' + CAST(a_ulkeid AS nvarchar(9)) + '/' + CAST(a_ilid AS nvarchar(9)) + '/' + CAST(a_ilceid AS nvarchar(9)) + '/' + CAST(a_sirketid AS nvarchar(9)) + '/' + CAST(a_subeid AS nvarchar(9)) AS D FROM tbl_mahalle"))
+                ARA.Add(TestDb.Deger("SELECT a_adi + '/' + CAST(a_ulkeid AS nvarchar(9)) + '/' + CAST(a_ilid AS nvarchar(9)) + '/' + CAST(a_ilceid AS nvarchar(9)) + '/' + CAST(a_sirketid AS nvarchar(9)) + '/' + CAST(a_subeid AS nvarchar(9)) AS D FROM tbl_mahalle"))
                 TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Emek"))
                 F.Button3.PerformClick()
                 ARA.Add(CStr(F.DGV1.Rows.Count))
                 F.B_Cik2.PerformClick()
             End Sub)
         Assert.Equal({"Türkiye/Ankara/Çankaya/Firma 1/Merkez", "1", "Emek/90/6/1/1/1", "0"}, ARA.ToArray())
-        Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_mahalle"))
+        Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_mahalle"))
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
@@ -129,7 +118,7 @@ Public Class AnaTests
         TestDb.Kur()
         Adres_Yukle()
         Mahalle_Ekle("Bahçelievler")
-        Ana().SiteTanımlarıToolStripMenuItem.PerformClick()
+        TestDb.Ana().SiteTanımlarıToolStripMenuItem.PerformClick()
         Dim F As TORREVIA.SiteTanim = Son(Of TORREVIA.SiteTanim)()
         Try
             Assert.Equal("Bahçelievler", F.ComboBox1.Text)
@@ -138,12 +127,12 @@ Public Class AnaTests
             TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Papatya Sitesi"))
             F.Tmetin1.Metin.Text = "Lale Sitesi"
             F.Button1.PerformClick()
-            Assert.Equal("Lale Sitesi/2/1", Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(9)) + '/' + CAST(a_mahid AS nvarchar(9)) AS D FROM tbl_site"))
+            Assert.Equal("Lale Sitesi/2/1", TestDb.Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(9)) + '/' + CAST(a_mahid AS nvarchar(9)) AS D FROM tbl_site"))
             Assert.Equal(0, Satir(F.DGV1, "a_adi", "Lale Sitesi"))
             TestDb.Hucre_Tikla(F.DGV1, "a_adi", 0)
             F.Button3.PerformClick()
             Assert.Equal(0, F.DGV1.Rows.Count)
-            Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_site"))
+            Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_site"))
             Assert.Empty(TestDb.Beklenmeyen)
         Finally
             F.Dispose()
@@ -155,7 +144,7 @@ Public Class AnaTests
         TestDb.Kur()
         Adres_Yukle()
         Mahalle_Ekle("Bahçelievler")
-        Ana().A02_01.PerformClick()
+        TestDb.Ana().A02_01.PerformClick()
         Dim F As TORREVIA.Info_1 = Son(Of TORREVIA.Info_1)()
         F.TELEFON.Text = "05321234567"
         F.B_Bul.PerformClick()
@@ -165,9 +154,9 @@ Public Class AnaTests
         TestDb.Cevapla("Tamam")
         F.B_Kaydet.PerformClick()
         F.Dispose()
-        Assert.Equal("1/1/Ayşe Yılmaz/Lale Sok. 5/D:3/1/05321234567", Deger("SELECT CAST(a_id AS nvarchar(9)) + '/' + a_kod + '/' + a_adi + '/' + a_fadres1 + '/' + a_fadres2 + '/' + CAST(a_mahid AS nvarchar(9)) + '/' + a_ftel AS D FROM tbl_001_cari"))
+        Assert.Equal("1/1/Ayşe Yılmaz/Lale Sok. 5/D:3/1/05321234567", TestDb.Deger("SELECT CAST(a_id AS nvarchar(9)) + '/' + a_kod + '/' + a_adi + '/' + a_fadres1 + '/' + a_fadres2 + '/' + CAST(a_mahid AS nvarchar(9)) + '/' + a_ftel AS D FROM tbl_001_cari"))
 
-        Ana().A02_01.PerformClick()
+        TestDb.Ana().A02_01.PerformClick()
         F = Son(Of TORREVIA.Info_1)()
         Try
             F.TELEFON.Text = "05321234567"
@@ -179,7 +168,7 @@ Public Class AnaTests
         Finally
             F.Dispose()
         End Try
-        Assert.Equal("1/Ayşe Demir/Gül Sok. 8", Deger("SELECT CAST(COUNT(*) AS nvarchar(9)) + '/' + MAX(a_adi) + '/' + MAX(a_fadres1) AS D FROM tbl_001_cari"))
+        Assert.Equal("1/Ayşe Demir/Gül Sok. 8", TestDb.Deger("SELECT CAST(COUNT(*) AS nvarchar(9)) + '/' + MAX(a_adi) + '/' + MAX(a_fadres1) AS D FROM tbl_001_cari"))
         Assert.Equal({"Kayıt Eklendi", "Kayıt Güncellendi"}, TestDb.Mesajlar.GetRange(1, 2).ToArray())
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
@@ -189,10 +178,10 @@ Public Class AnaTests
         TestDb.Kur()
         eyaz.SQL_KOS("INSERT INTO tbl_001_cari (a_id, a_kod, a_adi, a_fgsm) VALUES (7, '7', N'Mehmet Kaya', '05329876543')")
         ' Closing the listener only hides it; the menu item shows it again.
-        Ana()
+        TestDb.Ana()
         TORREVIA.callid.TEL_YAKALA.Close()
         Assert.False(TORREVIA.callid.TEL_YAKALA.Visible)
-        Ana().A02_07.PerformClick()
+        TestDb.Ana().A02_07.PerformClick()
         Assert.True(TORREVIA.callid.TEL_YAKALA.Visible)
         Dim DOSYA As String = Path.GetFullPath(System.Configuration.ConfigurationManager.AppSettings("CallerIdFile"))
         Dim F As TORREVIA.Info_1 = Nothing
@@ -225,7 +214,7 @@ Public Class AnaTests
     Public Sub Sube_Tanimlari_add_link_a_user_rename_and_delete_a_branch()
         TestDb.Kur()
         eyaz.SQL_KOS("INSERT INTO tbl_user (a_id, a_kod, a_adi) VALUES (5, 'K5', N'Kasiyer')")
-        Ana().ŞubeTanımlarıToolStripMenuItem.PerformClick()
+        TestDb.Ana().ŞubeTanımlarıToolStripMenuItem.PerformClick()
         Dim F As TORREVIA.Sube = Son(Of TORREVIA.Sube)()
         Try
             F.B_Ekle.PerformClick()
@@ -238,15 +227,15 @@ Public Class AnaTests
             F.Tmetin2.Metin.Text = "Moda"
             TestDb.Cevapla("Tamam")
             F.B_Kaydet.PerformClick()
-            Assert.Equal("2/Moda/YAZ2.BAT", Deger("SELECT a_kod + '/' + a_adi + '/' + a_yazyol AS D FROM tbl_001_sube WHERE a_id = 2"))
-            Assert.Equal("5", Deger("SELECT a_uid AS D FROM tbl_001_men_sube_user WHERE a_sid = 2"))
+            Assert.Equal("2/Moda/YAZ2.BAT", TestDb.Deger("SELECT a_kod + '/' + a_adi + '/' + a_yazyol AS D FROM tbl_001_sube WHERE a_id = 2"))
+            Assert.Equal("5", TestDb.Deger("SELECT a_uid AS D FROM tbl_001_men_sube_user WHERE a_sid = 2"))
             F.B_Cik2.PerformClick()
             Assert.Equal("2", F.LKAYSAY.Text)
             F.DGV1.X_Secili_Satir = Satir(F.DGV1, "a_adi", "Moda")
             TestDb.Cevapla("Evet", "Tamam")
             F.B_Sil.PerformClick()
-            Assert.Equal("Merkez", Deger("SELECT a_adi AS D FROM tbl_001_sube"))
-            Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_001_men_sube_user"))
+            Assert.Equal("Merkez", TestDb.Deger("SELECT a_adi AS D FROM tbl_001_sube"))
+            Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_sube_user"))
             Assert.Equal({"Kayıt Eklendi", "Kayıt Güncellendi", "Moda kaydını silmek istiyor musunuz ? ", "Kayıt Silindi"}, TestDb.Mesajlar.ToArray())
             Assert.Equal(1, F.DGV1.RowCount)
         Finally
@@ -257,7 +246,7 @@ Public Class AnaTests
     <Fact>
     Public Sub Urun_Iptal_Nedenleri_add_change_and_delete_a_reason()
         TestDb.Kur()
-        Ana().A01_15.PerformClick()
+        TestDb.Ana().A01_15.PerformClick()
         Dim F As TORREVIA.Iptal_Neden = Son(Of TORREVIA.Iptal_Neden)()
         Try
             F.B_Ekle.PerformClick()
@@ -267,14 +256,14 @@ Public Class AnaTests
             F.Tmetin2.Metin.Text = "Yanlış ürün"
             TestDb.Cevapla("Tamam")
             F.B_Kaydet.PerformClick()
-            Assert.Equal("1/01/Yanlış ürün", Deger("SELECT CAST(COUNT(*) AS nvarchar(9)) + '/' + MAX(a_kod) + '/' + MAX(a_adi) AS D FROM tbl_001_men_iptal_neden"))
+            Assert.Equal("1/01/Yanlış ürün", TestDb.Deger("SELECT CAST(COUNT(*) AS nvarchar(9)) + '/' + MAX(a_kod) + '/' + MAX(a_adi) AS D FROM tbl_001_men_iptal_neden"))
             F.B_Cik2.PerformClick()
             F.B_Bul.PerformClick()
             Assert.Equal("Yanlış ürün", F.DGV1.X_NULA(0, "a_adi"))
             F.DGV1.X_Secili_Satir = 0
             TestDb.Cevapla("Evet", "Tamam")
             F.B_Sil.PerformClick()
-            Assert.Equal("0", Deger("SELECT COUNT(*) AS D FROM tbl_001_men_iptal_neden"))
+            Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_iptal_neden"))
             Assert.Equal(4, TestDb.Mesajlar.Count)
             Assert.Empty(TestDb.Beklenmeyen)
         Finally
@@ -288,7 +277,7 @@ Public Class AnaTests
         Dim ESKI As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = KLASOR
         Try
-            Ana().SQLServerBağlantıAyarlarıToolStripMenuItem.PerformClick()
+            TestDb.Ana().SQLServerBağlantıAyarlarıToolStripMenuItem.PerformClick()
             Dim F As TORREVIA.A_BAGLANTI = Son(Of TORREVIA.A_BAGLANTI)()
             F.Button3.PerformClick()
             F.TextBox1.Text = "Şube Sunucusu"
@@ -301,7 +290,7 @@ Public Class AnaTests
             Assert.Equal("Şube Sunucusu", TORREVIA.Genel.Kripto(SATIRLAR(0), 0))
             Assert.Contains(";Data Source=" & KLASOR & ";Password=sa;Initial Catalog=eyaz;", TORREVIA.Genel.Kripto(SATIRLAR(1), 0))
 
-            Ana().SQLServerBağlantıAyarlarıToolStripMenuItem.PerformClick()
+            TestDb.Ana().SQLServerBağlantıAyarlarıToolStripMenuItem.PerformClick()
             F = Son(Of TORREVIA.A_BAGLANTI)()
             Try
                 Assert.Equal(1, F.DGV1.Rows.Count)
@@ -321,7 +310,7 @@ Public Class AnaTests
     Public Sub Yazilim_Hakkinda_shows_the_version()
         TestDb.Yeni()
         Dim YAZI As String = ""
-        TestDb.Diyalog(Of TORREVIA.A_HAK)(Sub() Ana().A05_01.PerformClick(),
+        TestDb.Diyalog(Of TORREVIA.A_HAK)(Sub() TestDb.Ana().A05_01.PerformClick(),
             Sub(F)
                 YAZI = F.Label2.Text
                 F.B_Tamam.PerformClick()
@@ -334,7 +323,7 @@ Public Class AnaTests
     Public Sub Cikis_Hayir_keeps_the_program_open()
         TestDb.Yeni()
         TestDb.Cevapla("Hayır")
-        Ana().A05_02.PerformClick()
+        TestDb.Ana().A05_02.PerformClick()
         TestDb.Bekle()
         Assert.Equal({"Programdan Çıkmak İstiyor musunuz ?"}, TestDb.Mesajlar.ToArray())
         Assert.True(TORREVIA.Genel.F_Ana.Visible)
@@ -350,7 +339,7 @@ Public Class AnaTests
             TestDb.Yeni()
             TestDb.Cevapla("Evet")
             File.WriteAllText(ISARET, "ÖNCE")
-            Ana().A05_02.PerformClick()
+            TestDb.Ana().A05_02.PerformClick()
             File.WriteAllText(ISARET, "SONRA")
             Return
         End If
@@ -390,8 +379,8 @@ Public Class AnaTests
                 C.WaitForExit()
             End Try
         End Using
-        Assert.Equal("1/Firma 1", Deger("SELECT CAST(a_id AS nvarchar(9)) + '/' + a_adi AS D FROM tbl_firma"))
-        Assert.Equal("Merkez", Deger("SELECT a_adi AS D FROM tbl_001_sube"))
+        Assert.Equal("1/Firma 1", TestDb.Deger("SELECT CAST(a_id AS nvarchar(9)) + '/' + a_adi AS D FROM tbl_firma"))
+        Assert.Equal("Merkez", TestDb.Deger("SELECT a_adi AS D FROM tbl_001_sube"))
         Assert.Equal(1, eyaz.SQL_TABLO("SELECT a_master_id FROM tbl_001_men_adisyon WHERE 1 = 0", "T", False, False, False).Columns.Count)
     End Sub
 

@@ -50,14 +50,6 @@ Public Class ParcaTests
         Return String.Join(",", S.ToArray())
     End Function
 
-    ''' <summary>The open MDI child of ANA of type T.</summary>
-    Private Shared Function Acik(Of T As Form)() As T
-        For Each F As Form In Genel.F_Ana.MdiChildren
-            If TypeOf F Is T AndAlso Not F.IsDisposed Then Return F
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>The texts of a combo's items.</summary>
     Private Shared Function Ogeler(ByVal C As ComboBox) As String()
         Dim S As New List(Of String)
@@ -243,18 +235,18 @@ Public Class ParcaTests
         ' A report of class "Genel" defined on the report screens: its type and subtype, its SQL
         ' and its criterion 1, the record id.
         Genel.F_Ana.Show() : Genel.F_Ana.A03.PerformClick()
-        Dim R As Fr_Rapor = Acik(Of Fr_Rapor)()
+        Dim R As Fr_Rapor = TestDb.Acik(Of Fr_Rapor)()
         R.Button1.PerformClick()
-        Dim T1 As Fr_tur = Acik(Of Fr_tur)()
+        Dim T1 As Fr_tur = TestDb.Acik(Of Fr_tur)()
         T1.B_Ekle.PerformClick() : T1.Tmetin2.Metin.Text = "Stok"
         TestDb.Cevapla("Tamam") : T1.B_Kaydet.PerformClick() : T1.Dispose()
         R.Button2.PerformClick()
-        Dim T2 As Fr_Tur2 = Acik(Of Fr_Tur2)()
+        Dim T2 As Fr_Tur2 = TestDb.Acik(Of Fr_Tur2)()
         T2.B_Ekle.PerformClick() : T2.Tmetin2.Metin.Text = "Kart"
         TestDb.Cevapla("Tamam") : T2.B_Kaydet.PerformClick() : T2.Dispose()
         R.Dispose()
         Genel.F_Ana.A03.PerformClick()
-        R = Acik(Of Fr_Rapor)()
+        R = TestDb.Acik(Of Fr_Rapor)()
         R.B_Ekle.PerformClick()
         R.Tmetin1.Metin.Text = "Stok Kartı" : R.Tmetin2.Metin.Text = "stok.frx" : R.TextBox2.Text = "SELECT a_kod, a_adi FROM @tfrm@stok WHERE a_id = @1@"
         TestDb.Cevapla("Tamam") : R.B_Kaydet.PerformClick()
@@ -275,7 +267,7 @@ Public Class ParcaTests
         Assert.Equal(1, F.DGV1.Rows.Count)
         F.Button23.PerformClick()
         Assert.True(F.IsDisposed)
-        Dim G As FR_Goster = Acik(Of FR_Goster)()
+        Dim G As FR_Goster = TestDb.Acik(Of FR_Goster)()
         Assert.Contains("a_kod | a_adi" & vbLf & "U2 | Su" & vbLf & vbLf, G.PreviewControl1.Controls(0).Text.Replace(vbCr, ""))
         G.Dispose()
         Assert.Empty(TestDb.Beklenmeyen)

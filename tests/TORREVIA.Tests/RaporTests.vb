@@ -5,14 +5,6 @@
 ''' </summary>
 Public Class RaporTests
 
-    ''' <summary>The open MDI child of ANA of type T (the report screens are ANA's children).</summary>
-    Private Shared Function Acik(Of T As Form)() As T
-        For Each F As Form In Genel.F_Ana.MdiChildren
-            If TypeOf F Is T AndAlso Not F.IsDisposed Then Return F
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>ANA shown and its "Raporlar" opened (report screens a failed test left open are closed first).</summary>
     Private Shared Function Raporlar() As Fr_Rapor
         Genel.F_Ana.Show()
@@ -20,7 +12,7 @@ Public Class RaporTests
             If TypeOf F Is Fr_Rapor OrElse TypeOf F Is Fr_tur OrElse TypeOf F Is Fr_Tur2 OrElse TypeOf F Is FR_Goster Then F.Dispose()
         Next
         Genel.F_Ana.A03.PerformClick()
-        Return Acik(Of Fr_Rapor)()
+        Return TestDb.Acik(Of Fr_Rapor)()
     End Function
 
     ''' <summary>
@@ -32,12 +24,12 @@ Public Class RaporTests
         eyaz.SQL_KOS("UPDATE men_raserver SET a_rapyol = @p0", False, New Object() {TestDb.Kur() & "\"})
         Dim R As Fr_Rapor = Raporlar()
         R.Button1.PerformClick()
-        Dim T As Fr_tur = Acik(Of Fr_tur)()
+        Dim T As Fr_tur = TestDb.Acik(Of Fr_tur)()
         T.B_Ekle.PerformClick() : T.Tmetin2.Metin.Text = "Satış"
         TestDb.Cevapla("Tamam") : T.B_Kaydet.PerformClick()
         T.Dispose()
         R.Button2.PerformClick()
-        Dim T2 As Fr_Tur2 = Acik(Of Fr_Tur2)()
+        Dim T2 As Fr_Tur2 = TestDb.Acik(Of Fr_Tur2)()
         T2.B_Ekle.PerformClick() : T2.Tmetin2.Metin.Text = "Günlük"
         TestDb.Cevapla("Tamam") : T2.B_Kaydet.PerformClick()
         T2.Dispose()
@@ -111,7 +103,7 @@ Public Class RaporTests
     Public Sub Report_types_and_subtypes_are_added_renamed_and_deleted()
         Dim R As Fr_Rapor = Hazirla()
         R.Button1.PerformClick()
-        Dim T As Fr_tur = Acik(Of Fr_tur)()
+        Dim T As Fr_tur = TestDb.Acik(Of Fr_tur)()
         T.B_Bul.PerformClick()
         ' A double click on a row opens it (the grid's handler joined).
         Tikla("OnCellDoubleClick", T.DGV1.Izgara, New DataGridViewCellEventArgs(1, 0))
@@ -129,7 +121,7 @@ Public Class RaporTests
 
         ' Enter on a subtype's row opens it with its type; it is renamed.
         R.Button2.PerformClick()
-        Dim T2 As Fr_Tur2 = Acik(Of Fr_Tur2)()
+        Dim T2 As Fr_Tur2 = TestDb.Acik(Of Fr_Tur2)()
         T2.B_Bul.PerformClick()
         Tikla("OnKeyDown", T2.DGV1, New KeyEventArgs(Keys.Enter))
         Assert.Equal("Satışlar", T2.ComboBox3.Text)
@@ -232,7 +224,7 @@ Public Class RaporTests
         Ekle(R, "Ürünler", "SELECT a_kod, a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@ ORDER BY a_kod")
         Kriterler(R, {"Ürün Adı", "Metin", "Benzer", "", ""})
         R.Button4.PerformClick()
-        Dim G As FR_Goster = Acik(Of FR_Goster)()
+        Dim G As FR_Goster = TestDb.Acik(Of FR_Goster)()
         Assert.Contains(vbLf & "VERI" & vbLf & "a_kod | a_adi" & vbLf & "U1 | Çay" & vbLf & "U2 | Su" & vbLf & "U3 | Çorba" & vbLf & vbLf, Onizleme(G))
 
         ' "Filitre": the value "Ç" keeps the rows whose name starts with it.
@@ -270,7 +262,7 @@ Public Class RaporTests
         Dim R As Fr_Rapor = Hazirla()
         Dim ID As Long = Ekle(R, "Ürünler", "SELECT a_kod FROM @tfrm@stok")
         R.Button4.PerformClick()
-        Dim G As FR_Goster = Acik(Of FR_Goster)()
+        Dim G As FR_Goster = TestDb.Acik(Of FR_Goster)()
         ' "Tasarla": the layout gets a name in the designer, which saves it to its file.
         TestDb.Acilinca(Of FastReport.Design.StandardDesigner.DesignerWindow)(
             Sub(D)
@@ -290,7 +282,7 @@ Public Class RaporTests
         ' Shown again from the list, the layout comes from the database.
         R.B_Cik2.PerformClick()
         Sec(R, "Ürünler") : R.B_Sec.PerformClick()
-        G = Acik(Of FR_Goster)()
+        G = TestDb.Acik(Of FR_Goster)()
         Assert.StartsWith("Ürün Listesi" & vbLf, Onizleme(G))
         G.Dispose()
         R.Dispose()
@@ -314,7 +306,7 @@ Public Class RaporTests
         R.Button4.PerformClick()
         Assert.Equal({"Rapor Adı boş bırakılamaz.", "Rapor SQL Cümlesi boş bırakılamaz.", "Ürünler kaydı zaten var. Lütfen değiştiriniz.", "Henüz kaydedilmemiş rapora filtre oluşturulamaz.", "Henüz kaydedilmemiş rapor gösterilemez."}, TestDb.Mesajlar.ToArray())
         Assert.Equal(1, Satirlar("SELECT a_id FROM TBL_FR_RAPOR").Rows.Count)
-        Assert.Null(Acik(Of FR_Goster)())
+        Assert.Null(TestDb.Acik(Of FR_Goster)())
         R.Dispose()
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub

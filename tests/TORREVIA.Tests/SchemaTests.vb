@@ -44,18 +44,18 @@ Public Class SchemaTests
     Public Sub Tablolari_Olustur_then_Guncelle_give_the_tables_and_columns_the_jobs_use()
         TestDb.Yeni()
         TestDb.Cevapla("Tamam")
-        AnaTests.Ana().A04_01.PerformClick()
+        TestDb.Ana().A04_01.PerformClick()
         For Each T As String In Tablolar
             Assert.True(Kolonlar(T) <> "", T)
         Next
         Assert.DoesNotContain("a_master_id,", Kolonlar("tbl_001_men_adisyon"))
         TestDb.Cevapla("Tamam")
-        AnaTests.Ana().A04_02.PerformClick()
+        TestDb.Ana().A04_02.PerformClick()
         For Each K As String In Eklenen
             Assert.Contains(K.Split("."c)(1) & ",", Kolonlar(K.Split("."c)(0)))
         Next
         Assert.Equal({"Tablo oluşturma işlemi tamamlandı", "Tablo güncelleme işlemi tamamlandı"}, TestDb.Mesajlar.ToArray())
-        Assert.Equal("1/Firma 1", AnaTests.Deger("SELECT CAST(a_id AS nvarchar(9)) + '/' + a_adi AS D FROM tbl_firma"))
+        Assert.Equal("1/Firma 1", TestDb.Deger("SELECT CAST(a_id AS nvarchar(9)) + '/' + a_adi AS D FROM tbl_firma"))
     End Sub
 
     <Fact>
@@ -63,7 +63,7 @@ Public Class SchemaTests
         TestDb.Kur()
         Dim ONCE As String = Hepsi()
         TestDb.Cevapla("Tamam")
-        AnaTests.Ana().A04_02.PerformClick()
+        TestDb.Ana().A04_02.PerformClick()
         Assert.Equal(ONCE, Hepsi())
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
@@ -73,8 +73,8 @@ Public Class SchemaTests
         TestDb.Kur()
         Assert.Equal({1L, 2L}, {eyaz.TSAY.MAX_Cari(1), eyaz.TSAY.MAX_Cari(1)})
         Assert.Equal({1L, 2L, 1L, 3L}, {eyaz.TSAY.MAX_FIS_SCFAT(10, 1), eyaz.TSAY.MAX_FIS_SCFAT(10, 1), eyaz.TSAY.MAX_FIS_SG(51, 1), eyaz.TSAY.MAX_FIS_SC(10, 1)})
-        Assert.Equal("2", AnaTests.Deger("SELECT a_max AS D FROM tbl_001_maxid WHERE a_tur = 'KART' AND a_id = 1"))
-        Assert.Equal("3", AnaTests.Deger("SELECT a_max AS D FROM tbl_001_01_maxid WHERE a_id = 10"))
+        Assert.Equal("2", TestDb.Deger("SELECT a_max AS D FROM tbl_001_maxid WHERE a_tur = 'KART' AND a_id = 1"))
+        Assert.Equal("3", TestDb.Deger("SELECT a_max AS D FROM tbl_001_01_maxid WHERE a_id = 10"))
     End Sub
 
     Private Shared Function Bakiye() As String

@@ -75,6 +75,32 @@ Public Module TestDb
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Kolon).Index, Satir)})
     End Sub
 
+    ''' <summary>
+    ''' The main window, shown as the start shows it, with the working company's prefixes in Genel
+    ''' (ApplicationEvents.vb); it opens the caller-ID listener as its MDI child.
+    ''' </summary>
+    Public Function Ana() As TORREVIA.ANA
+        TORREVIA.Genel.AFRM = eyaz.KUL.tfrm
+        TORREVIA.Genel.APER = eyaz.KUL.tper
+        If Not TORREVIA.Genel.F_Ana.Visible Then TORREVIA.Genel.F_Ana.Show()
+        Bekle(100)
+        Return TORREVIA.Genel.F_Ana
+    End Function
+
+    ''' <summary>The open MDI child of the main window of type T.</summary>
+    Public Function Acik(Of T As Form)() As T
+        For Each F As Form In TORREVIA.Genel.F_Ana.MdiChildren
+            If TypeOf F Is T AndAlso Not F.IsDisposed Then Return F
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Column D of a query's first row, on the main connection or on Baglanti.</summary>
+    Public Function Deger(ByVal Sql As String, Optional ByVal Baglanti As String = Nothing) As String
+        If Baglanti Is Nothing Then Return eyaz.NULA(eyaz.SQL_TABLO(Sql, "T", False, False, False), 0, "D")
+        Return eyaz.NULA(eyaz.SQL_TABLO_2005(Baglanti, Sql, "T", False, False, False, False), 0, "D")
+    End Function
+
     ''' <summary>Pumps the message loop for a while, so timers, dialogs and their answers run.</summary>
     Public Sub Bekle(Optional ByVal Ms As Integer = 300)
         Izle()

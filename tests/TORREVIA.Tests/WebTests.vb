@@ -27,21 +27,6 @@ Public Class WebTests
         Next
     End Sub
 
-    Private Shared Function Deger(ByVal Sql As String, Optional ByVal Baglanti As String = Nothing) As String
-        If Baglanti Is Nothing Then Return eyaz.NULA(eyaz.SQL_TABLO(Sql, "T", False, False, False), 0, "D")
-        Return eyaz.NULA(eyaz.SQL_TABLO_2005(Baglanti, Sql, "T", False, False, False, False), 0, "D")
-    End Function
-
-    ' The main window, shown as the start shows it, with the working company's prefixes in Genel
-    ' (ApplicationEvents.vb).
-    Private Shared Function Ana() As ANA
-        Genel.AFRM = eyaz.KUL.tfrm
-        Genel.APER = eyaz.KUL.tper
-        Genel.F_Ana.Show()
-        TestDb.Bekle(100)
-        Return Genel.F_Ana
-    End Function
-
     ' Two waiting web orders (a_durum 1) as the web site writes them: Ali (new customer) with a
     ' pizza and two colas, Ayşe (known by phone) with a pizza and a dessert no kitchen of branch 1
     ' makes. The main window's "Web Sipariş" button opens Web_Siparis, whose timer takes them in.
@@ -56,12 +41,12 @@ Public Class WebTests
             "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (2, 3, 1, 1, 30, '', 1)"}
             Assert.True(eyaz.SQL_KOS(S, True), S)
         Next
-        Ana().SimpleButton3.PerformClick()
+        TestDb.Ana().SimpleButton3.PerformClick()
         Dim W As Web_Siparis = Application.OpenForms.OfType(Of Web_Siparis)().Last()
         ' The importer looks every 10 s; the test need not wait that long.
         W.Timer1.Interval = 100
         Dim SON As Date = Now.AddSeconds(20)
-        While Deger("SELECT COUNT(*) AS D FROM tbl_001_web_sipmas WHERE a_durum = 1") <> "0" AndAlso Now < SON
+        While TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_web_sipmas WHERE a_durum = 1") <> "0" AndAlso Now < SON
             TestDb.Bekle(100)
         End While
         TestDb.Bekle(300)
@@ -81,11 +66,11 @@ Public Class WebTests
             Assert.NotEqual(0L, ADS1)
             Assert.NotEqual(ADS1, ADS2)
             ' Ali is a new customer with a WEB: code; Ayşe is found by her phone.
-            Dim ALI As String = Deger("SELECT a_id AS D FROM tbl_001_cari WHERE a_adi = 'Ali Veli' AND a_ftel = '05321112233' AND a_kod LIKE 'WEB:%'")
+            Dim ALI As String = TestDb.Deger("SELECT a_id AS D FROM tbl_001_cari WHERE a_adi = 'Ali Veli' AND a_ftel = '05321112233' AND a_kod LIKE 'WEB:%'")
             Assert.NotEqual("", ALI)
-            Assert.Equal(ALI, Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & ADS1))
-            Assert.Equal("50", Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & ADS2))
-            Assert.Equal("2", Deger("SELECT COUNT(*) AS D FROM tbl_001_cari"))
+            Assert.Equal(ALI, TestDb.Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & ADS1))
+            Assert.Equal("50", TestDb.Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & ADS2))
+            Assert.Equal("2", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_cari"))
             ' The bills' lines, on one virtual table each; the dessert has no kitchen: marked 99, not sold.
             Dim SAT As DataTable = eyaz.SQL_TABLO("SELECT a_master_id, a_sid, a_mik, a_tut, a_yer, a_mutfakid, a_yildiz, a_not FROM tbl_001_men_adisyon ORDER BY a_master_id, a_sira", "T", False, False, False)
             Assert.Equal(3, SAT.Rows.Count)
@@ -170,11 +155,11 @@ Public Class WebTests
             TestDb.Cevapla("Tamam")
             W.SimpleButton5.PerformClick()
             Assert.Equal({"Sipariş Alındı"}, TestDb.Mesajlar.ToArray())
-            Assert.Equal("Siparişler Hazırlanıyor", Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1001", WEB))
+            Assert.Equal("Siparişler Hazırlanıyor", TestDb.Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1001", WEB))
             ' The member became a local customer, linked back in the web shop.
-            Dim CARI As String = Deger("SELECT a_id AS D FROM tbl_001_cari WHERE a_adi = 'Ali Veli' AND a_fgsm = '05321234567'")
+            Dim CARI As String = TestDb.Deger("SELECT a_id AS D FROM tbl_001_cari WHERE a_adi = 'Ali Veli' AND a_fgsm = '05321234567'")
             Assert.NotEqual("", CARI)
-            Assert.Equal(CARI, Deger("SELECT a_tsetid AS D FROM tbl_uye WHERE a_id = 1", WEB))
+            Assert.Equal(CARI, TestDb.Deger("SELECT a_tsetid AS D FROM tbl_uye WHERE a_id = 1", WEB))
             Dim SAT As DataTable = eyaz.SQL_TABLO("SELECT a_sid, a_mik, a_tut, a_yer, a_cid, a_subeid, a_mutfakid, a_master_id FROM tbl_001_men_adisyon ORDER BY a_sira", "T", False, False, False)
             Assert.Equal(2, SAT.Rows.Count)
             Assert.Equal("1,2", eyaz.NULA(SAT, 0, "a_sid") & "," & eyaz.NULA(SAT, 1, "a_sid"))
@@ -183,8 +168,8 @@ Public Class WebTests
             Assert.Equal(CARI, eyaz.NULA(SAT, 1, "a_cid"))
             Assert.Equal("1,2", eyaz.NULA(SAT, 0, "a_mutfakid") & "," & eyaz.NULA(SAT, 1, "a_mutfakid"))
             ' Its bill and a kitchen ticket for each kitchen.
-            Assert.Equal(CARI, Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & eyaz.NULN(SAT, 0, "a_master_id")))
-            Assert.Equal("2", Deger("SELECT COUNT(*) AS D FROM tbl_001_men_pserver"))
+            Assert.Equal(CARI, TestDb.Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & eyaz.NULN(SAT, 0, "a_master_id")))
+            Assert.Equal("2", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_pserver"))
             ' The list now holds Can's order alone. Its product stands for no local stock, so it
             ' is refused; it is cancelled in the web shop.
             Assert.Equal(1, W.DGV1.Izgara.Rows.Count)
@@ -193,13 +178,13 @@ Public Class WebTests
             TestDb.Cevapla("Tamam")
             W.SimpleButton5.PerformClick()
             Assert.Equal("İnternet Ürünü ile Şube Ürünleri Birbirlerini Tutmuyor.", TestDb.Mesajlar.Last())
-            Assert.Equal("Yeni Sipariş", Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
+            Assert.Equal("Yeni Sipariş", TestDb.Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
             TestDb.Cevapla("Evet", "Tamam")
             W.SimpleButton4.PerformClick()
             Assert.Equal("Sipariş İptal Edildi", TestDb.Mesajlar.Last())
-            Assert.Equal("Sipariş İptal Edildi", Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
+            Assert.Equal("Sipariş İptal Edildi", TestDb.Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
             Assert.Equal(0, W.DGV1.Izgara.Rows.Count)
-            Assert.Equal("2", Deger("SELECT COUNT(*) AS D FROM tbl_001_men_adisyon"))
+            Assert.Equal("2", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_adisyon"))
             Assert.Empty(TestDb.Beklenmeyen)
         Finally
             Environment.CurrentDirectory = ESKI
@@ -221,8 +206,8 @@ Public Class WebTests
         TestDb.Kur()
         Tanimlar()
         Web_Siparisleri_Al().Dispose()
-        Dim ADS1 As String = Deger("SELECT a_ads_id AS D FROM tbl_001_web_sipmas WHERE a_id = 1")
-        Dim MASA1 As String = Deger("SELECT a_mid AS D FROM tbl_001_men_adisyon WHERE a_master_id = " & ADS1)
+        Dim ADS1 As String = TestDb.Deger("SELECT a_ads_id AS D FROM tbl_001_web_sipmas WHERE a_id = 1")
+        Dim MASA1 As String = TestDb.Deger("SELECT a_mid AS D FROM tbl_001_men_adisyon WHERE a_master_id = " & ADS1)
         ' What the screens show, gathered while Sipariş Takibi is open (its dialog ends either way).
         Dim GORULEN As New List(Of String), HATA As Exception = Nothing
         ' Sipariş Takibi opens for the company and branch chosen first.
@@ -279,7 +264,7 @@ Public Class WebTests
                     F.Button9.PerformClick()
                 End Try
             End Sub)
-        Ana().SimpleButton2.PerformClick()
+        TestDb.Ana().SimpleButton2.PerformClick()
         Assert.Null(HATA)
         Dim HEPSI As String = "Ali Veli:Kola,Ali Veli:Pizza,Ayşe Kaya:Pizza"
         Assert.Equal({"Merkez/Tümü", HEPSI, GORULEN(2).Split("="c)(1) & "=" & GORULEN(2).Split("="c)(1), "Ali Veli:Kola", "Ayşe Kaya:Pizza", "", HEPSI, "", "", HEPSI,
