@@ -55,29 +55,13 @@ Public Class SatisTests
         C.GetType().GetMethod(Ad, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {E})
     End Sub
 
-    ' Runs Islem on the dialog of type T that Ac opens, and rethrows what failed in it. Each
-    ' dialog gets its own timer: Mono does not raise a timer's Tick again while its handler runs,
-    ' so a dialog opened from inside another one's Islem needs a timer of its own.
+    ' Runs Islem on the dialog of type T that Ac opens (TestDb.Diyalog); the order screen is left
+    ' closed afterwards.
     Private Shared Sub Diyalog(Of T As Form)(ByVal Ac As Action, ByVal Islem As Action(Of T))
-        Dim HATA As Exception = Nothing
-        Dim SAAT As New Timer With {.Interval = 50}
-        AddHandler SAAT.Tick, Sub()
-                                  Dim F As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(A) A.Visible)
-                                  If F Is Nothing Then Exit Sub
-                                  SAAT.Stop()
-                                  Try
-                                      Islem(F)
-                                  Catch ex As Exception
-                                      HATA = ex
-                                  End Try
-                                  If HATA IsNot Nothing OrElse TypeOf F Is satisH Then F.Dispose()
-                              End Sub
-        TestDb.Izle()
-        SAAT.Start()
-        Ac()
-        SAAT.Dispose()
-        TestDb.Bekle(100)
-        If HATA IsNot Nothing Then Throw New Exception("In " & GetType(T).Name, HATA)
+        TestDb.Diyalog(Of T)(Ac, Sub(F)
+                                     Islem(F)
+                                     If TypeOf F Is satisH Then F.Dispose()
+                                 End Sub)
     End Sub
 
     ' "Paket Adisyon" on the main window: company 1 and branch Merkez, then Islem on the order
