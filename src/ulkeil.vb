@@ -14,8 +14,8 @@ Public Class ulkeil
         If e.KeyChar = Chr(27) Then e.Handled = True
         If e.KeyChar = Chr(13) Then
             ' Enter in the order field moves to Update when a row is loaded, otherwise to Add.
-            If Ad = "Tmetin2" Then If Tmetin1.Metin.Tag <> 0 Then Button1.Focus() Else : Button2.Focus()
-            If Ad = "Tmetin4" Then If Tmetin3.Metin.Tag <> 0 Then Button5.Focus() Else : Button6.Focus()
+            If Ad = "Tmetin2" Then If Tmetin1.Metin.Tag <> 0 Then Button1.Focus() Else Button2.Focus()
+            If Ad = "Tmetin4" Then If Tmetin3.Metin.Tag <> 0 Then Button5.Focus() Else Button6.Focus()
         End If
     End Sub
     Public Sub EYAZ_KeyDown(ByVal Ad As String, ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
