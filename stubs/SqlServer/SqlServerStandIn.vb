@@ -211,6 +211,11 @@ Public Class StandInCommand
         Return If(Okur, New StandInReader(Komut("PRAGMA sqlstub_none").ExecuteReader(Davranis)), Nothing)
     End Function
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then Q.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Private Function Komut(ByVal Metin As String) As SqliteCommand
         Q.Connection = Baglanti.Db
         Q.CommandText = Metin
