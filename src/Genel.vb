@@ -356,6 +356,7 @@ SUBELI_SISTEM:
         Dim T As New DataTable
         Dim I As Integer = 0
         Dim N As String = ""
+        Dim DEGER1 As String = ""
         Dim ALAN As String = "a_sql"
         If Sira > 0 Then ALAN = "a_sql" & Sira
         T = SQL_TABLO("SELECT " & ALAN & " AS a_sql FROM TBL_FR_RAPOR WHERE a_id = @p0", "T", New Object() {RaporId})
@@ -363,8 +364,9 @@ SUBELI_SISTEM:
         T = SQL_TABLO("SELECT a_sira, a_tur, a_kos, a_deg1, a_deg2 FROM TBL_FR_RAPKR WHERE a_id = @p0 ORDER BY a_sira", "T", New Object() {RaporId})
         For I = 0 To T.Rows.Count - 1
             N = NULN(T, I, "a_sira")
-            SQL = SQL.Replace("@" & N & "@", Kriter_Degeri(NULA(T, I, "a_tur"), NULA(T, I, "a_kos"), NULA(T, I, "a_deg1")))
-            SQL = SQL.Replace("@" & N & "-1@", Kriter_Degeri(NULA(T, I, "a_tur"), NULA(T, I, "a_kos"), NULA(T, I, "a_deg1")))
+            DEGER1 = Kriter_Degeri(NULA(T, I, "a_tur"), NULA(T, I, "a_kos"), NULA(T, I, "a_deg1"))
+            SQL = SQL.Replace("@" & N & "@", DEGER1)
+            SQL = SQL.Replace("@" & N & "-1@", DEGER1)
             SQL = SQL.Replace("@" & N & "-2@", Kriter_Degeri(NULA(T, I, "a_tur"), NULA(T, I, "a_kos"), NULA(T, I, "a_deg2")))
         Next
         Return SQL
