@@ -185,7 +185,7 @@ Partial Module Genel
             If CT = "T" Then
                 TextCol.Name = Alan
                 TextCol.DataPropertyName = Alan
-                TextCol.CellTemplate.ValueType = Type.GetType("String")
+                TextCol.CellTemplate.ValueType = GetType(String)
                 TextCol.HeaderText = Baslik
                 TextCol.DisplayIndex = Sira
                 TextCol.Width = Boy

@@ -282,13 +282,19 @@ Public Class AnaTests
             F.Button3.PerformClick()
             F.TextBox1.Text = "Şube Sunucusu"
             F.DGV2("a_deger", Satir(F.DGV2, "a_ozellik", "Data Source")).Value = KLASOR
+            ' A value typed into the cell, as a user does, then Kaydet.
+            F.DGV2.CurrentCell = F.DGV2("a_deger", Satir(F.DGV2, "a_ozellik", "Initial Catalog"))
+            F.DGV2.BeginEdit(True)
+            F.DGV2.EditingControl.Text = "yedek"
+            F.Button1.Select()
             TestDb.Cevapla("Tamam")
             F.Button1.PerformClick()
+            Assert.Equal({"Kayıt Tamamlandı."}, TestDb.Mesajlar.ToArray())
             F.Dispose()
             Dim SATIRLAR() As String = File.ReadAllLines("dbcon.ini")
             Assert.Equal(2, SATIRLAR.Length)
             Assert.Equal("Şube Sunucusu", TORREVIA.Genel.Kripto(SATIRLAR(0), 0))
-            Assert.Contains(";Data Source=" & KLASOR & ";Password=sa;Initial Catalog=eyaz;", TORREVIA.Genel.Kripto(SATIRLAR(1), 0))
+            Assert.Contains(";Data Source=" & KLASOR & ";Password=sa;Initial Catalog=yedek;", TORREVIA.Genel.Kripto(SATIRLAR(1), 0))
 
             TestDb.Ana().SQLServerBağlantıAyarlarıToolStripMenuItem.PerformClick()
             F = Son(Of TORREVIA.A_BAGLANTI)()
