@@ -124,10 +124,12 @@ Public Class ulkeil
     End Sub
     Sub TEMIZLEbrans()
         Tmetin1.Metin.Text = ""
+        Tmetin1.Metin.Tag = 0
         Tmetin2.Metin.Text = ""
     End Sub
     Sub TEMIZLEbransalt()
         Tmetin3.Metin.Text = ""
+        Tmetin3.Metin.Tag = 0
         Tmetin4.Metin.Text = ""
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

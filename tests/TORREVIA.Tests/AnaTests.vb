@@ -53,6 +53,16 @@ Public Class AnaTests
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
+    ' Enter in an order field, then Enter on the button it moved the focus to.
+    Private Shared Sub Enter_Bas(ByVal F As Form, ByVal Kutu As TextBox)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Kutu, {New KeyPressEventArgs(Chr(13))})
+        Dim C As Control = F.ActiveControl
+        While TypeOf C Is ContainerControl AndAlso DirectCast(C, ContainerControl).ActiveControl IsNot Nothing
+            C = DirectCast(C, ContainerControl).ActiveControl
+        End While
+        DirectCast(C, Button).PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Il_Ilce_Tanimlari_add_rename_and_delete_a_province_and_its_district()
         TestDb.Kur()
@@ -64,12 +74,21 @@ Public Class AnaTests
                 TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Kırşehir"))
                 F.Tmetin1.Metin.Text = "Nevşehir" : F.Tmetin2.Metin.Text = "50"
                 F.Button1.PerformClick()
+                ' After a change, a new one entered with Enter is added as a new row.
+                F.Tmetin1.Metin.Text = "Aksaray" : F.Tmetin2.Metin.Text = "60"
+                Enter_Bas(F, F.Tmetin2.Metin)
                 TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Nevşehir"))
                 F.Tmetin3.Metin.Text = "Avanos" : F.Tmetin4.Metin.Text = "1"
                 F.Button6.PerformClick()
                 TestDb.Hucre_Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Avanos"))
                 F.Tmetin3.Metin.Text = "Ürgüp"
                 F.Button5.PerformClick()
+                F.Tmetin3.Metin.Text = "Göreme" : F.Tmetin4.Metin.Text = "2"
+                Enter_Bas(F, F.Tmetin4.Metin)
+                ARA.Add(TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_il WHERE a_adi IN (N'Nevşehir', N'Aksaray')"))
+                ARA.Add(TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_ilce WHERE a_adi IN (N'Ürgüp', N'Göreme')"))
+                TestDb.Hucre_Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Göreme"))
+                F.Button4.PerformClick()
                 ARA.Add(TestDb.Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(10)) AS D FROM tbl_il"))
                 ARA.Add(TestDb.Deger("SELECT a_adi AS D FROM tbl_ilce WHERE a_bid = 1 AND a_id = 1"))
                 ' A province with a district is not deleted.
@@ -81,10 +100,10 @@ Public Class AnaTests
                 F.Button3.PerformClick()
                 F.CIKIS.PerformClick()
             End Sub)
-        Assert.Equal({"Nevşehir/50", "Ürgüp", "1"}, ARA.ToArray())
+        Assert.Equal({"2", "2", "Nevşehir/50", "Ürgüp", "2"}, ARA.ToArray())
         Assert.Equal("Branşın alt branşları vardır.Lütfen önce alt branşları siliniz.", TestDb.Mesajlar(0))
         Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
-        Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_il"))
+        Assert.Equal("Aksaray", TestDb.Deger("SELECT a_adi AS D FROM tbl_il"))
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
