@@ -376,8 +376,8 @@ Partial Public Class satisH
         S &= " ORDER BY a_adi"
         TABX = SQL_TABLO(S, "V", False, False, False)
 
-        ' Turn SW off while ListBox2 is rebuilt, so its handler does not refill ListBox3 as well.
-        ' Stok_Getir then runs once, after both lists are set.
+        ' Turn SW off while ListBox2 is rebuilt and ListBox3 goes back to "Tümü" alone, so their
+        ' handlers do not run. Stok_Getir then runs once, after the lists are set.
         SW = False
         ListBox2.Items.Clear()
         ListBox2.Items.Add("Tümü")
@@ -385,6 +385,9 @@ Partial Public Class satisH
             ListBox2.Items.Add(Yasla(NULA(TABX, NO, "a_adi"), 100, "SOL") & " " & NULA(TABX, NO, "a_id"))
         Next
         ListBox2.SelectedIndex = 0
+        ListBox3.Items.Clear()
+        ListBox3.Items.Add("Tümü")
+        ListBox3.SelectedIndex = 0
         SW = True
         Stok_Getir()
     End Sub

@@ -67,20 +67,7 @@ Partial Public Class satisH
         ' A zero bill number means the table has no open bill yet. The number returned by Ekle is
         ' kept in L_ANOSU and written to every line below as a_master_id, so this must run before
         ' any insert.
-        If Val(L_ANOSU.Text) = 0 Then
-            Dim Yeni_Adisyon As New Genel.Adisyon_Fisleri
-            Yeni_Adisyon.Kayit_Tarihi = eyaz.eyazdll4.TTAR.TARIH
-            Yeni_Adisyon.Kayit_Saati = eyaz.eyazdll4.TTAR.SAAT
-            Yeni_Adisyon.Kayit_Masa_Id = Val(SMASA.Tag)
-            Yeni_Adisyon.Kayit_Sube_Id = Val(Label6.Tag)
-            Yeni_Adisyon.Kayit_Notu = ""
-            Yeni_Adisyon.Kayit_Cari_Id = Val(Label2.Tag)
-            Yeni_Adisyon.Kayit_Fis_Nosu = ""
-            Yeni_Adisyon.Kayit_Kisi_Sayisi = Val(TextBox3.Text)
-            Yeni_Adisyon.Kayit_Durum_Bilgisi = 0
-            Yeni_Adisyon.Kayit_Kullanici_Bilgisi = Val(eyaz.eyazdll4.KUL.KOD)
-            L_ANOSU.Text = (Yeni_Adisyon.Ekle)
-        End If
+        If Val(L_ANOSU.Text) = 0 Then Adisyon_Ac()
 
         ' Complimentary items must pass three checks in order. The table's bill must hold at least
         ' one set menu, the chosen product must be part of one of those set menus, and less of it
@@ -384,5 +371,21 @@ Partial Public Class satisH
             Masa_Adisyon(Val(SMASA.Tag), Val(L_ANOSU.Text))
             Tb_Adet.Text = "1" : ComboBox1.SelectedIndex = 0
         End If
+    End Sub
+
+    ''' <summary>Opens the table's bill (Button1, Button13) and shows its number in L_ANOSU.</summary>
+    Private Sub Adisyon_Ac()
+        Dim Yeni_Adisyon As New Genel.Adisyon_Fisleri
+        Yeni_Adisyon.Kayit_Tarihi = eyaz.eyazdll4.TTAR.TARIH
+        Yeni_Adisyon.Kayit_Saati = eyaz.eyazdll4.TTAR.SAAT
+        Yeni_Adisyon.Kayit_Masa_Id = Val(SMASA.Tag)
+        Yeni_Adisyon.Kayit_Sube_Id = Val(Label6.Tag)
+        Yeni_Adisyon.Kayit_Notu = ""
+        Yeni_Adisyon.Kayit_Cari_Id = Val(Label2.Tag)
+        Yeni_Adisyon.Kayit_Fis_Nosu = ""
+        Yeni_Adisyon.Kayit_Kisi_Sayisi = Val(TextBox3.Text)
+        Yeni_Adisyon.Kayit_Durum_Bilgisi = 0
+        Yeni_Adisyon.Kayit_Kullanici_Bilgisi = Val(eyaz.eyazdll4.KUL.KOD)
+        L_ANOSU.Text = (Yeni_Adisyon.Ekle)
     End Sub
 End Class

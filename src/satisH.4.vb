@@ -338,10 +338,20 @@ Partial Public Class satisH
         SOZ = SOZ & " WHERE(" & KUL.tfrm & "men_menudet.a_id = " & GID & ")"
         TABS = SQL_TABLO(SOZ, "T", False, False, False)
 
+        ' Each line goes to its kitchen in the branch, as in Button1; a menu with a product that
+        ' has none is refused before anything is written.
+        Dim MUTFAK(TABS.Rows.Count) As Integer
+        For I = 0 To TABS.Rows.Count - 1
+            MUTFAK(I) = Genel.MUTFAK_BUL(NULN(TABS, I, "a_sid"), Val(Label6.Tag))
+            If MUTFAK(I) = 0 Then MKUTU("Seçilen Ürünün " & Label6.Text & " Şubesinde hangi mutfakta üretileceği belli değil.", "T", "Uyarı") : Exit Sub
+        Next
+        If TABS.Rows.Count > 0 And Val(L_ANOSU.Text) = 0 Then Adisyon_Ac()
+
         For I = 0 To TABS.Rows.Count - 1 Step 1
             SOZ = ""
             SOZ = "INSERT INTO " & KUL.tfrm & "men_adisyon"
-            SOZ = SOZ & " (a_yildiz, a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid, a_not)"
+            SOZ = SOZ & " (a_yildiz, a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid, a_not,"
+            SOZ = SOZ & " a_adet, a_porsiyon, a_durum, a_yer, a_cid, a_subeid, a_mutfakid, a_satdurum, a_master_id)"
             SOZ = SOZ & " VALUES ("
             ' Rows inserted here carry '*'. The print buttons clear it for the whole table after
             ' printing.
@@ -356,7 +366,11 @@ Partial Public Class satisH
             SOZ = SOZ & " '" & TTAR.TR2UK(TTAR.TARIH()) & "', "
             SOZ = SOZ & " '" & Now.ToLongTimeString & "', "
             SOZ = SOZ & " " & Val(KUL.KOD) & ","
-            SOZ = SOZ & " ''"
+            SOZ = SOZ & " '',"
+            SOZ = SOZ & " " & NULN(TABS, I, "a_mik") & ", 1, '0-Bekleyen',"
+            If Me.Text.EndsWith("Paket Adisyon Modülü") Then SOZ = SOZ & " 'Paket Adisyon',"
+            If Me.Text.EndsWith("Hızlı Adisyon Modülü") Then SOZ = SOZ & " 'Hızlı Adisyon',"
+            SOZ = SOZ & " " & Val(Label2.Tag) & ", " & Val(Label6.Tag) & ", " & MUTFAK(I) & ", 0, " & Val(L_ANOSU.Text)
             SOZ = SOZ & " )"
             SQL_KOS(SOZ, False)
             EB = EB + 1

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class SatisTests
 
-    ' Groups Pizza (sub-group Klasik) and İçecek; Margarita (notes Acılı, Bol Peynirli), Sucuklu and
+    ' Groups Pizza (sub-group Klasik, its sub-group İnce) and İçecek; Margarita (notes Acılı, Bol Peynirli), Sucuklu and
     ' Öğle Menüsü made in Fırın, Ayran at the Bar; the set menus Akşam Menüsü and Öğle Menüsü (one
     ' pizza, one drink), which also gives one Ayran as İkram; the menu Aile Menüsü; the panel
     ' Favoriler (Ayran); user 123 with every right; two customers; a cancel reason.
@@ -14,7 +14,8 @@ Public Class SatisTests
             "INSERT INTO tbl_001_stoktur (a_id, a_kod, a_adi, a_kiskod, a_uyar) VALUES (1, '1', 'Pizza', '1', 'Hayır')",
             "INSERT INTO tbl_001_stoktur (a_id, a_kod, a_adi, a_kiskod, a_uyar) VALUES (2, '2', 'İçecek', '2', 'Hayır')",
             "INSERT INTO tbl_001_stoktur1 (a_gid, a_id, a_kod, a_adi) VALUES (1, 1, '11', 'Klasik')",
-            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_okod, a_grup1, a_grup2, a_sfiyat) VALUES (1, 'P1', 'Margarita', '1', 'Pizza', 'Klasik', 50)",
+            "INSERT INTO tbl_001_stoktur2 (a_gid, a_gid1, a_id, a_kod, a_adi) VALUES (1, 1, 1, '111', 'İnce')",
+            "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_okod, a_grup1, a_grup2, a_grup3, a_sfiyat) VALUES (1, 'P1', 'Margarita', '1', 'Pizza', 'Klasik', 'İnce', 50)",
             "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_okod, a_grup1, a_grup2, a_sfiyat) VALUES (2, 'P2', 'Sucuklu', '2', 'Pizza', '', 60)",
             "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_okod, a_grup1, a_grup2, a_sfiyat) VALUES (3, 'I1', 'Ayran', '3', 'İçecek', '', 10)",
             "INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_okod, a_grup1, a_grup2, a_sfiyat) VALUES (4, 'M1', 'Öğle Menüsü', '4', '', '', 70)",
@@ -119,6 +120,7 @@ Public Class SatisTests
                           F.ListBox1.SelectedIndex = 1
                           ARA.Add(F.ListBox2.Items.Count & "|" & F.DGV2("a_adi1", 0).Value & "|" & F.DGV2("a_adi2", 0).Value)
                           F.ListBox2.SelectedIndex = 1
+                          F.ListBox3.SelectedIndex = 1
                           TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
                           ARA.Add(F.Label10.Text & "|" & F.Label4.Text & "|" & String.Join(",", F.ListBox7.Items.Cast(Of String)))
                           ' Count 1 + 1 + 1 - 1; then the portion box has had the focus: 1 + 0.5.
@@ -145,9 +147,11 @@ Public Class SatisTests
                           F.ComboBox1.SelectedItem = "Bedelsiz"
                           ARA.Add(F.Label4.Text)
                           Diyalog(Of Ozellik)(Sub() F.Button1.PerformClick(), Sub(O) Olay(O.ButList1.Sec, "OnClick", EventArgs.Empty))
-                          ' Quick-add: Ayran goes on the ticket as it is picked.
+                          ' Quick-add: Ayran goes on the ticket as it is picked (the first list
+                          ' leaves no İnce filter behind).
                           F.CheckBox1.Checked = True
                           F.ListBox1.SelectedIndex = 2
+                          ARA.Add(String.Join(",", F.ListBox3.Items.Cast(Of String)))
                           TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 0)
                           ARA.Add(F.XGrid1.Rows.Count & "|" & F.Label15.Text & "|" & F.XGrid1("a_yildiz", 0).Value)
                           F.Button2.PerformClick()
@@ -161,7 +165,7 @@ Public Class SatisTests
                       "2|Margarita|Sucuklu",
                       "Margarita|50.00|Acılı,Bol Peynirli",
                       "True|2", "False",
-                      "1|100.00|1|True", "0",
+                      "1|100.00|1|True", "0", "Tümü",
                       "3|110.00|*", "|", "True"}, ARA.ToArray())
         Assert.Equal("1||2|1.5|3|50|100| Acılı|0;1||1|1.5|1.5|0|0||1;3||1|1.5|1.5|10|10||0", Satirlar(SATIR))
         Assert.Equal("1|Paket Adisyon|7|1|1|1;1|Paket Adisyon|7|1|1|1;1|Paket Adisyon|7|1|1|2", Satirlar("SELECT a_master_id, a_yer, a_userid, a_cid, a_subeid, a_mutfakid FROM tbl_001_men_adisyon ORDER BY a_sira"))
@@ -177,6 +181,12 @@ Public Class SatisTests
         Dim ARA As New List(Of String)
         Paket_Adisyon(Sub(F)
                           Giris(F, "123")
+                          ' The whole menu Aile Menüsü (Menüler tab) opens the bill.
+                          F.TabControl1.SelectedIndex = 1
+                          F.ListBox5.SelectedIndex = 0
+                          F.Button13.PerformClick()
+                          ARA.Add(F.XGrid1.Rows.Count & "|" & F.Label15.Text & "|" & (Val(F.L_ANOSU.Text) > 0))
+                          F.TabControl1.SelectedIndex = 0
                           F.CheckBox1.Checked = True
                           ' The panel Favoriler keeps Ayran at row 1, second column.
                           Olay(F.ListBox4, "OnClick", EventArgs.Empty)
@@ -195,19 +205,18 @@ Public Class SatisTests
                           TestDb.Hucre_Tikla(F.DGV2, "a_adi2", 3)
                           TestDb.Hucre_Tikla(F.DGV2, "a_adi1", 1)
                           ARA.Add(F.XGrid1.Rows.Count & "|" & F.Label15.Text)
-                          ' The whole menu Aile Menüsü.
-                          F.ListBox5.SelectedIndex = 0
+                          ' Aile Menüsü again, on the open bill.
                           F.Button13.PerformClick()
-                          ARA.Add(F.XGrid1.Rows.Count.ToString)
+                          ARA.Add(F.XGrid1.Rows.Count & "|" & F.Label15.Text)
                           F.Button6.PerformClick()
                       End Sub)
-        Assert.Equal({"Seçimli Menüler|İçecekler|Ayran|Pizzalar|Sucuklu", "5|140.00", "5"}, ARA.ToArray())
+        Assert.Equal({"2|106.00|True", "Seçimli Menüler|İçecekler|Ayran|Pizzalar|Sucuklu", "7|246.00", "9|352.00"}, ARA.ToArray())
         Assert.Equal({"Pizzalar grubu içinden 1 adet den fazla ürün seçilemez."}, TestDb.Mesajlar.ToArray())
-        Assert.Equal("3||1|1|1|10|10||0;2||1|1|1|60|60||0;4||1|1|1|70|70||0;1||1|1|1|0|0||0;3||1|1|1|0|0||0;1||||2|45|90||;3||||2|8|16||",
+        Assert.Equal("1||2|1|2|45|90||0;3||2|1|2|8|16||0;3||1|1|1|10|10||0;2||1|1|1|60|60||0;4||1|1|1|70|70||0;1||1|1|1|0|0||0;3||1|1|1|0|0||0;1||2|1|2|45|90||0;3||2|1|2|8|16||0",
                      Satirlar(SATIR))
-        ' Leaving sends the ticket: one ticket per kitchen. (Aile Menüsü's lines carry no bill or
-        ' kitchen, so they stay off the ticket and the kitchen.)
-        Assert.Equal("YAZICI1;YAZICI2", Satirlar("SELECT a_komut FROM tbl_001_men_pserver ORDER BY a_komut"))
+        Assert.Equal("1|0-Bekleyen|Paket Adisyon|1|1|1;1|0-Bekleyen|Paket Adisyon|1|1|2", Satirlar("SELECT a_master_id, a_durum, a_yer, a_cid, a_subeid, a_mutfakid FROM tbl_001_men_adisyon WHERE a_sira < 3 ORDER BY a_sira"))
+        ' Leaving sends the ticket: one ticket per kitchen, Aile Menüsü's lines (2 X 1) among them.
+        Assert.Equal("YAZICI1|1;YAZICI2|1", Satirlar("SELECT a_komut, a_veri LIKE '%2  X   1%' FROM tbl_001_men_pserver ORDER BY a_komut"))
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
