@@ -60,6 +60,11 @@ Public Class SIPARIS_1
         IZ.Kolon_Ekle(Me.DGV1, "T", 22, "Adisyon Nosu", "a_master_id", 100, "", "", 0, True, True, Color.WhiteSmoke, Color.DarkBlue, DataGridViewColumnSortMode.Automatic, fop)
         ' RowTemplate affects rows created later, so every bound row is 50 pixels high.
         DGV1.RowTemplate.Height = 50
+        ' The grid's menu sets the selected lines to a status, with the texts Guncelle handles.
+        DGV1.ContextMenuStrip = New ContextMenuStrip
+        For Each DURUM As String In {"0-Bekleyen", "1-Mutfakta", "2-Tamamlanan", "3-Sevkiyatta"}
+            DGV1.ContextMenuStrip.Items.Add(DURUM, Nothing, Sub(M, A) Guncelle(M.Text))
+        Next
 
     End Sub
 

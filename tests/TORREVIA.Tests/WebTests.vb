@@ -245,6 +245,19 @@ Public Class WebTests
                     F.Tbtextbox2.TextBox1.Text = eyaz.TTAR.TARIH()
                     F.Button1.PerformClick()
                     GORULEN.Add(Liste(F))
+                    ' The grid's menu sets a whole order (block selection) to a status: Ali's to
+                    ' 1-Mutfakta then 3-Sevkiyatta, Ayşe's to 2-Tamamlanan. Each filter then shows
+                    ' its lines with the status's time and the minutes since.
+                    F.CheckBox1.Checked = True
+                    For Each D As String() In {({"Ali Veli", "1-Mutfakta"}), ({"Ali Veli", "3-Sevkiyatta"}), ({"Ayşe Kaya", "2-Tamamlanan"})}
+                        TestDb.Hucre_Tikla(F.DGV1, "a_sadi", F.DGV1.Rows.Cast(Of DataGridViewRow)().First(Function(R) R.Cells("a_cadi").Value = D(0)).Index)
+                        F.DGV1.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(I) I.Text = D(1)).PerformClick()
+                    Next
+                    For Each RB As RadioButton In {F.RB0, F.RB1, F.RB2, F.RB3}
+                        RB.PerformClick()
+                        GORULEN.Add(Liste(F) & "/" & F.DGV1.Rows.Cast(Of DataGridViewRow)().All(Function(R) R.Cells("a_dsaat").FormattedValue Like "##:##:##" AndAlso Val(R.Cells("a_hesure").Value) <= 1 AndAlso Val(R.Cells("a_kasure").Value) = Val(R.Cells("a_hasure").Value) - Val(R.Cells("a_hesure").Value)))
+                    Next
+                    F.CheckBox1.Checked = False
                     ' Ali's order is reopened in the order screen, which shows its two lines; a
                     ' pizza is picked from the product group and added to it.
                     F.DGV1.CurrentCell = F.DGV1.Rows.Cast(Of DataGridViewRow)().First(Function(R) R.Cells("a_cadi").Value = "Ali Veli").Cells("a_sadi")
@@ -268,6 +281,7 @@ Public Class WebTests
         Assert.Null(HATA)
         Dim HEPSI As String = "Ali Veli:Kola,Ali Veli:Pizza,Ayşe Kaya:Pizza"
         Assert.Equal({"Merkez/Tümü", HEPSI, GORULEN(2).Split("="c)(1) & "=" & GORULEN(2).Split("="c)(1), "Ali Veli:Kola", "Ayşe Kaya:Pizza", "", HEPSI, "", "", HEPSI,
+                      "/True", "/True", "Ayşe Kaya:Pizza/True", "Ali Veli:Kola,Ali Veli:Pizza/True",
                       "2:" & ADS1, "Pizza", "3:" & ADS1}, GORULEN.ToArray())
         Dim YENI As DataTable = eyaz.SQL_TABLO("SELECT a_mid, a_sid, a_yer, a_master_id FROM tbl_001_men_adisyon WHERE a_sira = 3", "T", False, False, False)
         Assert.Equal(1, YENI.Rows.Count)
