@@ -13,6 +13,7 @@ Public Class SiparisWeb
         SQLCOM = ""
         SQLCOM = "SELECT tbl_sipmas.a_id, "
         SQLCOM &= " tbl_sipmas.a_uyeid, "
+        SQLCOM &= " tbl_uye.a_adi, "
         SQLCOM &= " tbl_sipmas.a_tesadsoy, "
         SQLCOM &= " tbl_sipmas.a_tarih, "
         SQLCOM &= " tbl_sipmas.a_tesadres, "
@@ -198,7 +199,6 @@ Public Class SiparisWeb
             SQLCOM = ""
             SQLCOM = "SELECT tbl_sipmas.a_id, "
             SQLCOM &= " tbl_sipmas.a_uyeid, "
-            SQLCOM &= " tbl_uye.a_adi, "
             SQLCOM &= " tbl_sipmas.a_tarih, "
             SQLCOM &= " tbl_sipmas.a_saat, "
             SQLCOM &= " tbl_sipmas.a_aciklama, "
@@ -520,12 +520,13 @@ GIRISDEGIL:
             DBOYUT = Genel.MUTFAK_BUL(NULD(DT, i, "a_tsetid"), ComboBox1.SelectedValue)
             SQLCOM = ""
             SQLCOM = "INSERT INTO " & KUL.tfrm & "men_adisyon"
-            SQLCOM &= " (a_yildiz, a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid,  a_durum, a_yer, a_cid, a_subeid, a_mutfakid)"
+            SQLCOM &= " (a_yildiz, a_mid, a_sira, a_sid, a_adet, a_porsiyon, a_mik, a_brf, a_tut, a_tarih, a_saat, a_userid,  a_durum, a_yer, a_cid, a_subeid, a_mutfakid)"
             SQLCOM &= " VALUES ("
             SQLCOM &= " '*', "                                                            'a_yildiz
             SQLCOM &= " " & RS & ", "                                             'a_mid
             SQLCOM &= " " & EN + i & ", "                                             'a_sira
             SQLCOM &= " " & NULD(DT, i, "a_tsetid") & ", "                                           'a_sid
+            SQLCOM &= " " & NULD(DT, i, "a_miktar") & ", 1, "                                        'a_adet, a_porsiyon
             SQLCOM &= " " & NULD(DT, i, "a_miktar") & ", "                                            'a_mik
             SQLCOM &= " " & NULD(DT, i, "a_fiyat") & ", "                                                      'a_brf
             SQLCOM &= " " & NULD(DT, i, "a_miktar") * NULD(DT, i, "a_fiyat") & ", "                                      'a_tut

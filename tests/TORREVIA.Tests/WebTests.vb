@@ -170,6 +170,8 @@ Public Class WebTests
             ' Its bill and a kitchen ticket for each kitchen.
             Assert.Equal(CARI, TestDb.Deger("SELECT a_cari_id AS D FROM tbl_001_men_adisyonmas WHERE a_id = " & eyaz.NULN(SAT, 0, "a_master_id")))
             Assert.Equal("2", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_pserver"))
+            ' The tickets print each line's count and portion: 1 pizza, 2 colas.
+            Assert.Equal("2", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_pserver WHERE (a_komut = 'YAZICI1' AND a_veri LIKE '%Pizza%1  X   1%') OR (a_komut = 'YAZICI2' AND a_veri LIKE '%Kola%2  X   1%')"))
             ' The list now holds Can's order alone. Its product stands for no local stock, so it
             ' is refused; it is cancelled in the web shop.
             Assert.Equal(1, W.DGV1.Izgara.Rows.Count)
@@ -181,7 +183,7 @@ Public Class WebTests
             Assert.Equal("Yeni Sipariş", TestDb.Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
             TestDb.Cevapla("Evet", "Tamam")
             W.SimpleButton4.PerformClick()
-            Assert.Equal("Sipariş İptal Edildi", TestDb.Mesajlar.Last())
+            Assert.Equal({"Can Er İsimli üyenin siparişini iptal etmek istiyormusunuz?", "Sipariş İptal Edildi"}, TestDb.Mesajlar.Skip(TestDb.Mesajlar.Count - 2))
             Assert.Equal("Sipariş İptal Edildi", TestDb.Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
             Assert.Equal(0, W.DGV1.Izgara.Rows.Count)
             Assert.Equal("2", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_adisyon"))
