@@ -724,10 +724,10 @@ Public Class Fr_Rapor
         ID = NULN(T, 0, "EB") + 1
 
         SQL = "INSERT INTO TBL_FR_RAPOR"
-        SQL = SQL + " (a_id, a_adi, a_sinif, a_g1_id, a_g2_id, a_fadi, a_file, a_sql)"
+        SQL = SQL + " (a_id, a_adi, a_sinif, a_g1_id, a_g2_id, a_fadi, a_file, a_sql, a_sql1, a_sql2, a_sql3, a_sql4, a_sql5)"
         ' The copy gets the next free id and the name prefix "Kopya ". Its criteria rows are then
         ' copied under the same new id.
-        SQL = SQL + " Select " & ID & " As a_id, 'Kopya ' + a_adi As a_adi, a_sinif, a_g1_id, a_g2_id, a_fadi, a_file, a_sql "
+        SQL = SQL + " Select " & ID & " As a_id, 'Kopya ' + a_adi As a_adi, a_sinif, a_g1_id, a_g2_id, a_fadi, a_file, a_sql, a_sql1, a_sql2, a_sql3, a_sql4, a_sql5 "
         SQL = SQL + " From TBL_FR_RAPOR "
         SQL = SQL & " Where a_id = " & IDD & ""
 

@@ -1446,7 +1446,8 @@ Module dbmodul
             For i As Integer = 0 To 3
                 If Not BAG.TryGetValue(ADLAR(i), DEGER(i)) Then DEGER(i) = ""
             Next
-            DEGER(4) = CurDir() & "\"
+            ' The report folder is the working folder, wherever it is moved (as Data Source=. is).
+            DEGER(4) = ".\"
             SQL = "INSERT INTO men_raserver (a_ip, a_user, a_pas, a_dataname, a_rapyol) VALUES (@p0, @p1, @p2, @p3, @p4)"
             eyaz.SQL_KOS(SQL, False, DEGER)
         End If

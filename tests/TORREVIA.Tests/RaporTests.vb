@@ -4,6 +4,13 @@
 ''' then the rules that fill a report's SQL (Kosul_Uret, SQL_Donusum).
 ''' </summary>
 Public Class RaporTests
+    Implements IDisposable
+
+    ' The working folder the test started in, which Hazirla changes.
+    Private ReadOnly ESKI As String = Environment.CurrentDirectory
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = ESKI
+    End Sub
 
     ''' <summary>ANA shown and its "Raporlar" opened (report screens a failed test left open are closed first).</summary>
     Private Shared Function Raporlar() As Fr_Rapor
@@ -16,12 +23,13 @@ Public Class RaporTests
     End Function
 
     ''' <summary>
-    ''' A fresh database whose report folder is the test's own, with the report type "Satış" and its
-    ''' subtype "Günlük" added on their screens; Raporlar is opened again after, as its lists are
-    ''' filled on opening.
+    ''' A fresh database made, as the first start makes it, in the working folder (the test's own),
+    ''' with the report type "Satış" and its subtype "Günlük" added on their screens; Raporlar is
+    ''' opened again after, as its lists are filled on opening.
     ''' </summary>
     Private Shared Function Hazirla() As Fr_Rapor
-        eyaz.SQL_KOS("UPDATE men_raserver SET a_rapyol = @p0", False, New Object() {TestDb.Kur() & "\"})
+        Environment.CurrentDirectory = TestDb.Yeni()
+        dbmodul.Db_olustur() : dbmodul.Db_Guncelle()
         Dim R As Fr_Rapor = Raporlar()
         R.Button1.PerformClick()
         Dim T As Fr_tur = TestDb.Acik(Of Fr_tur)()
@@ -193,12 +201,18 @@ Public Class RaporTests
     <Fact>
     Public Sub Report_is_copied_with_its_criteria_and_the_copy_deleted()
         Dim R As Fr_Rapor = Hazirla()
-        Dim ID As Long = Ekle(R, "Ürünler", "SELECT a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@")
+        Dim ID As Long = Ekle(R, "Ürünler", "SELECT a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@", "SELECT COUNT(*) AS ADET FROM @tfrm@stok")
         Kriterler(R, {"Ürün Adı", "Metin", "Benzer", "", ""})
         R.B_Cik2.PerformClick()
         Sec(R, "Ürünler")
         TestDb.Cevapla("Tamam") : R.Button5.PerformClick()
         Assert.Equal(2, R.DGV1.Rows.Count)
+        ' The copy shows both of its SQL's sections.
+        Sec(R, "Kopya Ürünler") : R.B_Sec.PerformClick()
+        Dim G As FR_Goster = TestDb.Acik(Of FR_Goster)()
+        Assert.Contains(vbLf & "VERI" & vbLf & "a_adi" & vbLf, Onizleme(G))
+        Assert.Contains(vbLf & "DATA1" & vbLf & "ADET" & vbLf & "0" & vbLf, Onizleme(G))
+        G.Dispose()
         Dim T As DataTable = Satirlar("SELECT R.a_id, R.a_sql, R.a_file, K.a_adi FROM TBL_FR_RAPOR AS R INNER JOIN TBL_FR_RAPKR AS K ON K.a_id = R.a_id WHERE R.a_adi = 'Kopya Ürünler'")
         Assert.Equal(1, T.Rows.Count)
         Assert.Equal("SELECT a_adi FROM @tfrm@stok WHERE a_adi LIKE @1@", eyaz.NULA(T, 0, "a_sql"))
@@ -235,6 +249,16 @@ Public Class RaporTests
                 F.B_Cik.PerformClick()
             End Sub)
         G.Button6.PerformClick()
+        Assert.Contains(vbLf & "VERI" & vbLf & "a_kod | a_adi" & vbLf & "U1 | Çay" & vbLf & "U3 | Çorba" & vbLf & vbLf, Onizleme(G))
+        G.Dispose()
+
+        ' The working folder is moved elsewhere, with its catalog: the preview opens from there.
+        Dim YENI As String = Environment.CurrentDirectory & "-tasindi"
+        Directory.Move(Environment.CurrentDirectory, YENI)
+        eyaz.B_SQL = eyaz.B_SQL.Replace(Environment.CurrentDirectory, YENI)
+        Environment.CurrentDirectory = YENI
+        R.Button4.PerformClick()
+        G = TestDb.Acik(Of FR_Goster)()
         Assert.Contains(vbLf & "VERI" & vbLf & "a_kod | a_adi" & vbLf & "U1 | Çay" & vbLf & "U3 | Çorba" & vbLf & vbLf, Onizleme(G))
         G.Dispose()
         R.Dispose()
