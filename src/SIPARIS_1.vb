@@ -60,10 +60,13 @@ Public Class SIPARIS_1
         IZ.Kolon_Ekle(Me.DGV1, "T", 22, "Adisyon Nosu", "a_master_id", 100, "", "", 0, True, True, Color.WhiteSmoke, Color.DarkBlue, DataGridViewColumnSortMode.Automatic, fop)
         ' RowTemplate affects rows created later, so every bound row is 50 pixels high.
         DGV1.RowTemplate.Height = 50
-        ' The grid's menu sets the selected lines to a status, with the texts Guncelle handles.
-        DGV1.ContextMenuStrip = New ContextMenuStrip
+        ' One button per status that Guncelle writes, left of Kapat, sets the selected lines to it.
+        Dim SOL As Integer = Button9.Left - 400
         For Each DURUM As String In {"0-Bekleyen", "1-Mutfakta", "2-Tamamlanan", "3-Sevkiyatta"}
-            DGV1.ContextMenuStrip.Items.Add(DURUM, Nothing, Sub(M, A) Guncelle(M.Text))
+            Dim B As New Button With {.Text = DURUM, .Location = New Point(SOL, 1), .Size = New Size(100, 34), .Anchor = Button9.Anchor}
+            AddHandler B.Click, Sub(M, A) Guncelle(M.Text)
+            Panel3.Controls.Add(B)
+            SOL += 100
         Next
 
     End Sub
@@ -495,6 +498,14 @@ Public Class SIPARIS_1
                 End If
             Next
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono raises CellClick on mouse down, before the grid selects the clicked cell, which undoes
+    ''' the block selection; it is made again once the button is up.
+    ''' </summary>
+    Private Sub DGV1_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DGV1.CellMouseUp
+        If e.RowIndex >= 0 Then DGV1_CellClick(sender, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
     End Sub
 
     ''' <summary>

@@ -247,13 +247,13 @@ Public Class WebTests
                     F.Tbtextbox2.TextBox1.Text = eyaz.TTAR.TARIH()
                     F.Button1.PerformClick()
                     GORULEN.Add(Liste(F))
-                    ' The grid's menu sets a whole order (block selection) to a status: Ali's to
+                    ' A status button sets a whole order (block selection) to its status: Ali's to
                     ' 1-Mutfakta then 3-Sevkiyatta, Ayşe's to 2-Tamamlanan. Each filter then shows
                     ' its lines with the status's time and the minutes since.
                     F.CheckBox1.Checked = True
                     For Each D As String() In {({"Ali Veli", "1-Mutfakta"}), ({"Ali Veli", "3-Sevkiyatta"}), ({"Ayşe Kaya", "2-Tamamlanan"})}
                         TestDb.Hucre_Tikla(F.DGV1, "a_sadi", F.DGV1.Rows.Cast(Of DataGridViewRow)().First(Function(R) R.Cells("a_cadi").Value = D(0)).Index)
-                        F.DGV1.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(I) I.Text = D(1)).PerformClick()
+                        F.Panel3.Controls.OfType(Of Button)().First(Function(B) B.Text = D(1)).PerformClick()
                     Next
                     For Each RB As RadioButton In {F.RB0, F.RB1, F.RB2, F.RB3}
                         RB.PerformClick()
