@@ -113,8 +113,8 @@ Public Class Pencere
         Return F
     End Function
 
-    ' F3 with Shift in a stock code box: the list searches by name for what the box holds; a pick
-    ' writes the code into the box.
+    ' F3 with Shift in a stock code box, with an empty search value: the list shows every product;
+    ' a pick writes the code into the box.
     Private Sub Stok_Listesi()
         Dim F As New STOK_Y_0
         F.CAGIRAN = Me : F.METINKUTU = Kod
