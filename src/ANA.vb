@@ -67,6 +67,7 @@ Public Class ANA
                 SQL_CON_STR = SQL_CON_STR & "Password=" & L_a & ""
                 FileClose(1)
             Catch ex As Exception
+                FileClose(1)
                 ' If any read fails, the connection string is emptied, so ET_SQL is not set and
                 ' the web-order window is not opened.
                 SQL_CON_STR = ""
@@ -116,6 +117,7 @@ Public Class ANA
         Dim AL As String = ""
         Dim tbl As New DataTable
         Dim IL As Integer = 0
+        Dim HATA As Boolean = False
         'ulke bölümü
         Try
             tbl = New DataTable("a_ulke")
@@ -136,6 +138,7 @@ Public Class ANA
                 SQL_KOS(AL, False)
             Next
         Catch ex As Exception
+            HATA = True
 
         End Try
         'sehir bölümü
@@ -156,6 +159,7 @@ Public Class ANA
                 SQL_KOS(AL, False)
             Next
         Catch ex As Exception
+            HATA = True
 
         End Try
         'ilçe bölümü
@@ -176,10 +180,14 @@ Public Class ANA
                 SQL_KOS(AL, False)
             Next
         Catch ex As Exception
-
+            HATA = True
         End Try
-        ' This message is shown even when a section was skipped.
-        MKUTU("Aktarım Tamamlandı.", "T", "Bilgi")
+        ' The completion message is shown only when no section failed.
+        If HATA Then
+            MKUTU("Aktarım sırasında hata oluştu.", "T", "Uyarı")
+        Else
+            MKUTU("Aktarım Tamamlandı.", "T", "Bilgi")
+        End If
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
