@@ -1205,10 +1205,10 @@ Public Class ButMasa
             X.Button1.Text = NULA(DTX, J - 1, "a_adi")
             X.Button1.Tag = NULA(DTX, J - 1, "a_id")
 
-            ' "BOŞ" rows are drawn regular on Transparent, which X_Click reads as free and reports
-            ' as "B". The same 42 buttons are reused for every page, so each style X_Click reads
-            ' has to be set again on every load.
-            If NULA(DTX, J - 1, "a_durum") = "BOŞ" Then
+            ' "BOŞ" and "REZERVE" rows are drawn regular on Transparent, which X_Click reads as free
+            ' and reports as "B". The same 42 buttons are reused for every page, so each style
+            ' X_Click reads has to be set again on every load.
+            If NULA(DTX, J - 1, "a_durum") = "BOŞ" Or NULA(DTX, J - 1, "a_durum") = "REZERVE" Then
                 Dim xFont As New Font("Arial", 10, FontStyle.Regular)
                 X.Button1.Font = xFont
                 X.Button1.BackColor = Color.Transparent
@@ -1216,8 +1216,8 @@ Public Class ButMasa
 
             End If
             ' "DOLU" rows are drawn bold on Yellow, which X_Click reports as "D". A row whose
-            ' status is neither value keeps the font and colour its button had from an earlier
-            ' load.
+            ' status is none of these values keeps the font and colour its button had from an
+            ' earlier load.
             If NULA(DTX, J - 1, "a_durum") = "DOLU" Then
                 Dim xFont As New Font("Arial", 10, FontStyle.Bold)
                 X.Button1.Font = xFont
@@ -1436,7 +1436,7 @@ Public Class ButMasa
             If DT.Rows.Count = 0 Then
             Else
                 ' Only the first matching row by a_sira is used. "REZERVE" is reported as "B"
-                ' here, while Yukle gives it no style of its own.
+                ' here, as Yukle also draws it as free.
                 If NULA(DT, 0, "a_durum") = "BOŞ" Or NULA(DT, 0, "a_durum") = "REZERVE" Then
                     RaiseEvent X_Eyaz_Sec("B", NULN(DT, 0, "a_id"), NULA(DT, 0, "a_adi"))
                 End If
