@@ -25,6 +25,11 @@ Public Class ButPan
     ''' so it must be set before any Yukle_ call.
     ''' </summary>
     Public SUBE_ID As Long = 0
+    ''' <summary>
+    ''' Shared button fonts: regular for products, bold for groups.
+    ''' </summary>
+    Private ReadOnly FN_S As New Font("Arial", 9, FontStyle.Regular)
+    Private ReadOnly FN_G As New Font("Arial", 9, FontStyle.Bold)
 
     ''' <summary>
     ''' GOSTER starts from this so that a shorter page leaves no buttons from the previous page
@@ -404,11 +409,11 @@ Public Class ButPan
             ' Products get a regular font and groups a bold one, so the two kinds also differ in
             ' text weight.
             If NULA(DTX, I - 1, "a_tri") = "S" Then
-                Dim FN As New Font("Arial", 9, FontStyle.Regular)
+                Dim FN As Font = FN_S
                 BT.Font = FN
                 BT.LookAndFeel.SkinName = "The Asphalt World"
             Else
-                Dim FN As New Font("Arial", 9, FontStyle.Bold)
+                Dim FN As Font = FN_G
                 BT.Font = FN
             End If
             sayac += 1
@@ -829,6 +834,8 @@ Public Class ButPan
         ' groups, Caramel for level 1, Black for level 2, iMaginary for level 3 and The Asphalt
         ' World for products. A skin renamed in one place but not the other breaks navigation.
         ' sender is late-bound here.
+        Dim X_Id As Long = Val(sender.TAG)
+        Dim X_Ad As String = sender.TEXT
         If sender.LookAndFeel.SkinName = "The Asphalt World" Then
             ' A product tap only reports the selection; the page stays where it is.
             RaiseEvent X_Eyaz_Sec("S", Val(sender.TAG), sender.TEXT)
@@ -836,24 +843,24 @@ Public Class ButPan
             ' The new level is loaded, and X_Eyaz_Olay raised, before X_Eyaz_Sec. A handler of the
             ' selection therefore already sees the new DTX and breadcrumb labels.
             Yukle_1Bir(sender.TEXT, Val(sender.TAG))
-            RaiseEvent X_Eyaz_Sec("G1", Val(sender.TAG), sender.TEXT)
+            RaiseEvent X_Eyaz_Sec("G1", X_Id, X_Ad)
         ElseIf sender.LookAndFeel.SkinName = "Caramel" Then
             Label1.Tag = 2
             Label1.Text = sender.TEXT
             ' Yukle_2Iki sets Label1.Tag and Label1.Text itself, so the values set just above are
             ' overwritten.
             Yukle_2Iki(sender.TEXT, Val(sender.TAG))
-            RaiseEvent X_Eyaz_Sec("G2", Val(sender.TAG), sender.TEXT)
+            RaiseEvent X_Eyaz_Sec("G2", X_Id, X_Ad)
         ElseIf sender.LookAndFeel.SkinName = "Black" Then
             Label1.Tag = 3
             Label1.Text = sender.TEXT
             Yukle_3Uc(sender.TEXT, Val(sender.TAG))
-            RaiseEvent X_Eyaz_Sec("G3", Val(sender.TAG), sender.TEXT)
+            RaiseEvent X_Eyaz_Sec("G3", X_Id, X_Ad)
         ElseIf sender.LookAndFeel.SkinName = "iMaginary" Then
             Label1.Tag = 4
             Label1.Text = sender.TEXT
             Yukle_4Dort(sender.TEXT, Val(sender.TAG))
-            RaiseEvent X_Eyaz_Sec("G4", Val(sender.TAG), sender.TEXT)
+            RaiseEvent X_Eyaz_Sec("G4", X_Id, X_Ad)
         End If
 
     End Sub
