@@ -320,6 +320,13 @@ Public Class FR_Goster
         End Try
         Label1.Text = Rfile
 
+        CONN_STRING = FReport.FindObject("Connection")
+        If CONN_STRING Is Nothing Then
+
+        Else
+            CONN_STRING.connectionstring = aok
+        End If
+
         ' "DATA" registers VERI alone, and "DATAn" registers VERI through VERIn. Values other than
         ' these and "SQL" register nothing, and the report then runs only on its own connection.
         If R_TUR = "DATA" Then
