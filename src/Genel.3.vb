@@ -346,6 +346,7 @@ Partial Module Genel
                     End If
                 Next
                 Sonraki_Sayi = (Val(Mid(T_Kont.ToString, 1, T_Kont.ToString.Length - 1)) + 1) * 10 - T_Kont
+                Sonraki_Sayi = Sonraki_Sayi Mod 10
                 ss = Mid(ss, 1, 7) & Sonraki_Sayi
 
             Case "EAN13"
@@ -390,6 +391,7 @@ Partial Module Genel
                     End If
                 Next
                 Sonraki_Sayi = (Val(Mid(T_Kont.ToString, 1, T_Kont.ToString.Length - 1)) + 1) * 10 - T_Kont
+                Sonraki_Sayi = Sonraki_Sayi Mod 10
                 ss = Mid(ss, 1, 13) & Sonraki_Sayi
 
         End Select
