@@ -303,9 +303,11 @@ Partial Module Genel
                 SORGU = SORGU & " ORDER BY " & tper & "stkhdet.a_tarih DESC"
                 dt = SQL_TABLO(SORGU)
                 If dt.Rows.Count > 0 Then
-                    ' This is Double division, so a zero Miktar yields Infinity or NaN instead of
-                    ' raising an error.
-                    fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    ' This is Double division, so a zero Miktar is skipped and the price stays 0
+                    ' rather than becoming Infinity or NaN.
+                    If NULD(dt, 0, "Miktar") <> 0 Then
+                        fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    End If
                 End If
             ' Net unit price derived from totals, over the method 3 row.
             Case 13
@@ -324,7 +326,9 @@ Partial Module Genel
                 SORGU = SORGU & " ORDER BY " & tper & "stkhdet.a_tarih DESC"
                 dt = SQL_TABLO(SORGU)
                 If dt.Rows.Count > 0 Then
-                    fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    If NULD(dt, 0, "Miktar") <> 0 Then
+                        fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    End If
                 End If
 
             ' Net unit price derived from totals, over the method 4 row (this account, a_gc =
@@ -343,7 +347,9 @@ Partial Module Genel
                 SORGU = SORGU & " ORDER BY " & tper & "stkhdet.a_tarih DESC"
                 dt = SQL_TABLO(SORGU)
                 If dt.Rows.Count > 0 Then
-                    fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    If NULD(dt, 0, "Miktar") <> 0 Then
+                        fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    End If
                 End If
 
             ' Net unit price derived from totals, over the method 5 row (this account, a_gc =
@@ -362,7 +368,9 @@ Partial Module Genel
                 SORGU = SORGU & " ORDER BY " & tper & "stkhdet.a_tarih DESC"
                 dt = SQL_TABLO(SORGU)
                 If dt.Rows.Count > 0 Then
-                    fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    If NULD(dt, 0, "Miktar") <> 0 Then
+                        fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                    End If
                 End If
 
 
@@ -550,10 +558,12 @@ Partial Module Genel
                 SORGU = SORGU & " ORDER BY " & tper & "stkhdet.a_tarih DESC"
                 dt = SQL_TABLO(SORGU)
                 If dt.Rows.Count > 0 Then
-                    fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
-                    ' Adds Kdvor percent onto the net price. For example, net 100 at Kdvor 8 gives
-                    ' 100 / 100 * 8 + 100 = 108.
-                    fiyat = fiyat / 100 * NULD(dt, 0, "Kdvor") + fiyat
+                    If NULD(dt, 0, "Miktar") <> 0 Then
+                        fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
+                        ' Adds Kdvor percent onto the net price. For example, net 100 at Kdvor 8 gives
+                        ' 100 / 100 * 8 + 100 = 108.
+                        fiyat = fiyat / 100 * NULD(dt, 0, "Kdvor") + fiyat
+                    End If
                 End If
         End Select
         ' Labels 26 to 35, and any other unlisted code, fall through to here and return 0.
