@@ -94,6 +94,7 @@ Partial Module Genel
             Adn.Hareket_Bilgi(TBL, TUR, ID)
             Adn.ShowDialog()
         End If
+        Adn.Dispose()
     End Sub
     ''' <summary>
     ''' Returns the a_spsatis rate of currency ID for date TARIH. The other selected columns are not
@@ -213,13 +214,18 @@ Partial Module Genel
                 SQL = SQL & " ORDER BY SUM(S.a_xursur * A.a_mik)"
                 DT2 = SQL_TABLO(SQL, "T", False, False, False)
                 ' A candidate kitchen with no waiting or in-kitchen lines produces no row in DT2.
-                ' It is therefore chosen only when none of the candidates has any open lines, and
-                ' in that case the first kitchen from DT1 is returned.
+                ' Such a kitchen has no workload, so the first of them in DT1 is returned.
                 If DT2.Rows.Count = 0 Then
                     MUTFAK_BUL = NULA(DT1, 0, "a_mid")
                 Else
                     MUTFAK_BUL = NULA(DT2, 0, "a_mutfakid")
                 End If
+                For I = 0 To DT1.Rows.Count - 1
+                    If Arama_Yap(DT2, "a_mutfakid", NULA(DT1, I, "a_mid")) = -1 Then
+                        MUTFAK_BUL = NULA(DT1, I, "a_mid")
+                        Exit For
+                    End If
+                Next
             Case Else
         End Select
     End Function
