@@ -168,7 +168,7 @@ Public Class Kartlar
             End Select
             BT.Text = NULA(DTX, I - 1, "a_adi")
             BT.Tag = NULA(DTX, I - 1, "a_id")
-            Dim TTR As New Font("Arial", 10, FontStyle.Regular)
+            Static TTR As New Font("Arial", 10, FontStyle.Regular)
             BT.Font = TTR
             BT.BackColor = Color.Transparent
             X = X + 1
