@@ -87,8 +87,12 @@ Public Class STOKFIYAT
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' The choice is already in FIYAT_ADI and FIYAT from the selection change, so selecting
-        ' only hides the form.
+        ' The choice is already in FIYAT_ADI and FIYAT from the selection change. With no row
+        ' selected the labels are emptied, as on close, before the form hides.
+        If ListBox1.SelectedIndex < 0 Then
+            FIYAT_ADI.Text = ""
+            FIYAT.Text = ""
+        End If
         Me.Visible = False
     End Sub
 
