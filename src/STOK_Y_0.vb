@@ -327,7 +327,7 @@ Public Class STOK_Y_0
             If SSART = "" Then
                 SSART = " Where a_tur = 'MALZEME'"
             Else
-                SSART = SSART & " AND a_tur = 'MALZEME'"
+                SSART = " Where (" & Mid(SSART, 8) & ") AND a_tur = 'MALZEME'"
             End If
         End If
 
