@@ -46,6 +46,7 @@ Public Class Web_Siparis
 
         For WEB_SIP_YEN As Long = 0 To DTW.Rows.Count - 1
             TEL_NO = eyazdll4.NULA(DTW, WEB_SIP_YEN, "a_telefon")
+            ADISYON_MASTER_ID = 0
             '////////////////////////////////////////////////////////////////////////
             '                            CARI OLUŞTUR
             '////////////////////////////////////////////////////////////////////////
@@ -210,12 +211,14 @@ Public Class Web_Siparis
 
             ' Kitchen tickets are printed after the order is marked done, while the company
             ' prefixes are still switched.
-            Genel.Mutfak_Yazdir(SANAL_MASA_ID, "WebSatış", ACARI, ADISYON_MASTER_ID)
+            If DTD.Rows.Count <> 0 Then
+                Genel.Mutfak_Yazdir(SANAL_MASA_ID, "WebSatış", ACARI, ADISYON_MASTER_ID)
 
-            ' Put back the prefixes saved before the switch. Cari_Olustur and the next order's
-            ' queries expect the prefixes they had before this order.
-            eyaz.eyazdll4.KUL.tfrm = ATFM
-            eyaz.eyazdll4.KUL.tper = APER
+                ' Put back the prefixes saved before the switch. Cari_Olustur and the next order's
+                ' queries expect the prefixes they had before this order.
+                eyaz.eyazdll4.KUL.tfrm = ATFM
+                eyaz.eyazdll4.KUL.tper = APER
+            End If
 
         Next
         Timer1.Enabled = True
@@ -366,8 +369,8 @@ Public Class Web_Siparis
         SORGU += " WHERE(a_kod = '" & Replace(ACARI_KOD, "'", "''") & "')"
         DTC = eyazdll4.SQL_TABLO(SORGU, "T", False, False, False)
         If DTC.Rows.Count = 0 Then
-            ' The company-side copy takes its own new id and code from the counter. It can
-            ' therefore carry a different "WEB:" code than the Genel.AFRM record it came from.
+            ' The company-side copy takes its own new id from the counter, but keeps the code of
+            ' the Genel.AFRM record it came from, so later orders find it by that code.
             WEB_S_C = eyazdll4.TSAY.MAX_Cari(1)
 
             SORGU = ""
@@ -375,7 +378,7 @@ Public Class Web_Siparis
             SORGU += " Values "
             SORGU += " ( "
             SORGU += " " & WEB_S_C & " , "
-            SORGU += " '" & "WEB:" & WEB_S_C & "' , "
+            SORGU += " '" & Replace(ACARI_KOD, "'", "''") & "' , "
             SORGU += " '" & Replace(eyazdll4.NULA(DTM, X, "a_cari_adi"), "'", "''") & "' , "
             SORGU += " '" & Replace(eyazdll4.NULA(DTM, X, "a_adres1"), "'", "''") & "' , "
             SORGU += " '" & Replace(eyazdll4.NULA(DTM, X, "a_adres2"), "'", "''") & "' , "
@@ -410,9 +413,9 @@ Public Class Web_Siparis
         DTS = "SELECT     a_id, a_tarihsaat, a_telefon, a_cari_adi, a_adres1, a_adres2, a_adres3, a_mahalle_id, a_durum, a_ads_id"
         DTS += " FROM " & Genel.AFRM & "web_sipmas"
 
-        ' The range runs from 00:00:00 on the start date to 23:59:00 on the end date. Orders
-        ' stamped later than 23:59:00 on the end date fall outside it.
-        DTS += " WHERE(a_tarihsaat Between '" & TbTarih1.TarihUk & " 00:00:00' and '" & TbTarih2.TarihUk & " 23:59:00' )"
+        ' The range runs from 00:00:00 on the start date to 23:59:59.997, the last datetime value,
+        ' on the end date, so the whole end date is covered.
+        DTS += " WHERE(a_tarihsaat Between '" & TbTarih1.TarihUk & " 00:00:00' and '" & TbTarih2.TarihUk & " 23:59:59.997' )"
         DT = eyazdll4.SQL_TABLO(DTS, "t", False, False, False)
 
         XGrid1.DataSource = DT
