@@ -141,6 +141,10 @@ Partial Public Class satisH
                     eyaz.eyazdll4.MKUTU("Seçilen Ürünün " & Label6.Text & " Şubesinde hangi mutfakta üretileceği belli değil.", "T", "Uyarı")
                     Exit Sub
                 End If
+                If Genel.MUTFAK_BUL(Val(Label10.Tag), P_Sube_Id) = 0 Then
+                    eyaz.eyazdll4.MKUTU("Seçilen Ürünün " & Label6.Text & " Şubesinde hangi mutfakta üretileceği belli değil.", "T", "Uyarı")
+                    Exit Sub
+                End If
 
                 SQL_KOMUT = ""
                 SQL_KOMUT = "INSERT INTO " & eyaz.eyazdll4.KUL.tfrm & "men_adisyon"
