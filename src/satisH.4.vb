@@ -98,6 +98,7 @@ Partial Public Class satisH
             Masa_Adisyon(Val(Me.SMASA.Tag), Val(Me.L_ANOSU.Text))
             If Me.XGrid1.Rows.Count = 0 Then
                 If Me.CheckBox3.Checked = True Then
+                    TUT.Dispose()
                     Me.Dispose()
                     Exit Sub
                 End If
