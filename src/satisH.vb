@@ -184,7 +184,7 @@ Partial Public Class satisH
         ' Formatting is applied only once, after the loop. For example, 1234.5 is shown as
         ' 1,234.50, with the current culture's separators.
         Label15.Text = "0"
-        For K = 0 To VERI.Rows.Count
+        For K = 0 To VERI.Rows.Count - 1
             Label15.Text = Val(Label15.Text) + NULD(VERI, K, "a_tut")
         Next
         Label15.Text = Format(Val(Label15.Text), "##,###.#0")
