@@ -24,9 +24,8 @@ Partial Public Class tahsilat
             Next
         End If
 
-        ' Expects at least one bank row. Setting index 0 on an empty list throws
-        ' ArgumentOutOfRangeException.
-        ComboBox1.SelectedIndex = 0
+        ' Selects the first bank when at least one bank row exists.
+        If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -37,6 +36,7 @@ Partial Public Class tahsilat
     Private Sub DGV1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV1.CellClick
         ' Clicking column 0 or 4 toggles the tick between -1 (ticked) and 0. Any other value is
         ' left unchanged.
+        If e.RowIndex < 0 OrElse DGV1.CurrentCell Is Nothing Then Exit Sub
         If DGV1.CurrentCell.ColumnIndex = 4 Or DGV1.CurrentCell.ColumnIndex = 0 Then
             If DGV1.Item("a_sec", DGV1.CurrentCell.RowIndex).Value = -1 Then
                 DGV1.Item("a_sec", DGV1.CurrentCell.RowIndex).Value = 0
@@ -194,6 +194,7 @@ Partial Public Class tahsilat
 
     Private Sub DGV2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV2.CellClick
         ' In the closed-items grid the toggle columns are 0 and 7.
+        If e.RowIndex < 0 OrElse DGV2.CurrentCell Is Nothing Then Exit Sub
         If DGV2.CurrentCell.ColumnIndex = 7 Or DGV2.CurrentCell.ColumnIndex = 0 Then
             If DGV2.Item("a_sec", DGV2.CurrentCell.RowIndex).Value = -1 Then
                 DGV2.Item("a_sec", DGV2.CurrentCell.RowIndex).Value = 0
