@@ -352,6 +352,8 @@ cik:
     Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox9.SelectedIndexChanged
         ' ComboBox2 is kept at the same index as the payment type list.
         ComboBox2.SelectedIndex = ComboBox9.SelectedIndex
+        ComboBox1.Enabled = True
+        GroupBox4.Visible = False
         If ComboBox9.Text = "NAKİT" Then
             Label47.Text = "Kasa"
             ' Order matters: the list is filled first, then the user's default id is picked in
