@@ -229,7 +229,7 @@ Partial Public Class tahsilat
 
                 If TIP = "Kapalı" Then
                     If ComboBox9.Text = "NAKİT" Then
-                        Call KASAYA_TAHSIL(kesin, ComboBox3.Text, Val(V_SIL(Label5.Text)), ISLNO)
+                        Call KASAYA_TAHSIL(kesin, ComboBox3.Text, Val(Label8.Tag), ISLNO)
                     End If
                     If ComboBox9.Text = "KREDİ KARTI TEK" Or ComboBox9.Text = "KREDİ KARTI TAKSİT" Then
                         Call BANKAYA_TAHSIL(kesin, ComboBox9, ComboBox3.Text, TextBox23, Val(Label8.Tag), ISLNO)
