@@ -258,7 +258,7 @@ Partial Public Class tahsilat
     End Sub
 
     Private Sub ComboBox16_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox16.SelectedIndexChanged
-        ComboBox15_1.SelectedIndex = ComboBox15.SelectedIndex
+        ComboBox16_1.SelectedIndex = ComboBox16.SelectedIndex
     End Sub
 
     ''' <summary>
@@ -498,7 +498,7 @@ Partial Public Class tahsilat
                 ' quantity. For example, with T_Gir 6 and a_adet 2 with UMik 3, the 6 units cost 1
                 ' each. The value is a Double, so the divisor decides the result: a zero gives no
                 ' exception.
-                sorgu = sorgu & " " & T_Gir / (eyaz.eyazdll4.NULD(DT1, 0, "a_adet") * UMik) & " as a_brmfiy,"
+                sorgu = sorgu & " " & IIf(eyaz.eyazdll4.NULD(DT1, 0, "a_adet") * UMik = 0, 0, T_Gir / (eyaz.eyazdll4.NULD(DT1, 0, "a_adet") * UMik)) & " as a_brmfiy,"
                 sorgu = sorgu & " 0 as a_kdv,"
                 sorgu = sorgu & " 0 as a_kdvtut,"
                 sorgu = sorgu & " 0 as a_isk,"
