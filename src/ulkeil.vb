@@ -89,7 +89,7 @@ Public Class ulkeil
         Tmetin3.ENT_GIT = Tmetin4
         Tmetin3.YUK_GIT = Tmetin3
         Tmetin4.ENT_GIT = Button6
-        Tmetin4.YUK_GIT = Tmetin4
+        Tmetin4.YUK_GIT = Tmetin3
         bransgoster()
         ' Runs after bransgoster because it reads DGV1's current row to choose which districts to
         ' show.
@@ -182,6 +182,7 @@ Public Class ulkeil
         Tmetin1.Focus()
         TEMIZLEbrans()
         bransgoster()
+        bransaltgoster()
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
@@ -214,6 +215,7 @@ Public Class ulkeil
         Dim DT As New DataTable
         Dim NUL As Long = 0
         If Tmetin3.Metin.Text = "" Then Exit Sub
+        If DGV1.CurrentCell Is Nothing Then Exit Sub
         SQL = ""
         SQL = "SELECT a_adi"
         SQL += " FROM " & TABLO1 & ""
@@ -256,7 +258,7 @@ Public Class ulkeil
         SQL += " AND a_bid = " & Val(DGV1.Item("a_id", DGV1.CurrentCell.RowIndex).Value) & ""
         SQL += " AND a_id <> " & Val(Tmetin3.Metin.Tag) & ""
         DT = eyaz.eyazdll4.SQL_TABLO(SQL, "A", False, False, False)
-        If DT.Rows.Count > 0 Then eyaz.eyazdll4.MKUTU(Tmetin3.Text & " adlı bir ilçe kayıtlarda var.", "T", "Dikkat!") : Exit Sub
+        If DT.Rows.Count > 0 Then eyaz.eyazdll4.MKUTU(Tmetin3.Metin.Text & " adlı bir ilçe kayıtlarda var.", "T", "Dikkat!") : Exit Sub
         SQL = ""
         SQL = "UPDATE " & TABLO1 & ""
         SQL += " SET a_adi = '" & Replace(Tmetin3.Metin.Text, "'", "''") & "', a_sira = " & Val(Tmetin4.Metin.Text) & ""
