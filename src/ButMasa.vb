@@ -1209,7 +1209,7 @@ Public Class ButMasa
             ' and reports as "B". The same 42 buttons are reused for every page, so each style
             ' X_Click reads has to be set again on every load.
             If NULA(DTX, J - 1, "a_durum") = "BOŞ" Or NULA(DTX, J - 1, "a_durum") = "REZERVE" Then
-                Dim xFont As New Font("Arial", 10, FontStyle.Regular)
+                Static xFont As New Font("Arial", 10, FontStyle.Regular)
                 X.Button1.Font = xFont
                 X.Button1.BackColor = Color.Transparent
 
@@ -1219,8 +1219,8 @@ Public Class ButMasa
             ' status is none of these values keeps the font and colour its button had from an
             ' earlier load.
             If NULA(DTX, J - 1, "a_durum") = "DOLU" Then
-                Dim xFont As New Font("Arial", 10, FontStyle.Bold)
-                X.Button1.Font = xFont
+                Static xFontKalin As New Font("Arial", 10, FontStyle.Bold)
+                X.Button1.Font = xFontKalin
                 X.Button1.BackColor = Color.Yellow
             End If
         Next J
