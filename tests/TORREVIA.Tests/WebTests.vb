@@ -27,18 +27,22 @@ Public Class WebTests
         Next
     End Sub
 
-    ' Two waiting web orders (a_durum 1) as the web site writes them: Ali (new customer) with a
+    ' Four waiting web orders (a_durum 1) as the web site writes them: Ali (new customer) with a
     ' pizza and two colas, Ayşe (known by phone) with a pizza and a dessert no kitchen of branch 1
-    ' makes. The main window's "Web Sipariş" button opens Web_Siparis, whose timer takes them in.
+    ' makes, and before and after them an order of Ayşe's with no lines, the first stamped in the
+    ' day's last minute. The main window's "Web Sipariş" button opens Web_Siparis, whose timer
+    ' takes them in.
     Private Shared Function Web_Siparisleri_Al() As Web_Siparis
         Dim BUGUN As String = eyaz.TTAR.TR2UK(eyaz.TTAR.TARIH())
         For Each S As String In {
+            "INSERT INTO tbl_001_web_sipmas (a_tarihsaat, a_telefon, a_cari_adi, a_adres1, a_adres2, a_adres3, a_mahalle_id, a_durum) VALUES ('" & BUGUN & " 23:59:30', '02163334455', 'Ayşe Kaya', 'Moda Cd. 1', '', '', 7, 1)",
             "INSERT INTO tbl_001_web_sipmas (a_tarihsaat, a_telefon, a_cari_adi, a_adres1, a_adres2, a_adres3, a_mahalle_id, a_durum) VALUES ('" & BUGUN & " 12:00:00', '05321112233', 'Ali Veli', 'Bahariye Cd. 5', 'Kat 2', '', 7, 1)",
             "INSERT INTO tbl_001_web_sipmas (a_tarihsaat, a_telefon, a_cari_adi, a_adres1, a_adres2, a_adres3, a_mahalle_id, a_durum) VALUES ('" & BUGUN & " 12:00:00', '02163334455', 'Ayşe Kaya', 'Moda Cd. 1', '', '', 7, 1)",
-            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (1, 1, 1, 1, 80, 'Acısız', 1)",
-            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (1, 2, 2, 1, 7.5, '', 1)",
-            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (2, 1, 1, 0.5, 80, '', 1)",
-            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (2, 3, 1, 1, 30, '', 1)"}
+            "INSERT INTO tbl_001_web_sipmas (a_tarihsaat, a_telefon, a_cari_adi, a_adres1, a_adres2, a_adres3, a_mahalle_id, a_durum) VALUES ('" & BUGUN & " 12:00:00', '02163334455', 'Ayşe Kaya', 'Moda Cd. 1', '', '', 7, 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (2, 1, 1, 1, 80, 'Acısız', 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (2, 2, 2, 1, 7.5, '', 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (3, 1, 1, 0.5, 80, '', 1)",
+            "INSERT INTO tbl_001_web_sipdet (a_masid, a_stok_id, a_adet, a_porsiyon, a_fiyat, a_aciklama, a_durum) VALUES (3, 3, 1, 1, 30, '', 1)"}
             Assert.True(eyaz.SQL_KOS(S, True), S)
         Next
         TestDb.Ana().SimpleButton3.PerformClick()
@@ -60,9 +64,10 @@ Public Class WebTests
         Dim W As Web_Siparis = Web_Siparisleri_Al()
         Try
             Dim MAS As DataTable = eyaz.SQL_TABLO("SELECT a_id, a_durum, a_ads_id FROM tbl_001_web_sipmas ORDER BY a_id", "T", False, False, False)
-            Assert.Equal("2", eyaz.NULA(MAS, 0, "a_durum"))
-            Assert.Equal("2", eyaz.NULA(MAS, 1, "a_durum"))
-            Dim ADS1 As Long = eyaz.NULN(MAS, 0, "a_ads_id"), ADS2 As Long = eyaz.NULN(MAS, 1, "a_ads_id")
+            Assert.Equal("2,2,2,2", String.Join(",", MAS.Rows.Cast(Of DataRow)().Select(Function(R) R("a_durum").ToString())))
+            Dim ADS1 As Long = eyaz.NULN(MAS, 1, "a_ads_id"), ADS2 As Long = eyaz.NULN(MAS, 2, "a_ads_id")
+            ' The orders with no lines get no bill.
+            Assert.Equal(0L, eyaz.NULN(MAS, 0, "a_ads_id") + eyaz.NULN(MAS, 3, "a_ads_id"))
             Assert.NotEqual(0L, ADS1)
             Assert.NotEqual(ADS1, ADS2)
             ' Ali is a new customer with a WEB: code; Ayşe is found by her phone.
@@ -89,9 +94,9 @@ Public Class WebTests
             Assert.Equal("YAZICI1,YAZICI1,YAZICI2", String.Join(",", FIS.Rows.Cast(Of DataRow)().Select(Function(R) R(0).ToString())))
             Assert.Contains("Kola", eyaz.NULA(FIS, 2, "a_veri"))
             Assert.Contains("Ali Veli", eyaz.NULA(FIS, 2, "a_veri"))
-            ' "Bul" lists today's web orders with their bills.
+            ' "Bul" lists today's web orders with their bills, to the day's last minute.
             W.Button4.PerformClick()
-            Assert.Equal(2, W.XGrid1.Izgara.Rows.Count)
+            Assert.Equal(4, W.XGrid1.Izgara.Rows.Count)
             Assert.Empty(TestDb.Beklenmeyen)
         Finally
             W.Dispose()
@@ -208,7 +213,7 @@ Public Class WebTests
         TestDb.Kur()
         Tanimlar()
         Web_Siparisleri_Al().Dispose()
-        Dim ADS1 As String = TestDb.Deger("SELECT a_ads_id AS D FROM tbl_001_web_sipmas WHERE a_id = 1")
+        Dim ADS1 As String = TestDb.Deger("SELECT a_ads_id AS D FROM tbl_001_web_sipmas WHERE a_id = 2")
         Dim MASA1 As String = TestDb.Deger("SELECT a_mid AS D FROM tbl_001_men_adisyon WHERE a_master_id = " & ADS1)
         ' What the screens show, gathered while Sipariş Takibi is open (its dialog ends either way).
         Dim GORULEN As New List(Of String), HATA As Exception = Nothing
