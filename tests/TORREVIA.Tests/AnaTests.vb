@@ -69,6 +69,9 @@ Public Class AnaTests
         Dim ARA As New List(Of String)
         TestDb.Diyalog(Of TORREVIA.ulkeil)(Sub() TestDb.Ana().A01_01.PerformClick(),
             Sub(F)
+                ' With no province yet, a district is not added.
+                F.Tmetin3.Metin.Text = "Avanos"
+                F.Button6.PerformClick()
                 F.Tmetin1.Metin.Text = "Kırşehir" : F.Tmetin2.Metin.Text = "40"
                 F.Button2.PerformClick()
                 TestDb.Hucre_Tikla(F.DGV1, "a_adi", Satir(F.DGV1, "a_adi", "Kırşehir"))
@@ -88,6 +91,10 @@ Public Class AnaTests
                 ARA.Add(TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_il WHERE a_adi IN (N'Nevşehir', N'Aksaray')"))
                 ARA.Add(TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_ilce WHERE a_adi IN (N'Ürgüp', N'Göreme')"))
                 TestDb.Hucre_Tikla(F.DGV2, "a_adi", Satir(F.DGV2, "a_adi", "Göreme"))
+                ' A district is not renamed to another's name of the same province.
+                F.Tmetin3.Metin.Text = "Ürgüp"
+                TestDb.Cevapla("Tamam")
+                F.Button5.PerformClick()
                 F.Button4.PerformClick()
                 ARA.Add(TestDb.Deger("SELECT a_adi + '/' + CAST(a_sira AS nvarchar(10)) AS D FROM tbl_il"))
                 ARA.Add(TestDb.Deger("SELECT a_adi AS D FROM tbl_ilce WHERE a_bid = 1 AND a_id = 1"))
@@ -101,7 +108,7 @@ Public Class AnaTests
                 F.CIKIS.PerformClick()
             End Sub)
         Assert.Equal({"2", "2", "Nevşehir/50", "Ürgüp", "2"}, ARA.ToArray())
-        Assert.Equal("Branşın alt branşları vardır.Lütfen önce alt branşları siliniz.", TestDb.Mesajlar(0))
+        Assert.Equal({"Ürgüp adlı bir ilçe kayıtlarda var.", "Branşın alt branşları vardır.Lütfen önce alt branşları siliniz."}, TestDb.Mesajlar.ToArray())
         Assert.Equal("0", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_ilce"))
         Assert.Equal("Aksaray", TestDb.Deger("SELECT a_adi AS D FROM tbl_il"))
         Assert.Empty(TestDb.Beklenmeyen)
