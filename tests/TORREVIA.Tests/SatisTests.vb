@@ -337,6 +337,9 @@ Public Class SatisTests
     <Fact>
     Public Sub Refusals_and_the_Ikram_rules()
         Veri()
+        ' No kitchen makes Tatlı, a drink pick of the set menu Öğle Menüsü.
+        Assert.True(eyaz.SQL_KOS("INSERT INTO tbl_001_stok (a_id, a_kod, a_adi, a_okod, a_sfiyat) VALUES (6, 'T1', 'Tatlı', '6', 20)", True))
+        Assert.True(eyaz.SQL_KOS("INSERT INTO tbl_001_men_smenugstok (a_id, a_gadi, a_sid, a_mik) VALUES (4, 'İçecekler', 6, 1)", True))
         Dim ARA As New List(Of String)
         Dim Ekle As Action(Of satisH, String, String) = Sub(F, Tur, Kolon)
                                                             F.ComboBox1.SelectedItem = Tur
@@ -350,6 +353,12 @@ Public Class SatisTests
                           F.Button5.PerformClick()
                           Giris(F, "999")
                           Giris(F, "123")
+                          TestDb.Cevapla("Tamam")
+                          F.TabControl1.SelectedIndex = 1
+                          F.ListBox6.SelectedValue = 4
+                          TestDb.Hucre_Tikla(F.DGV2, "a_adi2", 1)
+                          F.Button1.PerformClick()
+                          F.TabControl1.SelectedIndex = 0
                           ' Group Tümü: Margarita, Sucuklu, Ayran and Öğle Menüsü, whose İkram list
                           ' (men_menu2det) gives one Ayran.
                           F.ListBox1.SelectedIndex = 2
@@ -368,6 +377,7 @@ Public Class SatisTests
         Assert.Equal({"Satış|70.00", "False|True"}, ARA.ToArray())
         Assert.Equal({"Ürün Seçmeden Kayıt Eklenemez.", "Adisyonda Yazdırılacak Ürün Yok", "Adisyonda Yazdırılacak Ürün Yok",
                       "Kullanıcı Kodu Hatalı. Lütfen Tekrar Deneyiniz.",
+                      "Seçilen Ürünün Merkez Şubesinde hangi mutfakta üretileceği belli değil.",
                       "Adisyonda Serbest Menü ürünü olmadan ikram eklenemez.",
                       "Seçilen Ürün Adisyonda olan Serbest Menüler İçinde Yok. İkram Edilemez.",
                       "Ürün Yeteri Sayıda İkram Edilmiş. Daha fazla ikram edilemez.",
