@@ -4,8 +4,8 @@
 ''' </summary>
 Public Class WebTests
 
-    ' Stock in one group, their kitchens in branch 1, the user's branch, a neighbourhood served by
-    ' branch 1 of company 1, and a customer known by phone.
+    ' Stock in one group, their kitchens in branch 1 (the pizza's two), the user's branch, a
+    ' neighbourhood served by branch 1 of company 1, and a customer known by phone.
     Private Shared Sub Tanimlar()
         For Each S As String In {
             "INSERT INTO tbl_001_stok (a_id, a_kod, a_okod, a_adi, a_grup1, a_sfiyat, a_xursur) VALUES (1, 'P01', 'P01', 'Pizza', 'Yiyecek', 80, 20)",
@@ -14,7 +14,9 @@ Public Class WebTests
             "INSERT INTO tbl_001_stoktur (a_id, a_kod, a_adi, a_kiskod, a_uyar) VALUES (1, 'G1', 'Yiyecek', '1', 'Hayır')",
             "INSERT INTO tbl_001_men_mutfak (a_id, a_kod, a_adi, a_yazyol, a_sube) VALUES (1, 'M1', 'Fırın', 'YAZICI1', 1)",
             "INSERT INTO tbl_001_men_mutfak (a_id, a_kod, a_adi, a_yazyol, a_sube) VALUES (2, 'M2', 'Bar', 'YAZICI2', 1)",
+            "INSERT INTO tbl_001_men_mutfak (a_id, a_kod, a_adi, a_yazyol, a_sube) VALUES (3, 'M3', 'Fırın 2', 'YAZICI3', 1)",
             "INSERT INTO tbl_001_men_urunmutfak (a_mid, a_sid) VALUES (1, 1)",
+            "INSERT INTO tbl_001_men_urunmutfak (a_mid, a_sid) VALUES (3, 1)",
             "INSERT INTO tbl_001_men_urunmutfak (a_mid, a_sid) VALUES (2, 2)",
             "INSERT INTO tbl_user (a_id, a_kod, a_adi) VALUES (0, '0', 'Operatör')",
             "INSERT INTO tbl_001_men_sube_user (a_sid, a_uid) VALUES (1, 0)",
@@ -88,12 +90,13 @@ Public Class WebTests
             Assert.Equal("Paket Adisyon", eyaz.NULA(SAT, 2, "a_yer"))
             Assert.Equal("", eyaz.NULA(SAT, 0, "a_yildiz"))
             Assert.Equal("2,2,2,99", String.Join(",", eyaz.SQL_TABLO("SELECT a_durum FROM tbl_001_web_sipdet ORDER BY a_id", "T", False, False, False).Rows.Cast(Of DataRow)().Select(Function(R) R(0).ToString())))
-            ' One kitchen ticket per kitchen of each bill: Ali's to Fırın and Bar, Ayşe's to Fırın.
+            ' One kitchen ticket per kitchen of each bill: Ali's to Fırın and Bar, Ayşe's to Fırın 2,
+            ' the pizza's kitchen with no open lines.
             Dim FIS As DataTable = eyaz.SQL_TABLO("SELECT a_komut, a_veri, a_sube FROM tbl_001_men_pserver ORDER BY a_komut", "T", False, False, False)
             Assert.Equal(3, FIS.Rows.Count)
-            Assert.Equal("YAZICI1,YAZICI1,YAZICI2", String.Join(",", FIS.Rows.Cast(Of DataRow)().Select(Function(R) R(0).ToString())))
-            Assert.Contains("Kola", eyaz.NULA(FIS, 2, "a_veri"))
-            Assert.Contains("Ali Veli", eyaz.NULA(FIS, 2, "a_veri"))
+            Assert.Equal("YAZICI1,YAZICI2,YAZICI3", String.Join(",", FIS.Rows.Cast(Of DataRow)().Select(Function(R) R(0).ToString())))
+            Assert.Contains("Kola", eyaz.NULA(FIS, 1, "a_veri"))
+            Assert.Contains("Ali Veli", eyaz.NULA(FIS, 1, "a_veri"))
             ' "Bul" lists today's web orders with their bills, to the day's last minute.
             W.Button4.PerformClick()
             Assert.Equal(4, W.XGrid1.Izgara.Rows.Count)
