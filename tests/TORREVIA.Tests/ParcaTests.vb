@@ -304,7 +304,7 @@ Public Class ParcaTests
     Public Sub Tables_of_a_branch_show_their_state_and_a_chosen_table_is_raised()
         TestDb.Kur()
         Ekle("INSERT INTO " & eyaz.KUL.tfrm & "men_masa (a_id, a_kod, a_adi, a_durum, a_sira, a_sube) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)",
-             {1, "1", "Masa 1", "BOŞ", 1, 1}, {2, "2", "Masa 2", "DOLU", 2, 1}, {3, "3", "Teras 1", "BOŞ", 1, 2})
+             {1, "1", "Masa 1", "BOŞ", 1, 1}, {2, "2", "Masa 2", "DOLU", 2, 1}, {3, "3", "Teras 1", "BOŞ", 1, 2}, {4, "4", "Teras 2", "REZERVE", 2, 2})
         Dim M As New ButMasa
         Dim H As Form = Barindir(M)
         Dim SECILEN As String = "", CIK As String = ""
@@ -323,6 +323,10 @@ Public Class ParcaTests
         M.TextBox1.Text = "2"
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(M.TextBox1, {New KeyPressEventArgs(Chr(13))})
         Assert.Equal("D2Masa 2", SECILEN)
+        ' A reserved table, on the button an occupied one had, is chosen as free.
+        M.Yukle_0Sifir(2)
+        M.Xp_buton2.Button1.PerformClick()
+        Assert.Equal("B4Teras 2", SECILEN)
         Tikla(M.Kapat)
         Assert.Equal("S", CIK)
         H.Dispose()
