@@ -303,8 +303,8 @@ Partial Module Genel
                 SORGU = SORGU & " ORDER BY " & tper & "stkhdet.a_tarih DESC"
                 dt = SQL_TABLO(SORGU)
                 If dt.Rows.Count > 0 Then
-                    ' This is Double division, so a zero Miktar is skipped and the price stays 0
-                    ' rather than becoming Infinity or NaN.
+                    ' A zero Miktar is skipped, so the price stays 0 rather than becoming Infinity
+                    ' or NaN.
                     If NULD(dt, 0, "Miktar") <> 0 Then
                         fiyat = (NULD(dt, 0, "Tutar") - NULD(dt, 0, "Kdvsi")) / NULD(dt, 0, "Miktar")
                     End If

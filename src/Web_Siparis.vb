@@ -390,7 +390,6 @@ Public Class Web_Siparis
             eyazdll4.SQL_KOS(SORGU, False)
 
             Cari_Olustur = (WEB_S_C)
-            ACARI_KOD = "WEB:" & WEB_S_C
         Else
             Cari_Olustur = eyazdll4.NULN(DTC, 0, "a_id")
             ACARI_KOD = ACARI_KOD

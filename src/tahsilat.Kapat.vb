@@ -496,8 +496,7 @@ Partial Public Class tahsilat
                 sorgu = sorgu & " " & NULD(DT1, 0, "a_adet") * UMik & " as a_mik,"
                 ' Unit cost of the output is the consumption total spread over the produced
                 ' quantity. For example, with T_Gir 6 and a_adet 2 with UMik 3, the 6 units cost 1
-                ' each. The value is a Double, so the divisor decides the result: a zero gives no
-                ' exception.
+                ' each. A zero divisor gives 0.
                 sorgu = sorgu & " " & IIf(eyaz.eyazdll4.NULD(DT1, 0, "a_adet") * UMik = 0, 0, T_Gir / (eyaz.eyazdll4.NULD(DT1, 0, "a_adet") * UMik)) & " as a_brmfiy,"
                 sorgu = sorgu & " 0 as a_kdv,"
                 sorgu = sorgu & " 0 as a_kdvtut,"
