@@ -42,7 +42,6 @@ Public Class ButKart
     Public MX As Integer = 0
     Public PB As Integer = 0
     Public PS As Integer = 0
-    Private BUTON_FONT As New Font("Arial", 10, FontStyle.Regular)
 
 
     ''' <summary>
@@ -379,7 +378,7 @@ Public Class ButKart
             ' rows.
             DVM.Text = NULA(DTX, R - 1, "a_adi")
             DVM.Tag = NULA(DTX, R - 1, "a_id")
-            Dim F1 As Font = BUTON_FONT
+            Static F1 As New Font("Arial", 10, FontStyle.Regular)
             DVM.Font = F1
             DVM.BackColor = Color.Transparent
             X += 1

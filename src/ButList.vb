@@ -12,8 +12,6 @@ Public Class ButList
     Public MX As Integer = 0
     Public PB As Integer = 0
     Public PS As Integer = 0
-    ' One font shared by all item buttons.
-    Private Shared ReadOnly FONTX As New Font("Arial", 10, FontStyle.Regular)
 
     ''' <summary>
     ''' Hides all 20 item buttons. GOSTER calls it first so a shorter page never leaves buttons from
@@ -381,6 +379,7 @@ Public Class ButList
 
             BT.Text = eyaz.eyazdll4.NULA(DTX, I - 1, "a_adi")
             BT.Tag = eyaz.eyazdll4.NULA(DTX, I - 1, "a_id")
+            Static FONTX As New Font("Arial", 10, FontStyle.Regular)
             BT.Font = FONTX
             BT.BackColor = Color.Transparent
             X = X + 1

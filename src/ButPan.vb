@@ -25,11 +25,6 @@ Public Class ButPan
     ''' so it must be set before any Yukle_ call.
     ''' </summary>
     Public SUBE_ID As Long = 0
-    ''' <summary>
-    ''' Shared button fonts: regular for products, bold for groups.
-    ''' </summary>
-    Private ReadOnly FN_S As New Font("Arial", 9, FontStyle.Regular)
-    Private ReadOnly FN_G As New Font("Arial", 9, FontStyle.Bold)
 
     ''' <summary>
     ''' GOSTER starts from this so that a shorter page leaves no buttons from the previous page
@@ -409,12 +404,12 @@ Public Class ButPan
             ' Products get a regular font and groups a bold one, so the two kinds also differ in
             ' text weight.
             If NULA(DTX, I - 1, "a_tri") = "S" Then
-                Dim FN As Font = FN_S
+                Static FN As New Font("Arial", 9, FontStyle.Regular)
                 BT.Font = FN
                 BT.LookAndFeel.SkinName = "The Asphalt World"
             Else
-                Dim FN As Font = FN_G
-                BT.Font = FN
+                Static FN_Kalin As New Font("Arial", 9, FontStyle.Bold)
+                BT.Font = FN_Kalin
             End If
             sayac += 1
         Next
