@@ -287,13 +287,6 @@ Public Class FR_Goster
         ' Catalog=REST;...".
         aok = "Data Source=" & ip & ";AttachDbFilename=;Initial Catalog=" & dataname & ";Integrated Security=False;Persist Security Info=False;User ID=" & user & ";Password=" & pass & ""
 
-        CONN_STRING = FReport.FindObject("Connection")
-        If CONN_STRING Is Nothing Then
-
-        Else
-            CONN_STRING.connectionstring = aok
-        End If
-
         Rfile = ""
         ' Failure to create the folder is ignored. The lookup below then falls back to the
         ' original file.
