@@ -219,13 +219,13 @@ Partial Module Genel
                     MUTFAK_BUL = NULA(DT1, 0, "a_mid")
                 Else
                     MUTFAK_BUL = NULA(DT2, 0, "a_mutfakid")
+                    For I = 0 To DT1.Rows.Count - 1
+                        If Arama_Yap(DT2, "a_mutfakid", NULA(DT1, I, "a_mid")) = -1 Then
+                            MUTFAK_BUL = NULA(DT1, I, "a_mid")
+                            Exit For
+                        End If
+                    Next
                 End If
-                For I = 0 To DT1.Rows.Count - 1
-                    If Arama_Yap(DT2, "a_mutfakid", NULA(DT1, I, "a_mid")) = -1 Then
-                        MUTFAK_BUL = NULA(DT1, I, "a_mid")
-                        Exit For
-                    End If
-                Next
             Case Else
         End Select
     End Function
