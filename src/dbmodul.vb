@@ -140,17 +140,6 @@ Module dbmodul
         End If
         '*****************************************************************
         SQL = ""
-        SQL = "ALTER TABLE [" & eyaz.KUL.tfrm & "sube] ADD"
-        SQL += " [a_yazyol]  [nvarchar] (150) NULL "
-        If eyaz.SQL_KOS(SQL, False) = True Then
-            SQL = ""
-            SQL = "UPDATE " & eyaz.KUL.tfrm & "sube "
-            SQL += " SET "
-            SQL += " a_yazyol = 'YAZ.BAT'"
-            eyaz.SQL_KOS(SQL, False)
-        End If
-        '*****************************************************************
-        SQL = ""
         SQL = "ALTER TABLE [" & eyaz.KUL.tfrm & "men_gtblsonfat] ADD"
         SQL += " [a_ktarih]   [smalldatetime] NULL ,"
         SQL += " [a_mid]      [int]  NULL ,"
