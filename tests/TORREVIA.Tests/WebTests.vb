@@ -69,7 +69,7 @@ Public Class WebTests
             Assert.Equal("2,2,2,2", String.Join(",", MAS.Rows.Cast(Of DataRow)().Select(Function(R) R("a_durum").ToString())))
             Dim ADS1 As Long = eyaz.NULN(MAS, 1, "a_ads_id"), ADS2 As Long = eyaz.NULN(MAS, 2, "a_ads_id")
             ' The orders with no lines get no bill.
-            Assert.Equal(0L, eyaz.NULN(MAS, 0, "a_ads_id") + eyaz.NULN(MAS, 3, "a_ads_id"))
+            Assert.Equal({0L, 0L}, {eyaz.NULN(MAS, 0, "a_ads_id"), eyaz.NULN(MAS, 3, "a_ads_id")})
             Assert.NotEqual(0L, ADS1)
             Assert.NotEqual(ADS1, ADS2)
             ' Ali is a new customer with a WEB: code; Ayşe is found by her phone.
