@@ -63,15 +63,15 @@ Public Class A_STOK_BUL
         'Standart Ayarları Yükle
         Dim Stn As String = ""
         Dim Stn5 As String = ""
-        ' With "Yenileri" checked nothing is deleted, so loading twice leaves duplicate titles and
-        ' orders.
+        ' With "Yenileri" checked nothing is deleted. The titles go in under 'STOK_YENI' first, so
+        ' that those already listed are dropped and only the missing ones join the list.
         If RadioButton2.Checked = True Then
             'Girişleri Sil
             Stn = "Delete From tbl_arasira Where a_modul = 'STOK'"
             eyaz.eyazdll4.SQL_KOS(Stn, False)
         End If
 
-        Stn5 = "INSERT INTO tbl_arasira (a_modul, a_baslik, a_sira) VALUES ('STOK', "
+        Stn5 = "INSERT INTO tbl_arasira (a_modul, a_baslik, a_sira) VALUES ('STOK_YENI', "
         Stn = Stn5 & "'Adı', 1)"
         eyaz.eyazdll4.SQL_KOS(Stn, False)
         Stn = Stn5 & "'Kodu', 2)"
@@ -102,6 +102,8 @@ Public Class A_STOK_BUL
         eyaz.eyazdll4.SQL_KOS(Stn, False)
         Stn = Stn5 & "'Raf Yeri', 15)"
         eyaz.eyazdll4.SQL_KOS(Stn, False)
+        eyaz.eyazdll4.SQL_KOS("DELETE FROM tbl_arasira WHERE a_modul = 'STOK_YENI' AND a_baslik IN (SELECT a_baslik FROM tbl_arasira WHERE a_modul = 'STOK')", False)
+        eyaz.eyazdll4.SQL_KOS("UPDATE tbl_arasira SET a_modul = 'STOK' WHERE a_modul = 'STOK_YENI'", False)
 
 
         eyaz.eyazdll4.SORU("Bilgi", "Standart Ayarlar Yüklendi", "T")

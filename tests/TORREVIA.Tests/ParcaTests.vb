@@ -64,16 +64,20 @@ Public Class ParcaTests
         TestDb.Kur() : Urunler()
         Dim CAGIRAN As New Form, KUTU As New TextBox
         CAGIRAN.Controls.Add(KUTU) : CAGIRAN.Show()
-        ' "Filtre (F)" → "Standart Ayarları Yükle": the 15 search headings.
+        ' "Filtre (F)" → "Standart Ayarları Yükle": the 15 search headings. Loaded again with
+        ' "Yenileri" after one is deleted, only that one comes back.
         Dim F As New STOK_Y_0 With {.CAGIRAN = CAGIRAN, .METINKUTU = KUTU}
         F.Show()
         TestDb.Diyalog(Of A_STOK_BUL)(Sub() F.Button3.PerformClick(),
             Sub(A)
                 TestDb.Cevapla("Tamam") : A.Button1.PerformClick()
+                eyaz.SQL_KOS("DELETE FROM tbl_arasira WHERE a_baslik = 'Barkod'", False)
+                TestDb.Cevapla("Tamam") : A.Button1.PerformClick()
                 A.Button2.PerformClick()
             End Sub)
         F.Dispose()
         Assert.Equal("15", eyaz.NULA(eyaz.SQL_TABLO("SELECT COUNT(*) AS D FROM tbl_arasira WHERE a_modul = 'STOK'"), 0, "D"))
+        Assert.Equal("1", eyaz.NULA(eyaz.SQL_TABLO("SELECT COUNT(*) AS D FROM tbl_arasira WHERE a_baslik = 'Barkod'"), 0, "D"))
 
         ' F3 with Shift: names starting with "Ç"; the second row is picked.
         F = New STOK_Y_0 With {.CAGIRAN = CAGIRAN, .METINKUTU = KUTU, .ARA_TUR = "F3, SHİFT", .ARA_DEG = "Ç"}
