@@ -50,6 +50,7 @@ Partial Module Genel
             EK = EK & " " & KUL.tfrm & "men_adisyon.a_tut, "
             EK = EK & " " & KUL.tfrm & "men_adisyon.a_not, "
             EK = EK & " " & KUL.tfrm & "men_adisyon.a_subeid, "
+            EK = EK & " " & KUL.tfrm & "men_adisyon.a_userid AS Garson_Id, "
 
             EK = EK & " " & KUL.tfrm & "stok.a_kod, "
             EK = EK & " " & KUL.tfrm & "stok.a_adi, "

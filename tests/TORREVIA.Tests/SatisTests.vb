@@ -169,9 +169,9 @@ Public Class SatisTests
                       "3|110.00|*", "|", "True"}, ARA.ToArray())
         Assert.Equal("1||2|1.5|3|50|100| Acılı|0;1||1|1.5|1.5|0|0||1;3||1|1.5|1.5|10|10||0", Satirlar(SATIR))
         Assert.Equal("1|Paket Adisyon|7|1|1|1;1|Paket Adisyon|7|1|1|1;1|Paket Adisyon|7|1|1|2", Satirlar("SELECT a_master_id, a_yer, a_userid, a_cid, a_subeid, a_mutfakid FROM tbl_001_men_adisyon ORDER BY a_sira"))
-        ' One ticket per kitchen, and the bill, queued for the print server.
-        Assert.Equal("ADİSYON|YAZ.BAT |H|1;SİPARİŞ|YAZICI1|H|1;SİPARİŞ|YAZICI2|H|0",
-                     Satirlar("SELECT a_tur, a_komut, a_durum, a_veri LIKE '%Margarita%' FROM tbl_001_men_pserver ORDER BY a_tur, a_komut"))
+        ' One ticket per kitchen, and the bill, queued for the print server by the user.
+        Assert.Equal("ADİSYON|YAZ.BAT |H|1|7;SİPARİŞ|YAZICI1|H|1|7;SİPARİŞ|YAZICI2|H|0|7",
+                     Satirlar("SELECT a_tur, a_komut, a_durum, a_veri LIKE '%Margarita%', a_user FROM tbl_001_men_pserver ORDER BY a_tur, a_komut"))
         Assert.Empty(TestDb.Beklenmeyen)
     End Sub
 
