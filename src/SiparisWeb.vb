@@ -278,6 +278,8 @@ Public Class SiparisWeb
         Dim SQLCOM As String, DTC As New DataTable
         Dim YeniCariId As Long = 0, Masa As Long = 0, UID As Long = 0
         Dim GID As String = "", RS As Long = 0
+        ' CariKontrolEt switches to the chosen company for the transfer; the working one comes back after it.
+        Dim tfrm As String = KUL.tfrm, tper As String = KUL.tper
 
         RS = CInt(Int(1000000 * Rnd() + 1))
         RS = RS + Now.Second
@@ -314,6 +316,8 @@ Public Class SiparisWeb
                 Else
                     YeniCariId = CariKaydet(DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id"))
                 End If
+            Else
+                YeniCariId = CariKaydet(DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id"))
             End If
 
         Else
@@ -326,11 +330,12 @@ Public Class SiparisWeb
 
         Masa = CariKontrolEt(YeniCariId)
 
-        AdresGuncelle(DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id"), YeniCariId)
+        AdresGuncelle(DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id"), Masa)
 
         SiparisleriYaz(DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id"), Masa, RS)
 
         MutfagaYazdir(RS, "Masa", Masa)
+        KUL.tfrm = tfrm : KUL.tper = tper
 
         SiteGuncelle(DGV1.X_NULN(DGV1.X_Secili_Satir, "a_id"))
 

@@ -135,6 +135,18 @@ Public Class WebTests
     Public Sub SiparisWeb_opened_at_start_by_econ_ini_transfers_one_web_shop_order_and_cancels_the_other()
         Dim KLASOR As String = TestDb.Kur(), ESKI As String = Environment.CurrentDirectory
         Tanimlar()
+        ' Company 2, with branch 1 serving Üsküdar and a customer card of its own (id 2).
+        eyaz.KUL.tfrm = "tbl_002_" : eyaz.KUL.tper = "tbl_002_01_"
+        dbmodul.Db_olustur() : dbmodul.Db_Guncelle()
+        eyaz.KUL.tfrm = "tbl_001_" : eyaz.KUL.tper = "tbl_001_01_"
+        For Each S As String In {
+            "INSERT INTO tbl_firma (a_id, a_adi) VALUES (2, 'Firma 2')",
+            "INSERT INTO tbl_002_sube (a_id, a_kod, a_adi) VALUES (1, '1', 'Üsküdar')",
+            "INSERT INTO tbl_002_cari (a_id, a_kod, a_adi) VALUES (2, 'C2', 'Başka Müşteri')",
+            "INSERT INTO tbl_ilce (a_bid, a_id, a_adi) VALUES (34, 2, 'ÜSKÜDAR')",
+            "INSERT INTO tbl_mahalle (a_id, a_adi, a_ulkeid, a_ilid, a_ilceid, a_subeid, a_sirketid) VALUES (8, 'ALTUNİZADE', 90, 34, 2, 1, 2)"}
+            Assert.True(eyaz.SQL_KOS(S, True), S)
+        Next
         Dim WEB As String = Web_Magazasi(KLASOR)
         ' econ.ini in the working folder, each line written with the program's own Sifre_olustur.
         File.WriteAllLines(Path.Combine(KLASOR, "econ.ini"), {KLASOR, "WebShop", "True", "sa", "gizli"}.Select(Function(L) Genel.Sifre_olustur(L)))
@@ -195,6 +207,23 @@ Public Class WebTests
             Assert.Equal("Sipariş İptal Edildi", TestDb.Deger("SELECT a_durum AS D FROM tbl_sipmas WHERE a_id = 1002", WEB))
             Assert.Equal(0, W.DGV1.Izgara.Rows.Count)
             Assert.Equal("2", TestDb.Deger("SELECT COUNT(*) AS D FROM tbl_001_men_adisyon"))
+            ' A guest's order (member 0, the shop's guest, and no tax number) to Üsküdar goes to
+            ' company 2: the guest gets a card, copied there with the address, and the working
+            ' company is 1 again.
+            Assert.True(eyaz.SQL_KOS(WEB, "INSERT INTO tbl_uye (a_id, a_adi, a_tsetid) VALUES (0, N'Misafir', 0)"))
+            Assert.True(eyaz.SQL_KOS(WEB, "INSERT INTO tbl_sipmas (a_id, a_uyeid, a_tarih, a_saat, a_tesadsoy, a_tesadres, a_tesulke, a_tesil, a_tesilce, a_testel, a_tesceptel, a_fattckno, a_aciklama, a_odenecektop, a_durum) " &
+                "VALUES (1003, 0, '20240105', '12:50:00', N'Deniz Ak', N'Altunizade Cd. 3', N'TÜRKİYE', N'İSTANBUL', N'ÜSKÜDAR', N'', N'05340000000', N'', N'', 80, N'Yeni Sipariş')"))
+            Assert.True(eyaz.SQL_KOS(WEB, "INSERT INTO tbl_sipdet (a_id, a_sira, a_urunid, a_miktar, a_fiyat, a_secenekid) VALUES (1003, 1, 10, 1, 80, NULL)"))
+            W.SimpleButton1.PerformClick()
+            W.DGV1.X_Secili_Satir = 0
+            W.SimpleButton3.PerformClick()
+            Assert.Equal("Firma 2", W.ComboBox3.Text)
+            TestDb.Cevapla("Tamam")
+            W.SimpleButton5.PerformClick()
+            Assert.Equal("Sipariş Alındı", TestDb.Mesajlar.Last())
+            Assert.Equal("tbl_001_/tbl_001_01_", eyaz.KUL.tfrm & "/" & eyaz.KUL.tper)
+            Assert.Equal("INT-2/Deniz Ak/Altunizade Cd. 3", TestDb.Deger("SELECT C.a_kod + '/' + C.a_adi + '/' + C.a_fadres1 AS D FROM tbl_002_cari AS C INNER JOIN tbl_002_men_adisyonmas AS A ON A.a_cari_id = C.a_id"))
+            Assert.Equal("Başka Müşteri", TestDb.Deger("SELECT a_adi AS D FROM tbl_002_cari WHERE a_id = 2"))
             Assert.Empty(TestDb.Beklenmeyen)
         Finally
             Environment.CurrentDirectory = ESKI
