@@ -101,7 +101,7 @@ Public Class Tutar_Kapat
 
         DT3 = eyaz.eyazdll4.SQL_TABLO(STR_, "T", False, False, False)
 
-        ' Production entries read this table's men_adisyon rows. This call must therefore stay
+        ' Production entries read this ticket's men_adisyon rows. This call must therefore stay
         ' before the loop below, which moves those rows to men_adskapat and deletes them.
         uretim_emri(M_ID)
 
@@ -464,7 +464,7 @@ Public Class Tutar_Kapat
 
         Next
 
-        ' Posted collections are removed. Otherwise DOLDUR, which sums every row for the table,
+        ' Posted collections are removed. Otherwise DOLDUR, which sums every row of the ticket,
         ' would keep counting them in Label21.
         STR_ = "DELETE "
         STR_ = STR_ & " FROM " & KUL.tfrm & "men_masa_tahsil"
@@ -676,15 +676,15 @@ Public Class Tutar_Kapat
         STR_ = ""
         STR_ = "SELECT SUM(a_tutar) AS toplam"
         STR_ = STR_ & " FROM " & KUL.tfrm & "men_masa_tahsil"
-        ' Sums every pending payment for the table, whatever ticket it belongs to.
-        STR_ = STR_ & " WHERE(a_masid = " & Val(SMASA.Tag) & ")"
+        ' Sums the pending payments of this ticket only, as Masa_KAPAT posts them.
+        STR_ = STR_ & " WHERE(a_masid = " & Val(SMASA.Tag) & ") AND (a_master_id = " & Val(L_ANOSU.Text) & ")"
 
         DT = eyaz.eyazdll4.SQL_TABLO(STR_, "T", False, False, False)
 
         Label21.Text = Format(eyaz.eyazdll4.NULD(DT, 0, "toplam"), "##,###.#0")
 
-        ' This remaining figure leaves out the discount; HESAPLA subtracts the discount as well.
-        Label25.Text = Format(Val(V_SIL(Label1.Text)) - Val(V_SIL(Label21.Text)), "##,###.#0")
+        ' The discount shown in Label8 is subtracted as well, as HESAPLA does.
+        Label25.Text = Format(Val(V_SIL(Label1.Text)) - (Val(V_SIL(Label21.Text)) + Val(V_SIL(Label8.Text))), "##,###.#0")
 
         ' Runs after the tags are set, so the boxes match the loaded accounts.
         KONTROL()
@@ -909,8 +909,7 @@ Public Class Tutar_Kapat
 
     Private Sub Label22_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label22.Click
 
-        ' Deletes every pending payment of the table, for all tickets, and then reloads the
-        ' figures.
+        ' Deletes every pending payment of this ticket, and then reloads the figures.
         If MKUTU("Önceki Ödemeler Silinsin mi", "HE", "Uyarı") = eyaz.eyazdll4.XL_Hayir Then Exit Sub
 
         Dim STR_ As String = ""
@@ -920,7 +919,7 @@ Public Class Tutar_Kapat
 
         STR_ = "DELETE "
         STR_ = STR_ & " FROM " & KUL.tfrm & "men_masa_tahsil"
-        STR_ = STR_ & " WHERE(a_masid = " & Val(SMASA.Tag) & ")"
+        STR_ = STR_ & " WHERE(a_masid = " & Val(SMASA.Tag) & ") AND (a_master_id = " & Val(L_ANOSU.Text) & ")"
 
         eyaz.eyazdll4.SQL_KOS(STR_, False)
 
@@ -1017,9 +1016,9 @@ Public Class Tutar_Kapat
     End Sub
 
     ''' <summary>
-    ''' For each sold item that has an automatic-production recipe for the table's branch, books
-    ''' ingredient consumption and product entry through STOK_ISLE, then writes a type-64 production
-    ''' record.
+    ''' For each sold item of the ticket that has an automatic-production recipe for the table's
+    ''' branch, books ingredient consumption and product entry through STOK_ISLE, then writes a
+    ''' type-64 production record.
     ''' </summary>
     Public Sub uretim_emri(ByVal M_ID As Long)
 
@@ -1059,6 +1058,7 @@ Public Class Tutar_Kapat
         STR_ = "SELECT a_mid, a_sira, a_sid, a_mik, a_brf, a_tut, a_not, a_userid"
         STR_ = STR_ & " FROM " & KUL.tfrm & "men_adisyon"
         STR_ = STR_ & " WHERE(a_mid = " & CStr(M_ID) & ")"
+        STR_ = STR_ & " AND a_master_id = " & Val(L_ANOSU.Text) & " "
         STR_ = STR_ & " ORDER BY a_mid, a_sira"
 
         DT2 = eyaz.eyazdll4.SQL_TABLO(STR_, "T", False, False, False)

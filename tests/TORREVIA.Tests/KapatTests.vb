@@ -192,6 +192,42 @@ Public Class KapatTests
     End Sub
 
     <Fact>
+    Public Sub Tutar_Kapat_keeps_to_its_ticket_beside_another_on_the_table()
+        Kur()
+        Dim F As TORREVIA.satisH = Adisyon()
+        Try
+            Dim MASA As String = CStr(F.SMASA.Tag)
+            ' Another ticket (9) on the table in branch 1: an ayran, with 10 paid and waiting.
+            ' Ayran is made on the spot there (a recipe of branch 1 with automatic production).
+            For Each S As String In {
+                "INSERT INTO tbl_001_men_masa (a_id, a_kod, a_sube) VALUES (" & MASA & ", 'P', 1)",
+                "INSERT INTO tbl_001_men_adisyon (a_mid, a_sira, a_sid, a_adet, a_porsiyon, a_mik, a_brf, a_tut, a_master_id) VALUES (" & MASA & ", 3, 2, 1, 1, 1, 22, 22, 9)",
+                "INSERT INTO tbl_001_men_masa_tahsil (a_masid, a_sira, a_turad, a_id, a_tutar, a_master_id) VALUES (" & MASA & ", 1, 'KASA', 1, 10, 9)",
+                "INSERT INTO tbl_001_01_uagacmas (a_tur, a_id, a_kod, a_cari_id) VALUES (1, 1, 'R1', 2)",
+                "INSERT INTO tbl_001_01_uagacsube (a_tur, a_id, a_subeid, a_otouret) VALUES (1, 1, 1, 1)"}
+                Assert.True(eyaz.SQL_KOS(S, False), S)
+            Next
+            Diyalog(Of TORREVIA.Tutar_Kapat)(F.Button3, Sub(T)
+                                                            ' This ticket's 154 is due, 10% off; so it stays after "Önceki Ödemeler" are deleted.
+                                                            Assert.Equal("154.00", T.Label25.Text)
+                                                            T.TISK1.Text = "10"
+                                                            TestDb.Cevapla("Evet")
+                                                            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(T.Label22, {EventArgs.Empty})
+                                                            Assert.Equal("138.60", T.Label25.Text)
+                                                            T.TL_K1.PerformClick()
+                                                            T.Button1.PerformClick()
+                                                        End Sub)
+            ' The other ticket keeps its line and its payment; only this ticket's ayran is produced.
+            Assert.Equal("3", Oku("SELECT a_sira FROM tbl_001_men_adisyon WHERE a_mid = " & MASA))
+            Assert.Equal("9/10", Oku("SELECT a_master_id, a_tutar FROM tbl_001_men_masa_tahsil"))
+            Assert.Equal("2", Oku("SELECT a_mebla FROM tbl_001_01_uretimgc"))
+            Assert.Empty(TestDb.Beklenmeyen)
+        Finally
+            F.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Tutar_Kapat_takes_a_discount_by_rate_and_by_amount()
         Kur()
         For Each ORAN As Boolean In {True, False}
