@@ -17,6 +17,7 @@ Public Class A_BAGLANTI
         ' skipped, and the save loop then leaves the row out.
         If SIL = False Then
             If TextBox1.Text = "" Then MKUTU("Bağlantı Adı boş olamaz.", "T", "Uyarı") : Uygula = False : TextBox1.Focus() : Exit Function
+            If DGV1.CurrentCell Is Nothing Then MKUTU("Kaydedilecek bağlantı seçilmemiş.", "T", "Uyarı") : Uygula = False : DGV1.Focus() : Exit Function
             '
             For Sira = 0 To DGV2.Rows.Count - 1
                 ' This pass runs before anything is written, so a rejected password leaves the
@@ -127,8 +128,8 @@ Public Class A_BAGLANTI
         '
         While Not EOF(1)
             ' The file holds two lines per profile, name then content. With a count of 1, Str
-            ' gives " 1", one zero is padded, and the result is "A01". Any line that fails to read
-            ' or pad is skipped.
+            ' gives " 1", one zero is padded, and the result is "A01"; from 100 on none is. Any
+            ' line that fails to read is skipped.
             Try
                 '
                 Kalan = LineInput(1)
@@ -142,7 +143,7 @@ Public Class A_BAGLANTI
                 '
                 Kayit = Kayit + 1
                 '
-                Satir = "A" & New String("0"c, 3 - Len(Str(Kayit)))
+                Satir = "A" & New String("0"c, Math.Max(0, 3 - Len(Str(Kayit))))
                 '
                 DGV1.Rows.Add(Satir & Kayit, Kalan, K2)
 

@@ -333,6 +333,14 @@ Public Class AnaTests
             Finally
                 F.Dispose()
             End Try
+
+            ' A file of a hundred profiles shows them all, the last as A100.
+            File.WriteAllLines("dbcon.ini", Enumerable.Range(1, 100).SelectMany(Function(N) {TORREVIA.Genel.Kripto("Sunucu " & N, 1), TORREVIA.Genel.Kripto("Data Source=.", 1)}))
+            TestDb.Ana().SQLServerBağlantıAyarlarıToolStripMenuItem.PerformClick()
+            F = Son(Of TORREVIA.A_BAGLANTI)()
+            Assert.Equal(100, F.DGV1.Rows.Count)
+            Assert.Equal("A100/Sunucu 100", F.DGV1("a_sira", 99).Value & "/" & F.DGV1("a_kod", 99).Value)
+            F.Dispose()
         Finally
             Environment.CurrentDirectory = ESKI
         End Try
@@ -430,11 +438,16 @@ Public Class AnaTests
             TestDb.Diyalog(Of TORREVIA.A_BAGLANTI)(Sub() GetType(TORREVIA.My.MyApplication).GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(UYGULAMA, {UYGULAMA, E}),
                 Sub(F)
                     PROFIL = F.DGV1.Rows.Count
+                    ' A name typed and saved with no profile in the list is refused.
+                    F.TextBox1.Text = "Şube Sunucusu"
+                    TestDb.Cevapla("Tamam")
+                    F.Button1.PerformClick()
                     F.Button2.PerformClick()
                 End Sub)
             Assert.Equal(0, PROFIL)
             Assert.True(E.Cancel)
-            Assert.Equal({"SQL Server bağlantısı kurulamadı."}, TestDb.Mesajlar.ToArray())
+            Assert.False(File.Exists("dbcon.ini"))
+            Assert.Equal({"Kaydedilecek bağlantı seçilmemiş.", "SQL Server bağlantısı kurulamadı."}, TestDb.Mesajlar.ToArray())
         Finally
             Environment.CurrentDirectory = ESKI
         End Try
