@@ -683,8 +683,8 @@ Public Class Tutar_Kapat
 
         Label21.Text = Format(eyaz.eyazdll4.NULD(DT, 0, "toplam"), "##,###.#0")
 
-        ' The discount shown in Label8 is subtracted as well, as HESAPLA does.
-        Label25.Text = Format(Val(V_SIL(Label1.Text)) - (Val(V_SIL(Label21.Text)) + Val(V_SIL(Label8.Text))), "##,###.#0")
+        ' HESAPLA works out the remaining amount, the discount taken off as well.
+        HESAPLA()
 
         ' Runs after the tags are set, so the boxes match the loaded accounts.
         KONTROL()
